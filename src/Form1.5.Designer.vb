@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox10 As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents ComboBox4 As ComboBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents PrintToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents PrintDocument7 As Printing.PrintDocument
+    Friend WithEvents UnlockToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ViewFromDateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Button44 As Button
+    Friend WithEvents ResetRosterToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Button45 As Button
+    Friend WithEvents Button46 As Button
+    Friend WithEvents ListBox4 As ListBox
+    Friend WithEvents UnFilterAllToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Button47 As Button
+    Friend WithEvents Button48 As Button
+    Friend WithEvents Button49 As Button
+    Friend WithEvents Button50 As Button
+    Friend WithEvents Button51 As Button
+    Friend WithEvents TextBox9 As TextBox
+    Friend WithEvents ToolTip2 As ToolTip
+    Friend WithEvents ToolTip3 As ToolTip
+    Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
+    Friend WithEvents PrintDocument8 As Printing.PrintDocument
+    Friend WithEvents ContextMenuStrip6 As ContextMenuStrip
+    Friend WithEvents PrintToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents PrintDocument9 As Printing.PrintDocument
+    Friend WithEvents ListView6 As ListView
+    Friend WithEvents ColumnHeader8 As ColumnHeader
+    Friend WithEvents ColumnHeader9 As ColumnHeader
+    Friend WithEvents SseeSchedulingToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PrintDocument10 As Printing.PrintDocument
+    Friend WithEvents ContextMenuStrip7 As ContextMenuStrip
+    Friend WithEvents PrintToolStripMenuItem5 As ToolStripMenuItem
+    Friend WithEvents CriteriaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CloseToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ListView7 As ListView
+    Friend WithEvents ContextMenuStrip8 As ContextMenuStrip
+    Friend WithEvents CriteriaToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents ColumnHeader10 As ColumnHeader
+    Friend WithEvents ColumnHeader11 As ColumnHeader
+    Friend WithEvents PrintDocument11 As Printing.PrintDocument
+    Friend WithEvents CriteriaToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents CloseToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents Button52 As Button
+    Friend WithEvents ColumnHeader13 As ColumnHeader
+    Friend WithEvents ColumnHeader14 As ColumnHeader
+    Friend WithEvents ColumnHeader15 As ColumnHeader
+    Friend WithEvents HelloToolStripMenuItem As ToolStripMenuItem
+End Class

@@ -44,13 +44,13 @@ Public Class Form8
         ' day/month with no padding, e.g. a start of 30 January gives "30/1" at index 0 and "2/3"
         ' at index 31 in a non-leap year.
         Rosterdates(0) = Startdate
-        Rosterdatest(0) = Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
+        Rosterdatest(0) = DateAndTime.Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
 
         ComboBox2.Items.Add(Rosterdatest(0))
 
         Do Until j = 32
             Rosterdates(j) = Rosterdates(k).AddDays(1)
-            Rosterdatest(j) = Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
+            Rosterdatest(j) = DateAndTime.Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
             ComboBox2.Items.Add(Rosterdatest(j))
             j += 1
             k += 1
@@ -420,12 +420,12 @@ skipov:
         Dim k As Integer = 0
         ComboBox2.Items.Clear()
         Rosterdates(0) = Startdate
-        Rosterdatest(0) = Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
+        Rosterdatest(0) = DateAndTime.Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
 
         ComboBox2.Items.Add(Rosterdatest(0))
         Do Until j = 32
             Rosterdates(j) = Rosterdates(k).AddDays(1)
-            Rosterdatest(j) = Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
+            Rosterdatest(j) = DateAndTime.Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
             ComboBox2.Items.Add(Rosterdatest(j))
             ComboBox3.Items.Add(ItemTotal)
             j += 1
@@ -516,12 +516,12 @@ skipov:
         Dim k As Integer = 0
         ComboBox2.Items.Clear()
         Rosterdates(0) = Startdate
-        Rosterdatest(0) = Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
+        Rosterdatest(0) = DateAndTime.Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
 
         ComboBox2.Items.Add(Rosterdatest(0))
         Do Until j = 32
             Rosterdates(j) = Rosterdates(k).AddDays(1)
-            Rosterdatest(j) = Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
+            Rosterdatest(j) = DateAndTime.Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
             ComboBox2.Items.Add(Rosterdatest(j))
             ComboBox3.Items.Add(ItemTotal)
             j += 1
@@ -905,13 +905,13 @@ skipov:
         Dim k As Integer = 0
 
         Rosterdates(0) = Startdate
-        Rosterdatest(0) = Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
+        Rosterdatest(0) = DateAndTime.Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
 
         ComboBox2.Items.Add(Rosterdatest(0))
 
         Do Until j = 32
             Rosterdates(j) = Rosterdates(k).AddDays(1)
-            Rosterdatest(j) = Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
+            Rosterdatest(j) = DateAndTime.Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
             ComboBox2.Items.Add(Rosterdatest(j))
             ComboBox3.Items.Add(ItemTotal)
 
@@ -1025,13 +1025,13 @@ skipov:
         Dim k As Integer = 0
 
         Rosterdates(0) = Startdate
-        Rosterdatest(0) = Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
+        Rosterdatest(0) = DateAndTime.Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
 
         ComboBox2.Items.Add(Rosterdatest(0))
 
         Do Until j = 32
             Rosterdates(j) = Rosterdates(k).AddDays(1)
-            Rosterdatest(j) = Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
+            Rosterdatest(j) = DateAndTime.Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
             ComboBox2.Items.Add(Rosterdatest(j))
             ComboBox3.Items.Add(ItemTotal)
 
@@ -1146,13 +1146,13 @@ skipov:
         Dim k As Integer = 0
 
         Rosterdates(0) = Startdate
-        Rosterdatest(0) = Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
+        Rosterdatest(0) = DateAndTime.Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
 
         ComboBox2.Items.Add(Rosterdatest(0))
 
         Do Until j = 32
             Rosterdates(j) = Rosterdates(k).AddDays(1)
-            Rosterdatest(j) = Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
+            Rosterdatest(j) = DateAndTime.Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
             ComboBox2.Items.Add(Rosterdatest(j))
             ComboBox3.Items.Add(ItemTotal)
             j += 1

@@ -1,0 +1,8 @@
+' Form1's "Details" menu shows this window; nothing in the program says more of it.
+Public Class Form2
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        Me.Text = "Details"
+    End Sub
+End Class

@@ -241,6 +241,7 @@ Partial Public Class Form3
         N = 0
         While N <> 1000
             Compx(N) = 0
+            Comment(N) = ""
             N = N + 1
         End While
         N = 0
@@ -251,6 +252,7 @@ Partial Public Class Form3
             JX = JX + 1
         End While
         JX = 0
+        ComboBox4.Items.Clear()
         Countitem = 0
         Countitem4 = 0
         Namex = ""
@@ -349,6 +351,8 @@ Partial Public Class Form3
         While J <> ListView1.Items.Count
             Item(J) = Item(J + 1)
             Compx(J) = Compx(J + 1)
+            Mark(J) = Mark(J + 1)
+            Comment(J) = Comment(J + 1)
             J = J + 1
         End While
         J = 0
@@ -416,10 +420,14 @@ Partial Public Class Form3
         While J <> I
             Item(J) = Item(J - 1)
             Compx(J) = Compx(J - 1)
+            Mark(J) = Mark(J - 1)
+            Comment(J) = Comment(J - 1)
             J = J - 1
         End While
         Item(I) = X
         Compx(I) = 10
+        Mark(I) = Defmark
+        Comment(I) = ""
         Countitem = ListView1.Items.Count
         ListView1.Items.Clear()
         ListView1.ForeColor = Color.Black

@@ -265,6 +265,7 @@ Partial Public Class Form3
             Loop
             num = 0
             Dim numz As Integer
+            ComboBox4.Items.Clear()
             ' The comment list has to be read before the ListView is filled, because each row
             ' looks up its comment through Compx into Comp.
             Do Until numz = Countitem4
@@ -549,6 +550,7 @@ Partial Public Class Form3
                 numz = numz + 1
             Loop
             numz = 0
+            ComboBox4.Items.Clear()
             Do Until numz = Countitem4
                 ComboBox4.Items.Add(Comp(numz))
                 numz = numz + 1

@@ -191,7 +191,8 @@ Partial Public Class Form3
     End Sub
 
     Private Sub ComboBox4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox4.SelectedIndexChanged
-
+        ' Removing or clearing the items reports index -1 under Mono; the last real choice stays.
+        If ComboBox4.SelectedIndex = -1 Then Exit Sub
         ' Selected = 1 means this change assigns an area to element selxx. In every other case
         ' only Rempoint is recorded, for use by Button10.
         If Selected = 1 Then
@@ -265,7 +266,7 @@ Partial Public Class Form3
         y = 0
         While y <> Countitem
 
-            ' Elements whose Compx is outside 0-9, such as 11 for no area, match no case and are
+            ' Elements whose Compx is outside 0-9, such as 10 for no area, match no case and are
             ' left out of the totals.
             Select Case Compx(y)
                 Case 0
@@ -639,8 +640,8 @@ Partial Public Class Form3
             End While
             Current = 0
             Current2 = 0
-            ' Loaded area names are appended to ComboBox4 as it stands, and Comp gets the same
-            ' order.
+            ' Loaded area names replace those in ComboBox4, and Comp gets the same order.
+            ComboBox4.Items.Clear()
             While Current2 <> Countitem4
 
                 Input(1, Comp(Current2))
@@ -765,10 +766,10 @@ Partial Public Class Form3
                         If Compx(ItemTotal) = Rempoint Then
 
                             itm.SubItems.Add("")
-                            ' Elements that were in the removed area get 11, which marks them as
-                            ' assigned to no area. The analysis ignores them, and the list shows a
-                            ' blank for them.
-                            Compx(ItemTotal) = 11
+                            ' Elements that were in the removed area get 10, which marks them as
+                            ' assigned to no area (as Insert does). The analysis ignores them, and
+                            ' the list shows a blank for them.
+                            Compx(ItemTotal) = 10
 
                         Else
 
@@ -776,8 +777,8 @@ Partial Public Class Form3
                             ' Comp was shifted down one place, so higher area indexes are
                             ' decreased to keep pointing at the same name. For example, if area 2
                             ' is removed, an element in area 4 moves to 3, which now holds that
-                            ' same name.
-                            If Compx(ItemTotal) > Rempoint Then
+                            ' same name. The no-area value 10 stays as it is.
+                            If Compx(ItemTotal) > Rempoint AndAlso Compx(ItemTotal) < 10 Then
                                 Compx(ItemTotal) = Compx(ItemTotal) - 1
                                 itm.SubItems.Add(Comp(Compx(ItemTotal)))
 

@@ -102,7 +102,7 @@ Partial Class Form3
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.ElementsToolStripMenuItem, Me.SettingsToolStripMenuItem, Me.MoreCommentsToolStripMenuItem, Me.AnalysisToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
-        Me.MenuStrip1.Size = New System.Drawing.Size(1350, 24)
+        Me.MenuStrip1.Size = New System.Drawing.Size(1150, 24)
         Me.MenuStrip1.TabIndex = 0
         Me.MenuStrip1.Text = "MenuStrip1"
         '
@@ -223,15 +223,15 @@ Partial Class Form3
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(60, 34)
+        Me.TextBox3.Location = New System.Drawing.Point(50, 34)
         Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.Size = New System.Drawing.Size(420, 20)
+        Me.TextBox3.Size = New System.Drawing.Size(330, 20)
         Me.TextBox3.TabIndex = 1
         '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(500, 37)
+        Me.Label2.Location = New System.Drawing.Point(395, 37)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(65, 13)
         Me.Label2.TabIndex = 2
@@ -240,16 +240,16 @@ Partial Class Form3
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(580, 34)
+        Me.TextBox4.Location = New System.Drawing.Point(470, 34)
         Me.TextBox4.Name = "TextBox4"
-        Me.TextBox4.Size = New System.Drawing.Size(250, 20)
+        Me.TextBox4.Size = New System.Drawing.Size(200, 20)
         Me.TextBox4.TabIndex = 3
         Me.TextBox4.Visible = False
         '
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(850, 37)
+        Me.Label4.Location = New System.Drawing.Point(685, 37)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(16, 13)
         Me.Label4.TabIndex = 4
@@ -258,16 +258,16 @@ Partial Class Form3
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(900, 34)
+        Me.TextBox2.Location = New System.Drawing.Point(725, 34)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.Size = New System.Drawing.Size(120, 20)
+        Me.TextBox2.Size = New System.Drawing.Size(110, 20)
         Me.TextBox2.TabIndex = 5
         Me.TextBox2.Visible = False
         '
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(1040, 37)
+        Me.Label9.Location = New System.Drawing.Point(850, 37)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(30, 13)
         Me.Label9.TabIndex = 6
@@ -277,7 +277,7 @@ Partial Class Form3
         'DateTimePicker1
         '
         Me.DateTimePicker1.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        Me.DateTimePicker1.Location = New System.Drawing.Point(1080, 34)
+        Me.DateTimePicker1.Location = New System.Drawing.Point(885, 34)
         Me.DateTimePicker1.Name = "DateTimePicker1"
         Me.DateTimePicker1.Size = New System.Drawing.Size(100, 20)
         Me.DateTimePicker1.TabIndex = 7
@@ -286,7 +286,7 @@ Partial Class Form3
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(500, 65)
+        Me.Label5.Location = New System.Drawing.Point(395, 65)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(93, 13)
         Me.Label5.TabIndex = 8
@@ -295,16 +295,16 @@ Partial Class Form3
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(580, 62)
+        Me.TextBox6.Location = New System.Drawing.Point(470, 62)
         Me.TextBox6.Name = "TextBox6"
-        Me.TextBox6.Size = New System.Drawing.Size(250, 20)
+        Me.TextBox6.Size = New System.Drawing.Size(200, 20)
         Me.TextBox6.TabIndex = 9
         Me.TextBox6.Visible = False
         '
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(850, 65)
+        Me.Label8.Location = New System.Drawing.Point(685, 65)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(16, 13)
         Me.Label8.TabIndex = 10
@@ -313,16 +313,16 @@ Partial Class Form3
         '
         'TextBox8
         '
-        Me.TextBox8.Location = New System.Drawing.Point(900, 62)
+        Me.TextBox8.Location = New System.Drawing.Point(725, 62)
         Me.TextBox8.Name = "TextBox8"
-        Me.TextBox8.Size = New System.Drawing.Size(120, 20)
+        Me.TextBox8.Size = New System.Drawing.Size(110, 20)
         Me.TextBox8.TabIndex = 11
         Me.TextBox8.Visible = False
         '
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(500, 93)
+        Me.Label6.Location = New System.Drawing.Point(395, 93)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(51, 13)
         Me.Label6.TabIndex = 12
@@ -331,16 +331,16 @@ Partial Class Form3
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(580, 90)
+        Me.TextBox7.Location = New System.Drawing.Point(470, 90)
         Me.TextBox7.Name = "TextBox7"
-        Me.TextBox7.Size = New System.Drawing.Size(250, 20)
+        Me.TextBox7.Size = New System.Drawing.Size(200, 20)
         Me.TextBox7.TabIndex = 13
         Me.TextBox7.Visible = False
         '
         'Label7
         '
         Me.Label7.AutoSize = True
-        Me.Label7.Location = New System.Drawing.Point(850, 93)
+        Me.Label7.Location = New System.Drawing.Point(685, 93)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(16, 13)
         Me.Label7.TabIndex = 14
@@ -349,9 +349,9 @@ Partial Class Form3
         '
         'TextBox9
         '
-        Me.TextBox9.Location = New System.Drawing.Point(900, 90)
+        Me.TextBox9.Location = New System.Drawing.Point(725, 90)
         Me.TextBox9.Name = "TextBox9"
-        Me.TextBox9.Size = New System.Drawing.Size(120, 20)
+        Me.TextBox9.Size = New System.Drawing.Size(110, 20)
         Me.TextBox9.TabIndex = 15
         Me.TextBox9.Visible = False
         '
@@ -359,7 +359,7 @@ Partial Class Form3
         '
         Me.Label18.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Label18.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.Label18.Location = New System.Drawing.Point(500, 119)
+        Me.Label18.Location = New System.Drawing.Point(395, 119)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(75, 20)
         Me.Label18.TabIndex = 16
@@ -370,16 +370,16 @@ Partial Class Form3
         '
         'TextBox17
         '
-        Me.TextBox17.Location = New System.Drawing.Point(580, 118)
+        Me.TextBox17.Location = New System.Drawing.Point(470, 118)
         Me.TextBox17.Name = "TextBox17"
-        Me.TextBox17.Size = New System.Drawing.Size(250, 20)
+        Me.TextBox17.Size = New System.Drawing.Size(200, 20)
         Me.TextBox17.TabIndex = 17
         Me.TextBox17.Visible = False
         '
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(850, 121)
+        Me.Label10.Location = New System.Drawing.Point(680, 121)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(44, 13)
         Me.Label10.TabIndex = 18
@@ -388,18 +388,18 @@ Partial Class Form3
         '
         'TextBox10
         '
-        Me.TextBox10.Location = New System.Drawing.Point(900, 118)
+        Me.TextBox10.Location = New System.Drawing.Point(725, 118)
         Me.TextBox10.Name = "TextBox10"
-        Me.TextBox10.Size = New System.Drawing.Size(120, 20)
+        Me.TextBox10.Size = New System.Drawing.Size(110, 20)
         Me.TextBox10.TabIndex = 19
         Me.TextBox10.Visible = False
         '
         'ComboBox2
         '
         Me.ComboBox2.FormattingEnabled = True
-        Me.ComboBox2.Location = New System.Drawing.Point(1040, 118)
+        Me.ComboBox2.Location = New System.Drawing.Point(850, 118)
         Me.ComboBox2.Name = "ComboBox2"
-        Me.ComboBox2.Size = New System.Drawing.Size(120, 21)
+        Me.ComboBox2.Size = New System.Drawing.Size(110, 21)
         Me.ComboBox2.TabIndex = 20
         Me.ComboBox2.Visible = False
         '
@@ -412,7 +412,7 @@ Partial Class Form3
         Me.ListView1.Location = New System.Drawing.Point(12, 160)
         Me.ListView1.MultiSelect = False
         Me.ListView1.Name = "ListView1"
-        Me.ListView1.Size = New System.Drawing.Size(700, 480)
+        Me.ListView1.Size = New System.Drawing.Size(620, 480)
         Me.ListView1.TabIndex = 21
         Me.ListView1.UseCompatibleStateImageBehavior = False
         Me.ListView1.View = System.Windows.Forms.View.Details
@@ -420,40 +420,40 @@ Partial Class Form3
         'ColumnHeader1
         '
         Me.ColumnHeader1.Text = "Element"
-        Me.ColumnHeader1.Width = 380
+        Me.ColumnHeader1.Width = 300
         '
         'ColumnHeader2
         '
         Me.ColumnHeader2.Text = "Mark"
-        Me.ColumnHeader2.Width = 60
+        Me.ColumnHeader2.Width = 50
         '
         'ColumnHeader3
         '
         Me.ColumnHeader3.Text = "Comment"
-        Me.ColumnHeader3.Width = 250
+        Me.ColumnHeader3.Width = 265
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(730, 160)
+        Me.TextBox1.Location = New System.Drawing.Point(645, 160)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(270, 20)
+        Me.TextBox1.Size = New System.Drawing.Size(260, 20)
         Me.TextBox1.TabIndex = 22
         Me.ToolTip1.SetToolTip(Me.TextBox1, "New element: type it, then press Enter or Add")
         '
         'ComboBox3
         '
         Me.ComboBox3.FormattingEnabled = True
-        Me.ComboBox3.Location = New System.Drawing.Point(730, 188)
+        Me.ComboBox3.Location = New System.Drawing.Point(645, 188)
         Me.ComboBox3.Name = "ComboBox3"
-        Me.ComboBox3.Size = New System.Drawing.Size(270, 21)
+        Me.ComboBox3.Size = New System.Drawing.Size(260, 21)
         Me.ComboBox3.TabIndex = 23
         Me.ComboBox3.Visible = False
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(730, 216)
+        Me.Button1.Location = New System.Drawing.Point(645, 216)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(64, 23)
+        Me.Button1.Size = New System.Drawing.Size(62, 23)
         Me.Button1.TabIndex = 24
         Me.Button1.Text = "Add"
         Me.Button1.UseVisualStyleBackColor = True
@@ -461,9 +461,9 @@ Partial Class Form3
         'Button2
         '
         Me.Button2.Enabled = False
-        Me.Button2.Location = New System.Drawing.Point(798, 216)
+        Me.Button2.Location = New System.Drawing.Point(711, 216)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(64, 23)
+        Me.Button2.Size = New System.Drawing.Size(62, 23)
         Me.Button2.TabIndex = 25
         Me.Button2.Text = "Delete"
         Me.Button2.UseVisualStyleBackColor = True
@@ -471,9 +471,9 @@ Partial Class Form3
         'Button3
         '
         Me.Button3.Enabled = False
-        Me.Button3.Location = New System.Drawing.Point(866, 216)
+        Me.Button3.Location = New System.Drawing.Point(777, 216)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(64, 23)
+        Me.Button3.Size = New System.Drawing.Size(62, 23)
         Me.Button3.TabIndex = 26
         Me.Button3.Text = "Insert"
         Me.Button3.UseVisualStyleBackColor = True
@@ -481,9 +481,9 @@ Partial Class Form3
         'Button4
         '
         Me.Button4.Enabled = False
-        Me.Button4.Location = New System.Drawing.Point(934, 216)
+        Me.Button4.Location = New System.Drawing.Point(843, 216)
         Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(66, 23)
+        Me.Button4.Size = New System.Drawing.Size(62, 23)
         Me.Button4.TabIndex = 27
         Me.Button4.Text = "Change"
         Me.Button4.UseVisualStyleBackColor = True
@@ -491,7 +491,7 @@ Partial Class Form3
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(730, 255)
+        Me.Label3.Location = New System.Drawing.Point(645, 255)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(86, 13)
         Me.Label3.TabIndex = 28
@@ -501,22 +501,22 @@ Partial Class Form3
         '
         Me.ComboBox1.FormattingEnabled = True
         Me.ComboBox1.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "N"})
-        Me.ComboBox1.Location = New System.Drawing.Point(830, 252)
+        Me.ComboBox1.Location = New System.Drawing.Point(745, 252)
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.Size = New System.Drawing.Size(60, 21)
         Me.ComboBox1.TabIndex = 29
         '
         'TextBox5
         '
-        Me.TextBox5.Location = New System.Drawing.Point(730, 282)
+        Me.TextBox5.Location = New System.Drawing.Point(645, 282)
         Me.TextBox5.Name = "TextBox5"
-        Me.TextBox5.Size = New System.Drawing.Size(270, 20)
+        Me.TextBox5.Size = New System.Drawing.Size(260, 20)
         Me.TextBox5.TabIndex = 30
         Me.TextBox5.Visible = False
         '
         'Button5
         '
-        Me.Button5.Location = New System.Drawing.Point(730, 308)
+        Me.Button5.Location = New System.Drawing.Point(645, 308)
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(100, 23)
         Me.Button5.TabIndex = 31
@@ -527,7 +527,7 @@ Partial Class Form3
         'Label17
         '
         Me.Label17.AutoSize = True
-        Me.Label17.Location = New System.Drawing.Point(730, 345)
+        Me.Label17.Location = New System.Drawing.Point(645, 345)
         Me.Label17.Name = "Label17"
         Me.Label17.Size = New System.Drawing.Size(135, 13)
         Me.Label17.TabIndex = 32
@@ -535,7 +535,7 @@ Partial Class Form3
         '
         'TextBox18
         '
-        Me.TextBox18.Location = New System.Drawing.Point(730, 364)
+        Me.TextBox18.Location = New System.Drawing.Point(645, 364)
         Me.TextBox18.Name = "TextBox18"
         Me.TextBox18.Size = New System.Drawing.Size(170, 20)
         Me.TextBox18.TabIndex = 33
@@ -543,9 +543,9 @@ Partial Class Form3
         '
         'Button7
         '
-        Me.Button7.Location = New System.Drawing.Point(910, 362)
+        Me.Button7.Location = New System.Drawing.Point(825, 362)
         Me.Button7.Name = "Button7"
-        Me.Button7.Size = New System.Drawing.Size(90, 23)
+        Me.Button7.Size = New System.Drawing.Size(80, 23)
         Me.Button7.TabIndex = 34
         Me.Button7.Text = "Add Area"
         Me.Button7.UseVisualStyleBackColor = True
@@ -553,16 +553,16 @@ Partial Class Form3
         'ComboBox4
         '
         Me.ComboBox4.FormattingEnabled = True
-        Me.ComboBox4.Location = New System.Drawing.Point(730, 393)
+        Me.ComboBox4.Location = New System.Drawing.Point(645, 393)
         Me.ComboBox4.Name = "ComboBox4"
         Me.ComboBox4.Size = New System.Drawing.Size(170, 21)
         Me.ComboBox4.TabIndex = 35
         '
         'Button10
         '
-        Me.Button10.Location = New System.Drawing.Point(910, 391)
+        Me.Button10.Location = New System.Drawing.Point(825, 391)
         Me.Button10.Name = "Button10"
-        Me.Button10.Size = New System.Drawing.Size(90, 23)
+        Me.Button10.Size = New System.Drawing.Size(80, 23)
         Me.Button10.TabIndex = 36
         Me.Button10.Text = "Remove Area"
         Me.Button10.UseVisualStyleBackColor = True
@@ -570,7 +570,7 @@ Partial Class Form3
         'Label16
         '
         Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(730, 432)
+        Me.Label16.Location = New System.Drawing.Point(645, 432)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(58, 13)
         Me.Label16.TabIndex = 37
@@ -579,7 +579,7 @@ Partial Class Form3
         'Label11
         '
         Me.Label11.AutoSize = True
-        Me.Label11.Location = New System.Drawing.Point(730, 457)
+        Me.Label11.Location = New System.Drawing.Point(645, 457)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(44, 13)
         Me.Label11.TabIndex = 38
@@ -587,15 +587,15 @@ Partial Class Form3
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New System.Drawing.Point(790, 454)
+        Me.TextBox11.Location = New System.Drawing.Point(705, 454)
         Me.TextBox11.Name = "TextBox11"
-        Me.TextBox11.Size = New System.Drawing.Size(210, 20)
+        Me.TextBox11.Size = New System.Drawing.Size(200, 20)
         Me.TextBox11.TabIndex = 39
         '
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(730, 483)
+        Me.Label12.Location = New System.Drawing.Point(645, 483)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(44, 13)
         Me.Label12.TabIndex = 40
@@ -603,15 +603,15 @@ Partial Class Form3
         '
         'TextBox12
         '
-        Me.TextBox12.Location = New System.Drawing.Point(790, 480)
+        Me.TextBox12.Location = New System.Drawing.Point(705, 480)
         Me.TextBox12.Name = "TextBox12"
-        Me.TextBox12.Size = New System.Drawing.Size(210, 20)
+        Me.TextBox12.Size = New System.Drawing.Size(200, 20)
         Me.TextBox12.TabIndex = 41
         '
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.Location = New System.Drawing.Point(730, 509)
+        Me.Label13.Location = New System.Drawing.Point(645, 509)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(44, 13)
         Me.Label13.TabIndex = 42
@@ -619,15 +619,15 @@ Partial Class Form3
         '
         'TextBox13
         '
-        Me.TextBox13.Location = New System.Drawing.Point(790, 506)
+        Me.TextBox13.Location = New System.Drawing.Point(705, 506)
         Me.TextBox13.Name = "TextBox13"
-        Me.TextBox13.Size = New System.Drawing.Size(210, 20)
+        Me.TextBox13.Size = New System.Drawing.Size(200, 20)
         Me.TextBox13.TabIndex = 43
         '
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(730, 535)
+        Me.Label14.Location = New System.Drawing.Point(645, 535)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(44, 13)
         Me.Label14.TabIndex = 44
@@ -635,15 +635,15 @@ Partial Class Form3
         '
         'TextBox14
         '
-        Me.TextBox14.Location = New System.Drawing.Point(790, 532)
+        Me.TextBox14.Location = New System.Drawing.Point(705, 532)
         Me.TextBox14.Name = "TextBox14"
-        Me.TextBox14.Size = New System.Drawing.Size(210, 20)
+        Me.TextBox14.Size = New System.Drawing.Size(200, 20)
         Me.TextBox14.TabIndex = 45
         '
         'Label15
         '
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(730, 561)
+        Me.Label15.Location = New System.Drawing.Point(645, 561)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(44, 13)
         Me.Label15.TabIndex = 46
@@ -651,14 +651,14 @@ Partial Class Form3
         '
         'TextBox15
         '
-        Me.TextBox15.Location = New System.Drawing.Point(790, 558)
+        Me.TextBox15.Location = New System.Drawing.Point(705, 558)
         Me.TextBox15.Name = "TextBox15"
-        Me.TextBox15.Size = New System.Drawing.Size(210, 20)
+        Me.TextBox15.Size = New System.Drawing.Size(200, 20)
         Me.TextBox15.TabIndex = 47
         '
         'TextBox19
         '
-        Me.TextBox19.Location = New System.Drawing.Point(730, 590)
+        Me.TextBox19.Location = New System.Drawing.Point(645, 590)
         Me.TextBox19.Name = "TextBox19"
         Me.TextBox19.Size = New System.Drawing.Size(120, 20)
         Me.TextBox19.TabIndex = 48
@@ -666,7 +666,7 @@ Partial Class Form3
         '
         'Button8
         '
-        Me.Button8.Location = New System.Drawing.Point(860, 588)
+        Me.Button8.Location = New System.Drawing.Point(775, 588)
         Me.Button8.Name = "Button8"
         Me.Button8.Size = New System.Drawing.Size(65, 23)
         Me.Button8.TabIndex = 49
@@ -676,7 +676,7 @@ Partial Class Form3
         '
         'Button9
         '
-        Me.Button9.Location = New System.Drawing.Point(935, 588)
+        Me.Button9.Location = New System.Drawing.Point(840, 588)
         Me.Button9.Name = "Button9"
         Me.Button9.Size = New System.Drawing.Size(65, 23)
         Me.Button9.TabIndex = 50
@@ -686,17 +686,17 @@ Partial Class Form3
         '
         'TextBox16
         '
-        Me.TextBox16.Location = New System.Drawing.Point(1020, 160)
+        Me.TextBox16.Location = New System.Drawing.Point(920, 160)
         Me.TextBox16.Multiline = True
         Me.TextBox16.Name = "TextBox16"
         Me.TextBox16.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.TextBox16.Size = New System.Drawing.Size(320, 420)
+        Me.TextBox16.Size = New System.Drawing.Size(200, 420)
         Me.TextBox16.TabIndex = 51
         Me.TextBox16.Visible = False
         '
         'Button6
         '
-        Me.Button6.Location = New System.Drawing.Point(1020, 588)
+        Me.Button6.Location = New System.Drawing.Point(920, 588)
         Me.Button6.Name = "Button6"
         Me.Button6.Size = New System.Drawing.Size(75, 23)
         Me.Button6.TabIndex = 52
@@ -707,7 +707,7 @@ Partial Class Form3
         'ListBox1
         '
         Me.ListBox1.FormattingEnabled = True
-        Me.ListBox1.Location = New System.Drawing.Point(1040, 600)
+        Me.ListBox1.Location = New System.Drawing.Point(920, 620)
         Me.ListBox1.Name = "ListBox1"
         Me.ListBox1.Size = New System.Drawing.Size(120, 30)
         Me.ListBox1.TabIndex = 53
@@ -716,7 +716,7 @@ Partial Class Form3
         'ListBox2
         '
         Me.ListBox2.FormattingEnabled = True
-        Me.ListBox2.Location = New System.Drawing.Point(1170, 600)
+        Me.ListBox2.Location = New System.Drawing.Point(1020, 620)
         Me.ListBox2.Name = "ListBox2"
         Me.ListBox2.Size = New System.Drawing.Size(120, 30)
         Me.ListBox2.TabIndex = 54
@@ -726,7 +726,7 @@ Partial Class Form3
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1350, 660)
+        Me.ClientSize = New System.Drawing.Size(1150, 660)
         Me.Controls.Add(Me.ListBox2)
         Me.Controls.Add(Me.ListBox1)
         Me.Controls.Add(Me.Button6)

@@ -1,9 +1,9 @@
 ' Form3's Analysis fills the per-area figures in Module1 and shows this window. My.Forms keeps one
-' instance, so the figures are read again each time the window is shown or brought to the front.
+' instance, so the figures are read again each time Show is called, even when the window is already
+' open (Show on a visible window raises no event under Mono).
 Public Class Form9
 
-    Private Sub Form9_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged, Me.Activated
-        If Not Me.Visible Then Exit Sub
+    Public Shadows Sub Show()
         ListView1.Items.Clear()
         Dim k As Integer
         For k = 0 To 9
@@ -22,5 +22,6 @@ Public Class Form9
                 Row.SubItems.Add(CStr(Totalcomp(k)))
             End If
         Next
+        MyBase.Show()
     End Sub
 End Class

@@ -486,10 +486,10 @@ Partial Public Class Form1
                         ' Candidate and Check text so that renamed entries read correctly.
                         Sheddetailsx(Namec, Itemc) = Sheddetailsx(Namec, Itemc).Replace("Trainer and scheduling details:", "   ")
                         Sheddetailsx(Namec, Itemc) = Sheddetailsx(Namec, Itemc).Replace("has been", "was")
-                        If Sheddetailsx(Namec, Itemc).Contains(Oldname(Namec)) Then
+                        If Oldname(Namec) <> "" AndAlso Sheddetailsx(Namec, Itemc).Contains(Oldname(Namec)) Then
                             Sheddetailsx(Namec, Itemc) = Sheddetailsx(Namec, Itemc).Replace(Oldname(Namec), Candidate(Namec))
                         End If
-                        If Sheddetailsx(Namec, Itemc).Contains(Olditem(Itemc)) Then
+                        If Olditem(Itemc) <> "" AndAlso Sheddetailsx(Namec, Itemc).Contains(Olditem(Itemc)) Then
                             Sheddetailsx(Namec, Itemc) = Sheddetailsx(Namec, Itemc).Replace(Olditem(Itemc), Check(Itemc))
                         End If
                         ListBox1.Items.Add("")
@@ -511,10 +511,10 @@ Partial Public Class Form1
                         If DateScehduledxx(Namec, Itemc) < Today Then
                             Sheddetailsx(Namec, Itemc) = Sheddetailsx(Namec, Itemc).Replace("Trainer and scheduling details:", "   ")
                             Sheddetailsx(Namec, Itemc) = Sheddetailsx(Namec, Itemc).Replace("has been", "was")
-                            If Sheddetailsx(Namec, Itemc).Contains(Oldname(Namec)) Then
+                            If Oldname(Namec) <> "" AndAlso Sheddetailsx(Namec, Itemc).Contains(Oldname(Namec)) Then
                                 Sheddetailsx(Namec, Itemc) = Sheddetailsx(Namec, Itemc).Replace(Oldname(Namec), Candidate(Namec))
                             End If
-                            If Sheddetailsx(Namec, Itemc).Contains(Olditem(Itemc)) Then
+                            If Olditem(Itemc) <> "" AndAlso Sheddetailsx(Namec, Itemc).Contains(Olditem(Itemc)) Then
                                 Sheddetailsx(Namec, Itemc) = Sheddetailsx(Namec, Itemc).Replace(Olditem(Itemc), Check(Itemc))
                             End If
 
@@ -678,8 +678,8 @@ Partial Public Class Form1
 
                         ' Entries whose date text carries a "*" or "> " marker are left out of the
                         ' upcoming list.
-                        If Not Datess(Namec, Itemc).Contains("*") Then
-                            If Not Datess(Namec, Itemc).Contains("> ") Then
+                        If Not (Datess(Namec, Itemc) & "").Contains("*") Then
+                            If Not (Datess(Namec, Itemc) & "").Contains("> ") Then
 
                                 If Not Dates(Namec, Itemc) = #12:00:00 AM# Then
                                     ' An item is listed when its expiry is from today up to numn

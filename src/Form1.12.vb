@@ -177,12 +177,12 @@ Partial Public Class Form1
                     ' The stored detail text is rewritten in place, so renamed names and items
                     ' stay substituted for later views as well.
                     Sheddetailsx(Namec, Itemc) = Sheddetailsx(Namec, Itemc).Replace("Trainer and scheduling details:", "   ")
-                    If Sheddetailsx(Namec, Itemc).Contains(Oldname(Namec)) Then
+                    If Oldname(Namec) <> "" AndAlso Sheddetailsx(Namec, Itemc).Contains(Oldname(Namec)) Then
                         ' Applies a global rename: the old name stored in the details is replaced
                         ' by the current candidate name.
                         Sheddetailsx(Namec, Itemc) = Sheddetailsx(Namec, Itemc).Replace(Oldname(Namec), Candidate(Namec))
                     End If
-                    If Sheddetailsx(Namec, Itemc).Contains(Olditem(Itemc)) Then
+                    If Olditem(Itemc) <> "" AndAlso Sheddetailsx(Namec, Itemc).Contains(Olditem(Itemc)) Then
                         Sheddetailsx(Namec, Itemc) = Sheddetailsx(Namec, Itemc).Replace(Olditem(Itemc), Check(Itemc))
                     End If
                     ListBox1.Items.Add(Sheddetailsx(Namec, Itemc))

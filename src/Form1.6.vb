@@ -575,12 +575,12 @@ Partial Public Class Form1
 
                 ' A stored date carrying "*" or "> " locks the choice to RadioButton3 by disabling
                 ' the other two options.
-                If Datess(index, i).Contains("*") Then
+                If (Datess(index, i) & "").Contains("*") Then
                     RadioButton1.Enabled = False
                     RadioButton2.Enabled = False
                     RadioButton3.Checked = True
                 End If
-                If Datess(index, i).Contains("> ") Then
+                If (Datess(index, i) & "").Contains("> ") Then
                     RadioButton1.Enabled = False
                     RadioButton2.Enabled = False
                     RadioButton3.Checked = True

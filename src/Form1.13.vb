@@ -165,6 +165,33 @@ Partial Public Class Form1
         DateTimePicker1.Visible = False
     End Sub
 
+    ''' <summary>
+    ''' ENTER stores what the checked radio button says for the chosen name and item: a reminder
+    ''' (Button38's body), a comment (Button32_Click_1's body) or a schedule, then closes the panel.
+    ''' </summary>
+    Private Sub Button31_Click(sender As Object, e As EventArgs) Handles Button31.Click
+        Dim i As Integer = ComboBox1.SelectedIndex
+        Dim k As Integer = ComboBox2.SelectedIndex
+        If RadioButton2.Checked Then
+            Button38_Click(sender, e)
+        ElseIf RadioButton3.Checked Then
+            Button32_Click_1(sender, e)
+        Else
+            ' A schedule is stored as Button38 stores a reminder, with the "*" marker that Search,
+            ' Review Upcoming and Schedule Report test. The reviews turn "has been" into "was".
+            DateScehduledxx(i, k) = DateTimePicker1.Value
+            Trainer(i, k) = TextBox3.Text & "  has been scheduled for " & DateScehduledxx(i, k)
+            Sheddetailsx(i, k) = ComboBox1.SelectedItem & "  " & ComboBox2.SelectedItem & "  due by: " & TextBox1.Text & "     Trainer and scheduling details: " & Trainer(i, k)
+            Datess(i, k) = Datess(i, k) & "*"
+            Schedulename(i, k) = ComboBox1.SelectedItem
+            Scheduleitem(i, k) = ComboBox2.SelectedItem
+            Label3.Text = "Date Completed"
+            MsgBox(ComboBox1.SelectedItem & "   " & ComboBox2.SelectedItem & "  has been scheduled for " & DateScehduledxx(i, k), vbOKOnly, "Schedule Date Entry")
+            Button36_Click_1(sender, e)
+        End If
+        Button24_Click_1(sender, e)
+    End Sub
+
     Private Sub Button39_Click(sender As Object, e As EventArgs)
 
     End Sub

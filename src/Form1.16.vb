@@ -489,8 +489,61 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub StatusToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    ''' <summary>
+    ''' Toggles the chosen item's active status, as StatusToolStripMenuItem_Click does for names, and
+    ''' rebuilds the grid, where an inactive item's column has no width.
+    ''' </summary>
+    Private Sub StatusToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusToolStripMenuItem1.Click
+        Dim App As String, Itm As Integer
+        If Candidate(0) = "" Or Check(0) = "" Then
+            MsgBox("Save details to a file first.", MsgBoxStyle.OkOnly, "Save To File")
+            Exit Sub
+        End If
+        If ComboBox2.Text = "Choose item" Then
+            MsgBox("Choose an item from the drop down list.", MsgBoxStyle.OkOnly, "Choose Item")
+            Exit Sub
+        End If
 
+        Itm = ComboBox2.SelectedIndex
+        App = MsgBox("Is this item active?", MsgBoxStyle.YesNo, "Item Status")
+        If App = 6 Then
+            Itemstatus(Itm) = 0
+            ComboBox2.Items(Itm) = ComboBox2.Items(Itm).Replace(" - ", "")
+        Else
+            Itemstatus(Itm) = 1
+            ComboBox2.Items(Itm) = " - " & ComboBox2.Items(Itm)
+        End If
+        Button36_Click_1(sender, e)
+        ComboBox1.Text = "Choose name"
+        ComboBox2.Text = "Choose item"
+    End Sub
+
+    ''' <summary>
+    ''' Makes every name active again, as File > New resets the statuses, and rebuilds the grid.
+    ''' </summary>
+    Private Sub ResetAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetAllToolStripMenuItem.Click
+        Do Until Namec = ComboBox1.Items.Count
+            Namestatus(Namec) = 0
+            ComboBox1.Items(Namec) = ComboBox1.Items(Namec).Replace(" - ", "")
+            Namec += 1
+        Loop
+        Namec = 0
+        Button36_Click_1(sender, e)
+        ComboBox1.Text = "Choose name"
+    End Sub
+
+    ''' <summary>
+    ''' Makes every item active again and rebuilds the grid.
+    ''' </summary>
+    Private Sub ResetAllToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetAllToolStripMenuItem1.Click
+        Do Until Itemc = ComboBox2.Items.Count
+            Itemstatus(Itemc) = 0
+            ComboBox2.Items(Itemc) = ComboBox2.Items(Itemc).Replace(" - ", "")
+            Itemc += 1
+        Loop
+        Itemc = 0
+        Button36_Click_1(sender, e)
+        ComboBox2.Text = "Choose item"
     End Sub
 
     Private Sub ContextMenuStrip4_Opening_2(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip4.Opening

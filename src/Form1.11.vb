@@ -333,10 +333,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub FormatAmberToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FormatAmberToolStripMenuItem.Click
-        WarningMonths = Val(InputBox("Show items in Amber within how many months?"))
-        If Text(WarningMonths) = "" Then
+        Dim Amber As String = InputBox("Show items in Amber within how many months?")
+        If Amber = "" Then
             Return
         End If
+        WarningMonths = Val(Amber)
         ListView1.Items.Clear()
         ListView1.View = View.Details
         ListView1.Columns.Clear()

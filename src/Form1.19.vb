@@ -385,6 +385,7 @@ Partial Public Class Form1
             D = D + 1
         Loop
         D = 0
+        ListView6.Items.Clear()
         Dim DD As Integer
         ' DD packs the scheduled entries into the front of Entryxx, Trainerxx and Colxx. Their
         ' indexes follow the order of the matches, not the ListView2 index D.

@@ -390,8 +390,8 @@ Partial Public Class Form1
         N = 0
         Dim rr As Integer
         Do Until N = ListView4.Items.Count
-            ' MsgBox returns 6 (vbYes) when Yes is chosen. The Yes branch tests Entry, and the No
-            ' branch tests Entryx.
+            ' MsgBox returns 6 (vbYes) when Yes is chosen. Both branches test Entry, which holds
+            ' the rows of ListView4.
             If ansp3x = 6 Then
                 If Entry(N).Contains(ansp) = True Or Entry(N).Contains(ansp1) = True Or Entry(N).Contains(ansp2) = True Or Entry(N).Contains(ansp3) = True Or Entry(N).Contains(ansp4) = True Then
                     ' rr counts matches only, so the copied arrays are packed from index 0. Row i
@@ -413,7 +413,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If Entryx(N).Contains(ansp) = True Or Entryx(N).Contains(ansp1) = True Or Entryx(N).Contains(ansp2) = True Or Entryx(N).Contains(ansp3) = True Or Entryx(N).Contains(ansp4) = True Then
+                If Entry(N).Contains(ansp) = True Or Entry(N).Contains(ansp1) = True Or Entry(N).Contains(ansp2) = True Or Entry(N).Contains(ansp3) = True Or Entry(N).Contains(ansp4) = True Then
                     Candidatelx(rr) = (Candidatel(N))
                     Checklx(rr) = (Checkl(N))
                     Datedonelx(rr) = (Datedonel(N))
@@ -527,8 +527,8 @@ Partial Public Class Form1
         N = 0
         Dim rr As Integer
         Do Until N = ListView4.Items.Count
-            ' MsgBox returns 6 (vbYes) when Yes is chosen. The Yes branch tests Entry, and the No
-            ' branch tests Entryx.
+            ' MsgBox returns 6 (vbYes) when Yes is chosen. Both branches test Entry, which holds
+            ' the rows of ListView4.
             If ansp3x = 6 Then
                 If Entry(N).Contains(ansp) = True Or Entry(N).Contains(ansp1) = True Or Entry(N).Contains(ansp2) = True Or Entry(N).Contains(ansp3) = True Or Entry(N).Contains(ansp4) = True Then
                     ' rr counts matches only, so the copied arrays are packed from index 0. Row i
@@ -550,7 +550,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If Entryx(N).Contains(ansp) = True Or Entryx(N).Contains(ansp1) = True Or Entryx(N).Contains(ansp2) = True Or Entryx(N).Contains(ansp3) = True Or Entryx(N).Contains(ansp4) = True Then
+                If Entry(N).Contains(ansp) = True Or Entry(N).Contains(ansp1) = True Or Entry(N).Contains(ansp2) = True Or Entry(N).Contains(ansp3) = True Or Entry(N).Contains(ansp4) = True Then
                     Candidatelx(rr) = (Candidatel(N))
                     Checklx(rr) = (Checkl(N))
                     Datedonelx(rr) = (Datedonel(N))
@@ -743,7 +743,7 @@ Partial Public Class Form1
             ' months away is green.
             If Dates(Linesprinted, Itemc) < Today Then
                 e.Graphics.DrawString(Entry2(Linesprinted), printFont2, Brushes.Red, x, y)
-            ElseIf Today > Dates(Linesprinted, Itemc).AddMonths(-WarningMonths) And Today < Dates(Namec, Itemc) Then
+            ElseIf Today > Dates(Linesprinted, Itemc).AddMonths(-WarningMonths) And Today < Dates(Linesprinted, Itemc) Then
                 e.Graphics.DrawString(Entry2(Linesprinted), printFont2, Brushes.Orange, x, y)
 
             Else

@@ -335,6 +335,95 @@ Partial Public Class Form1
 
 
     End Sub
+    Private Sub OpenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem.Click
+        With OpenFileDialog1
+            .Title = "Open File"
+            .Filter = "Record Files|*.rcf"
+            .FileName = ""
+        End With
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
+            ' The loaded record replaces what is open, cleared as File > New clears it. New also
+            ' leaves Roster, Namec and Itemc at 0 and the combos on their placeholders.
+            NewToolStripMenuItem_Click(sender, e)
+
+            ' Fields come back in exactly the order SaveToolStripMenuItem_Click writes them.
+            ' #ERROR 448# and "12:00:00 AM" are kept as read, the other handlers test for them.
+            FileOpen(1, OpenFileDialog1.FileName, OpenMode.Input, OpenAccess.Read)
+            Input(1, Title)
+            Input(1, FirstComboSelection)
+            Input(1, SecondComboSelection)
+            Input(1, LeadDays)
+            Input(1, WarningMonths)
+            Input(1, Tasks)
+            Input(1, ItemTotal)
+            Input(1, Entries)
+            TextBox2.Text = Title
+            TextBox7.Text = Tasks
+            Dim Temp2 As Integer
+            ' Save strips the " - " prefix of an inactive entry; it is put back as Status adds it.
+            While Temp2 <> FirstComboSelection
+                Input(1, LeftList(Temp2))
+                Input(1, Me.Namestatus(Temp2))
+                If Me.Namestatus(Temp2) = 1 Then
+                    ComboBox1.Items.Add(" - " & LeftList(Temp2))
+                Else
+                    ComboBox1.Items.Add(LeftList(Temp2))
+                End If
+                Temp2 += 1
+
+            End While
+            Temp2 = 0
+            While Temp2 <> SecondComboSelection
+                Input(1, RightList(Temp2))
+                Input(1, Me.Validity(Temp2))
+                Input(1, Me.Formatdate(Temp2))
+                Input(1, Me.Interval(Temp2))
+                Input(1, Me.Itemstatus(Temp2))
+                If Me.Itemstatus(Temp2) = 1 Then
+                    ComboBox2.Items.Add(" - " & RightList(Temp2))
+                Else
+                    ComboBox2.Items.Add(RightList(Temp2))
+                End If
+                Temp2 += 1
+
+            End While
+            Temp2 = 0
+
+            ' Every cell is read, so no Datess of the record is left Nothing.
+            While Namec <> ComboBox1.Items.Count
+
+                While Itemc <> ComboBox2.Items.Count
+                    Input(1, Datesss(Namec, Itemc))
+                    Input(1, Trainer(Namec, Itemc))
+                    Input(1, SchDate(Namec, Itemc))
+                    Input(1, Candidate(Namec))
+                    Input(1, Check(Itemc))
+                    Input(1, Expired(Namec, Itemc))
+
+                    Input(1, Dates(Namec, Itemc))
+                    Input(1, Datess(Namec, Itemc))
+                    Input(1, Datedone(Namec, Itemc))
+
+                    Input(1, Sheddetails(Namec, Itemc))
+
+                    Input(1, DateScehduledx(Namec, Itemc))
+                    Input(1, Sheddetailsx(Namec, Itemc))
+                    Input(1, DateScehduledxx(Namec, Itemc))
+
+                    Itemc += 1
+
+                End While
+                Itemc = 0
+
+                Namec += 1
+
+            End While
+            Namec = 0
+            FileClose(1)
+            ' Rebuilds the grid with Namec, Itemc and List at 0.
+            Button36_Click_1(sender, e)
+        End If
+    End Sub
     Private Sub SaveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveToolStripMenuItem.Click
         ' Saving is refused until at least one item exists.
         If ComboBox2.Items.Count <> 0 Then

@@ -282,7 +282,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        If Roster = 0 Then
+        ' Mono raises this with index -1 when RemoveAt takes the selected name. Nothing runs then,
+        ' so Button3 keeps Removename.
+        If Roster = 0 And ComboBox1.SelectedIndex <> -1 Then
 
             removenamet = ComboBox1.SelectedItem
             insertnamet = ComboBox1.SelectedItem

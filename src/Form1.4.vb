@@ -416,9 +416,10 @@ Partial Public Class Form1
 
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
 
-        ' All of this runs only while Roster is 0. Otherwise changing the item selection does
-        ' nothing here.
-        If Roster = 0 Then
+        ' All of this runs only while Roster is 0 and an item is selected. Otherwise changing the
+        ' item selection does nothing here (Mono raises it with index -1 when RemoveAt takes the
+        ' selected item).
+        If Roster = 0 And ComboBox2.SelectedIndex <> -1 Then
             ' The same selected index is kept as the item to remove and the item to insert.
             Removeitem = ComboBox2.SelectedIndex
             Insertitem = ComboBox2.SelectedIndex

@@ -80,9 +80,16 @@ Partial Public Class Form1
                     ' change together.
                     Dates(Insertname, Itemc) = "12:00:00 AM"
                     Datedone(Insertname, Itemc) = "12:00:00 AM"
+                    DateScehduledxx(Insertname, Itemc) = "12:00:00 AM"
+                    Datess(Insertname, Itemc) = Nothing
+                    Trainer(Insertname, Itemc) = Nothing
+                    SchDate(Insertname, Itemc) = Nothing
+                    Expired(Insertname, Itemc) = Nothing
+                    Sheddetailsx(Insertname, Itemc) = Nothing
                     Itemc = Itemc + 1
                 End While
                 Itemc = 0
+                Namestatus(Insertname) = 0
                 Nameitemcount = 0
                 Selected = 0
 
@@ -255,9 +262,16 @@ Partial Public Class Form1
                 While Not Namec = ComboBox1.Items.Count
                     Dates(Namec, Insertitem) = "12:00:00 AM"
                     Datedone(Namec, Insertitem) = "12:00:00 AM"
+                    DateScehduledxx(Namec, Insertitem) = "12:00:00 AM"
+                    Datess(Namec, Insertitem) = Nothing
+                    Trainer(Namec, Insertitem) = Nothing
+                    SchDate(Namec, Insertitem) = Nothing
+                    Expired(Namec, Insertitem) = Nothing
+                    Sheddetailsx(Namec, Insertitem) = Nothing
                     Namec = Namec + 1
                 End While
                 Namec = 0
+                Itemstatus(Insertitem) = 0
                 Itemcount = 0
                 Selected = 0
 

@@ -310,6 +310,21 @@ Partial Public Class Form1
         ' starts at 0, so they are reset after every use.
         Itemc = 0
 
+        ' The new row may still hold a removed name's entries, so it is cleared for every item.
+        Namestatus(Count - 1) = 0
+        While Not Itemc = ComboBox2.Items.Count
+            Dates(Count - 1, Itemc) = "12:00:00 AM"
+            Datedone(Count - 1, Itemc) = "12:00:00 AM"
+            DateScehduledxx(Count - 1, Itemc) = "12:00:00 AM"
+            Datess(Count - 1, Itemc) = Nothing
+            Trainer(Count - 1, Itemc) = Nothing
+            SchDate(Count - 1, Itemc) = Nothing
+            Expired(Count - 1, Itemc) = Nothing
+            Sheddetailsx(Count - 1, Itemc) = Nothing
+            Itemc = Itemc + 1
+        End While
+        Itemc = 0
+
         'Populates other items fully when selecting a name
         'Relevant items also needs addition
 
@@ -516,6 +531,22 @@ Partial Public Class Form1
 
         End If
 
+
+        ' The new column may still hold a removed item's entries, so it is cleared for every name.
+        CountItm = ComboBox2.Items.Count - 1
+        Itemstatus(CountItm) = 0
+        While Not Namec = ComboBox1.Items.Count
+            Dates(Namec, CountItm) = "12:00:00 AM"
+            Datedone(Namec, CountItm) = "12:00:00 AM"
+            DateScehduledxx(Namec, CountItm) = "12:00:00 AM"
+            Datess(Namec, CountItm) = Nothing
+            Trainer(Namec, CountItm) = Nothing
+            SchDate(Namec, CountItm) = Nothing
+            Expired(Namec, CountItm) = Nothing
+            Sheddetailsx(Namec, CountItm) = Nothing
+            Namec = Namec + 1
+        End While
+        Namec = 0
 
         ' Opens the item list so the new entry is shown.
         ComboBox2.DroppedDown = True

@@ -218,9 +218,7 @@ Partial Public Class Form1
                 ' The item is inserted only after all three prompts have passed. Cancel, or a
                 ' validity of 0 or non-numeric, leaves every array unchanged.
                 ComboBox2.Items.Insert(Insertitem, Itemname)
-                Validity(Insertitem) = Item
-                If buttonpressed2 = 6 Then Formatdate(Insertitem) = "Yes" Else Formatdate(Insertitem) = "No"
-                If buttonpressed = 6 Then Interval(Insertitem) = "Month" : buttonpressed = "month" Else Interval(Insertitem) = "Day" : buttonpressed = "day"
+                If buttonpressed = 6 Then buttonpressed = "month" Else buttonpressed = "day"
                 Dim Itemcount As Integer = ComboBox2.Items.Count
                 ' Namec is still 0 here only because every earlier loop reset it. A loop that
                 ' leaves it non-zero makes this shift skip the first names.
@@ -253,8 +251,8 @@ Partial Public Class Form1
                     Itemstatus(Itemcount) = Itemstatus(Itemcount - 1)
                     Itemcount = Itemcount - 1
                 End While
-                ' Writes the new item's settings at Insertitem again, after the shift has moved
-                ' later entries up by one.
+                ' Writes the new item's settings at Insertitem only after the shift has moved
+                ' later entries up by one, so the displaced item keeps its own.
                 Validity(Insertitem) = Item
                 Interval(Insertitem) = buttonpressed
                 If buttonpressed2 = 6 Then Formatdate(Insertitem) = "Yes" Else Formatdate(Insertitem) = "No"

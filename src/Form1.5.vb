@@ -78,14 +78,7 @@ Partial Public Class Form1
                     ' This text marks a cell with no date. The row builders compare against
                     ' exactly this value and show a blank cell, so the marker and every check must
                     ' change together.
-                    Dates(Insertname, Itemc) = "12:00:00 AM"
-                    Datedone(Insertname, Itemc) = "12:00:00 AM"
-                    DateScehduledxx(Insertname, Itemc) = "12:00:00 AM"
-                    Datess(Insertname, Itemc) = Nothing
-                    Trainer(Insertname, Itemc) = Nothing
-                    SchDate(Insertname, Itemc) = Nothing
-                    Expired(Insertname, Itemc) = Nothing
-                    Sheddetailsx(Insertname, Itemc) = Nothing
+                    ClearCell(Insertname, Itemc)
                     Itemc = Itemc + 1
                 End While
                 Itemc = 0
@@ -258,14 +251,7 @@ Partial Public Class Form1
                 If buttonpressed2 = 6 Then Formatdate(Insertitem) = "Yes" Else Formatdate(Insertitem) = "No"
                 Namec = 0
                 While Not Namec = ComboBox1.Items.Count
-                    Dates(Namec, Insertitem) = "12:00:00 AM"
-                    Datedone(Namec, Insertitem) = "12:00:00 AM"
-                    DateScehduledxx(Namec, Insertitem) = "12:00:00 AM"
-                    Datess(Namec, Insertitem) = Nothing
-                    Trainer(Namec, Insertitem) = Nothing
-                    SchDate(Namec, Insertitem) = Nothing
-                    Expired(Namec, Insertitem) = Nothing
-                    Sheddetailsx(Namec, Insertitem) = Nothing
+                    ClearCell(Namec, Insertitem)
                     Namec = Namec + 1
                 End While
                 Namec = 0

@@ -313,14 +313,7 @@ Partial Public Class Form1
         ' The new row may still hold a removed name's entries, so it is cleared for every item.
         Namestatus(Count - 1) = 0
         While Not Itemc = ComboBox2.Items.Count
-            Dates(Count - 1, Itemc) = "12:00:00 AM"
-            Datedone(Count - 1, Itemc) = "12:00:00 AM"
-            DateScehduledxx(Count - 1, Itemc) = "12:00:00 AM"
-            Datess(Count - 1, Itemc) = Nothing
-            Trainer(Count - 1, Itemc) = Nothing
-            SchDate(Count - 1, Itemc) = Nothing
-            Expired(Count - 1, Itemc) = Nothing
-            Sheddetailsx(Count - 1, Itemc) = Nothing
+            ClearCell(Count - 1, Itemc)
             Itemc = Itemc + 1
         End While
         Itemc = 0
@@ -460,6 +453,20 @@ Partial Public Class Form1
         Count = 0
     End Sub
 
+    ''' <summary>
+    ''' Empties one name and item cell, as a cell that was never entered, for a new or freed row or column.
+    ''' </summary>
+    Private Sub ClearCell(n As Integer, i As Integer)
+        Dates(n, i) = "12:00:00 AM"
+        Datedone(n, i) = "12:00:00 AM"
+        DateScehduledxx(n, i) = "12:00:00 AM"
+        Datess(n, i) = Nothing
+        Trainer(n, i) = Nothing
+        SchDate(n, i) = Nothing
+        Expired(n, i) = Nothing
+        Sheddetailsx(n, i) = Nothing
+    End Sub
+
     Private Sub AddItemToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles AddItemToolStripMenuItem1.Click
 
         'Makes the maximum number of items limited to 1000
@@ -536,14 +543,7 @@ Partial Public Class Form1
         CountItm = ComboBox2.Items.Count - 1
         Itemstatus(CountItm) = 0
         While Not Namec = ComboBox1.Items.Count
-            Dates(Namec, CountItm) = "12:00:00 AM"
-            Datedone(Namec, CountItm) = "12:00:00 AM"
-            DateScehduledxx(Namec, CountItm) = "12:00:00 AM"
-            Datess(Namec, CountItm) = Nothing
-            Trainer(Namec, CountItm) = Nothing
-            SchDate(Namec, CountItm) = Nothing
-            Expired(Namec, CountItm) = Nothing
-            Sheddetailsx(Namec, CountItm) = Nothing
+            ClearCell(Namec, CountItm)
             Namec = Namec + 1
         End While
         Namec = 0

@@ -166,7 +166,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub RosterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RosterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RosterToolStripMenuItem.Click
         Form8.Show
     End Sub
 

@@ -228,9 +228,6 @@ Partial Public Class Form1
                         Datess(Namec, Itemcount) = Datess(Namec, Itemcount - 1)
                         DateScehduledxx(Namec, Itemcount) = DateScehduledxx(Namec, Itemcount - 1)
                         Sheddetailsx(Namec, Itemcount) = Sheddetailsx(Namec, Itemcount - 1)
-                        Candidatesros(Namec, Itemcount) = Candidatesros(Namec, Itemcount - 1)
-                        CellColors(Namec, Itemcount) = CellColors(Namec, Itemcount - 1)
-                        Clrtext(Namec, Itemcount) = Clrtext(Namec, Itemcount - 1)
 
 
                         Itemcount = Itemcount - 1
@@ -368,9 +365,6 @@ Partial Public Class Form1
                     Datess(Namec, Removeitem) = Datess(Namec, Removeitem + 1)
                     DateScehduledxx(Namec, Removeitem) = DateScehduledxx(Namec, Removeitem + 1)
                     Sheddetailsx(Namec, Removeitem) = Sheddetailsx(Namec, Removeitem + 1)
-                    Candidatesros(Namec, Removeitem) = Candidatesros(Namec, Removeitem + 1)
-                    CellColors(Namec, Removeitem) = CellColors(Namec, Removeitem + 1)
-                    Clrtext(Namec, Removeitem) = Clrtext(Namec, Removeitem + 1)
 
                     Removeitem = Removeitem + 1
 

@@ -507,7 +507,7 @@ Partial Class Form1
         '
         'RosterToolStripMenuItem
         '
-        Me.RosterToolStripMenuItem.Enabled = False
+        Me.RosterToolStripMenuItem.Enabled = True
         Me.RosterToolStripMenuItem.Name = "RosterToolStripMenuItem"
         Me.RosterToolStripMenuItem.Size = New System.Drawing.Size(69, 20)
         Me.RosterToolStripMenuItem.Text = "Rostering"

@@ -124,6 +124,64 @@ Public Class Form8
     End Sub
 
     ''' <summary>
+    ''' Opens a .rof file written by Save and shows it as after building a roster.
+    ''' </summary>
+    Private Sub OpenToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+        With OpenFileDialog1
+            .Title = "Open File"
+            .Filter = "Roster Files|*.rof"
+            .FileName = ""
+        End With
+
+        If OpenFileDialog1.ShowDialog = DialogResult.OK Then
+            FileOpen(1, OpenFileDialog1.FileName, OpenMode.Input, OpenAccess.Read)
+            ' Fields are read in the order Save writes them. The file holds no names, so its rows
+            ' belong to Form1's names by position; EOF ends the reading of a shorter file.
+            Input(1, Startdate)
+            Input(1, Rostertitle)
+            Input(1, Viewed)
+            Input(1, FilterIndex)
+            Namecx = 0
+            Do Until Namecx = FirstComboSelection Or EOF(1)
+                Input(1, Filtered(Namecx))
+                Namecx += 1
+            Loop
+            Namecx = 0
+            ItemCount = 0
+            Do Until Namecx = FirstComboSelection Or EOF(1)
+                Do Until ItemCount = 32 Or EOF(1)
+                    Input(1, Candidatesros(Namecx, ItemCount))
+                    Input(1, Clrtext(Namecx, ItemCount))
+                    ItemCount += 1
+                Loop
+                ItemCount = 0
+                Namecx += 1
+            Loop
+            Namecx = 0
+            ItemCount = 0
+            FileClose()
+
+            TextBox3.Text = Rostertitle
+            ListBox1.Visible = False
+            Button51.Visible = False
+            ' Button28 rebuilds the names, dates and grid from the date in DateTimePicker3.
+            DateTimePicker3.Value = Startdate
+            Button28_Click(Nothing, Nothing)
+            ' The filter buttons are left as ">>" or Unfilter leaves them.
+            If FilterIndex = 1 Then
+                Button48.Left = 416
+                Button48.Visible = True
+                Button49.Visible = True
+            Else
+                Button48.Visible = False
+                Button49.Visible = False
+                Button48.Left = 355
+                Button49.Left = 355
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Writes the text in TextBox6 and the colour in ComboBox4 into a run of days for one name,
     ''' flags training that falls due, then rebuilds the grid.
     ''' </summary>
@@ -197,7 +255,7 @@ Public Class Form8
         ListBox1.Items.Add(LeftList(namecx3))
         ListBox1.Items.Add("")
         Dim i1 As Integer = 0
-        Do Until i1 = ListView1.Columns.Count
+        Do Until i1 = SecondComboSelection
             ' A training date on or before the roster date just after the run counts as due within
             ' this period.
             If Dates(namecx3, i1) <= Rosterdates(ItemTotal + Val(TextBox1.Text)) Then
@@ -223,9 +281,6 @@ Public Class Form8
                     Button51.Visible = True
 
 
-                    Clrtext(namecx3, ItemTotal) = ComboBox4.Text
-
-                    CellColors(namecx3, ItemTotal) = Color.FromName(ComboBox4.Text)
                 End If
             End If
 
@@ -268,7 +323,7 @@ Public Class Form8
                                 item1.SubItems.Add("")
                             Else
                                 item1.SubItems.Add(Candidatesros(Namecx, ItemCount))
-                                CellColors(Namecx, ItemCount) = Color.FromName(Clrtext(Namecx, ItemCount))
+                                CellColors(Namecx, ItemCount) = Color.FromName(If(Clrtext(Namecx, ItemCount), ""))
                                 ' Per-cell ForeColor is ignored by the ListView unless this is
                                 ' False.
                                 item1.UseItemStyleForSubItems = False
@@ -301,7 +356,7 @@ Public Class Form8
                         If Candidatesros(Namecx, ItemCount) <> "#ERROR 448#" Then
 
                             item1.SubItems.Add(Candidatesros(Namecx, ItemCount))
-                            CellColors(Namecx, ItemCount) = Color.FromName(Clrtext(Namecx, ItemCount))
+                            CellColors(Namecx, ItemCount) = Color.FromName(If(Clrtext(Namecx, ItemCount), ""))
                             item1.UseItemStyleForSubItems = False
                             item1.SubItems(1 + ItemCount - Viewed).ForeColor = CellColors(Namecx, ItemCount)
 
@@ -374,6 +429,51 @@ skipov:
             Exit Sub
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Starts the same roster pattern from the date in DateTimePicker3. The cells, Viewed and the
+    ''' filter are kept, since the cells are indexed by day offset from Startdate.
+    ''' </summary>
+    Private Sub Button28_Click(sender As Object, e As EventArgs)
+        ' The names are reloaded after clearing, as Refresh does, so none is listed twice.
+        ComboBox1.Items.Clear()
+        Dim k7 As Integer = 0
+        Do Until k7 = FirstComboSelection
+            ComboBox1.Items.Add(LeftList(k7))
+            k7 += 1
+        Loop
+        k7 = 0
+        ComboBox1.Text = "Choose name"
+
+        Startdate = DateTimePicker3.Value
+        DateTimePicker3.Visible = False
+        ComboBox2.Items.Clear()
+        Dim j As Integer = 1
+        Dim k As Integer = 0
+
+        Rosterdates(0) = Startdate
+        Rosterdatest(0) = DateAndTime.Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
+
+        ComboBox2.Items.Add(Rosterdatest(0))
+
+        Do Until j = 32
+            Rosterdates(j) = Rosterdates(k).AddDays(1)
+            Rosterdatest(j) = DateAndTime.Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
+            ComboBox2.Items.Add(Rosterdatest(j))
+            j += 1
+            k += 1
+        Loop
+        j = 1
+        k = 0
+
+        ' Button47 rebuilds the grid from the selected date with the filter and colours, so
+        ' selecting Viewed keeps the days shown as they were.
+        ComboBox2.SelectedIndex = Viewed
+        Button47_Click(Nothing, Nothing)
+        ComboBox2.Text = "Choose date"
+        Button28.Visible = False
+        Button41.Visible = False
     End Sub
 
 
@@ -453,7 +553,7 @@ skipov:
                         If Candidatesros(Namecx, ItemCount) <> "#ERROR 448#" Then
 
                             item1.SubItems.Add(Candidatesros(Namecx, ItemCount))
-                            CellColors(Namecx, ItemCount) = Color.FromName(Clrtext(Namecx, ItemCount))
+                            CellColors(Namecx, ItemCount) = Color.FromName(If(Clrtext(Namecx, ItemCount), ""))
                             item1.UseItemStyleForSubItems = False
                             item1.SubItems(1 + ItemCount - Viewed).ForeColor = CellColors(Namecx, ItemCount)
 
@@ -549,7 +649,7 @@ skipov:
                         If Candidatesros(Namecx, ItemCount) <> "#ERROR 448#" Then
 
                             item1.SubItems.Add(Candidatesros(Namecx, ItemCount))
-                            CellColors(Namecx, ItemCount) = Color.FromName(Clrtext(Namecx, ItemCount))
+                            CellColors(Namecx, ItemCount) = Color.FromName(If(Clrtext(Namecx, ItemCount), ""))
                             item1.UseItemStyleForSubItems = False
                             item1.SubItems(1 + ItemCount - Viewed).ForeColor = CellColors(Namecx, ItemCount)
 
@@ -622,7 +722,7 @@ skipov:
                         If ItemCount >= Viewed Then
                             If Candidatesros(Namecx, ItemCount) <> "#ERROR 448#" Then
                                 item1.SubItems.Add(Candidatesros(Namecx, ItemCount))
-                                CellColors(Namecx, ItemCount) = Color.FromName(Clrtext(Namecx, ItemCount))
+                                CellColors(Namecx, ItemCount) = Color.FromName(If(Clrtext(Namecx, ItemCount), ""))
                                 item1.UseItemStyleForSubItems = False
                                 item1.SubItems(1 + ItemCount - Viewed).ForeColor = CellColors(Namecx, ItemCount)
                                 ListView1.Columns(ItemCount + 1 - Viewed).Width = 50
@@ -651,7 +751,7 @@ skipov:
                         If Candidatesros(Namecx, ItemCount) <> "#ERROR 448#" Then
 
                             item1.SubItems.Add(Candidatesros(Namecx, ItemCount))
-                            CellColors(Namecx, ItemCount) = Color.FromName(Clrtext(Namecx, ItemCount))
+                            CellColors(Namecx, ItemCount) = Color.FromName(If(Clrtext(Namecx, ItemCount), ""))
 
                             item1.UseItemStyleForSubItems = False
                             item1.SubItems(1 + ItemCount - Viewed).ForeColor = CellColors(Namecx, ItemCount)
@@ -944,7 +1044,7 @@ skipov:
                     If Candidatesros(Namecx, ItemCount) <> "#ERROR 448#" Then
 
                         item1.SubItems.Add(Candidatesros(Namecx, ItemCount))
-                        CellColors(Namecx, ItemCount) = Color.FromName(Clrtext(Namecx, ItemCount))
+                        CellColors(Namecx, ItemCount) = Color.FromName(If(Clrtext(Namecx, ItemCount), ""))
                         item1.UseItemStyleForSubItems = False
                         item1.SubItems(1 + ItemCount - Viewed).ForeColor = CellColors(Namecx, ItemCount)
 
@@ -1193,7 +1293,7 @@ skipov:
         i = 0
         Namecx = 0
         Do Until Namecx = FirstComboSelection
-            Do Until i = ListView1.Columns.Count
+            Do Until i = SecondComboSelection
                 ' A training date on or before the first roster day marks all 32 days; each such
                 ' entry adds another "*", so two give "**".
                 If Dates(Namecx, i) <= Rosterdates(0) Then
@@ -1218,10 +1318,10 @@ skipov:
 
 
                 If ItemCount >= Viewed Then
-                    If Candidatesros(Namecx, ItemCount) <> "" Or Candidatesros(Namecx, ItemCount) <> "#ERROR 448#" Or Candidatesros(Namecx, ItemCount) <> "*" Then
+                    If Candidatesros(Namecx, ItemCount) <> "" And Candidatesros(Namecx, ItemCount) <> "#ERROR 448#" And Candidatesros(Namecx, ItemCount) <> "*" Then
 
                         item1.SubItems.Add(Candidatesros(Namecx, ItemCount))
-                        CellColors(Namecx, ItemCount) = Color.FromName(Clrtext(Namecx, ItemCount))
+                        CellColors(Namecx, ItemCount) = Color.FromName(If(Clrtext(Namecx, ItemCount), ""))
                         item1.UseItemStyleForSubItems = False
                         item1.SubItems(1 + ItemCount - Viewed).ForeColor = CellColors(Namecx, ItemCount)
                         ListView1.Columns(ItemCount + 1 - Viewed).Width = 50

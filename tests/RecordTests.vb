@@ -2,30 +2,10 @@
 Public Class RecordTests
     Private Const Licence As String = "C:\Users\Public\Rep.plg"
 
-    ''' <summary>A main window with these names and 12-month, full-date items.</summary>
-    Private Function Window(names As String(), items As String()) As Form1
-        Dim main = Ui.MainWindow()
-        For Each n In names
-            Ui.AddName(main, n)
-        Next
-        For Each i In items
-            Ui.AddItem(main, i, 12)
-        Next
-        Return main
-    End Function
-
-    ''' <summary>Chooses a name and an item; an item already chosen is chosen afresh, as a user
-    ''' must do after an entry has put the item box back to "Choose item".</summary>
-    Private Sub Pick(main As Form1, name As Integer, item As Integer)
-        Ui.Choose(main.ComboBox1, name)
-        If main.ComboBox2.SelectedIndex = item Then Ui.Choose(main.ComboBox2, 1 - item)
-        Ui.Choose(main.ComboBox2, item)
-    End Sub
-
     ''' <summary>Enter / Approve with this completion date, confirmed, with any answers between the
     ''' confirmation and the training details.</summary>
     Private Sub Enter(main As Form1, name As Integer, item As Integer, done As Date, ParamArray between() As String)
-        Pick(main, name, item)
+        Ui.Pick(main, name, item)
         main.DateTimePicker1.Value = done
         Dim answers As New List(Of String) From {"Yes"}
         answers.AddRange(between)
@@ -41,7 +21,7 @@ Public Class RecordTests
 
     <Fact>
     Public Sub RenameNameKeepsItsDates()
-        Dim main = Window({"Alice", "Bob"}, {"First Aid"})
+        Dim main = Ui.Window("Alice,Bob", "First Aid")
         Enter(main, 1, 0, #3/10/2025#)
         Ui.Click(main.EditNameToolStripMenuItem1)
         Ui.Click(main.Button14, "Robert")
@@ -53,7 +33,7 @@ Public Class RecordTests
 
     <Fact>
     Public Sub InsertNameGoesBeforeTheChosenName()
-        Dim main = Window({"Alice", "Bob"}, {"First Aid"})
+        Dim main = Ui.Window("Alice,Bob", "First Aid")
         Enter(main, 1, 0, #3/10/2025#)
         Ui.Click(main.EditNameToolStripMenuItem1)
         Ui.Click(main.Button6, "Carol")
@@ -67,7 +47,7 @@ Public Class RecordTests
     ' Also the fault: under Mono RemoveAt raised SelectedIndexChanged(-1) and the shift never ran.
     <Fact>
     Public Sub RemoveNameTakesItsRowAndMovesTheOthers()
-        Dim main = Window({"Alice", "Bob", "Carol"}, {"First Aid"})
+        Dim main = Ui.Window("Alice,Bob,Carol", "First Aid")
         Enter(main, 1, 0, #3/10/2025#)
         Ui.Choose(main.ComboBox1, 0)
         Ui.Click(main.EditNameToolStripMenuItem1)
@@ -81,7 +61,7 @@ Public Class RecordTests
 
     <Fact>
     Public Sub CancelEditNameHidesItsButtons()
-        Dim main = Window({"Alice"}, {})
+        Dim main = Ui.Window("Alice", "")
         Ui.Click(main.EditNameToolStripMenuItem1)
         Assert.True(main.Button3.Visible)
         Ui.Click(main.Button19)
@@ -94,7 +74,7 @@ Public Class RecordTests
     ' Also the fault: under Mono RemoveAt raised SelectedIndexChanged(-1), which indexed Validity with -1.
     <Fact>
     Public Sub RenameItemKeepsItsDates()
-        Dim main = Window({"Alice"}, {"First Aid", "CPR"})
+        Dim main = Ui.Window("Alice", "First Aid,CPR")
         Enter(main, 0, 1, #3/10/2025#)
         Ui.Click(main.EditItemToolStripMenuItem1)
         Ui.Click(main.Button15, "Fire Safety")
@@ -106,7 +86,7 @@ Public Class RecordTests
 
     <Fact>
     Public Sub InsertItemGoesBeforeTheChosenItem()
-        Dim main = Window({"Alice"}, {"First Aid"})
+        Dim main = Ui.Window("Alice", "First Aid")
         Enter(main, 0, 0, #3/10/2025#)
         Ui.Choose(main.ComboBox2, 0)
         Ui.Click(main.EditItemToolStripMenuItem1)
@@ -123,7 +103,7 @@ Public Class RecordTests
     ' Also the fault: under Mono RemoveAt raised SelectedIndexChanged(-1), which indexed Validity with -1.
     <Fact>
     Public Sub RemoveItemTakesItsColumnAndMovesTheOthers()
-        Dim main = Window({"Alice"}, {"First Aid", "CPR"})
+        Dim main = Ui.Window("Alice", "First Aid,CPR")
         Ui.Click(main.AddItemToolStripMenuItem1, "Fire", "No", "30", "No")
         Enter(main, 0, 1, #3/10/2025#)
         Ui.Choose(main.ComboBox2, 0)
@@ -138,7 +118,7 @@ Public Class RecordTests
 
     <Fact>
     Public Sub CancelEditItemHidesItsButtons()
-        Dim main = Window({}, {"First Aid"})
+        Dim main = Ui.Window("", "First Aid")
         Ui.Click(main.EditItemToolStripMenuItem1)
         Assert.True(main.Button4.Visible)
         Ui.Click(main.Button20)
@@ -150,7 +130,7 @@ Public Class RecordTests
 
     <Fact>
     Public Sub EnterComputesTheDueDateFromValidityAndFormat()
-        Dim main = Window({"Alice"}, {"First Aid"})
+        Dim main = Ui.Window("Alice", "First Aid")
         Ui.Click(main.AddItemToolStripMenuItem1, "Fire", "No", "30", "No")
         Enter(main, 0, 0, #3/10/2025#)
         Assert.Equal(#3/10/2026#, Module1.Dates(0, 0))
@@ -165,7 +145,7 @@ Public Class RecordTests
 
     <Fact>
     Public Sub EarlyCompletionAsksWhichDateToRenewFrom()
-        Dim main = Window({"Alice"}, {"First Aid", "CPR"})
+        Dim main = Ui.Window("Alice", "First Aid,CPR")
         Enter(main, 0, 0, #3/10/2025#)
         Enter(main, 0, 0, #1/10/2026#, "Yes")
         Assert.Contains("Enter 12 Months from previously entered due date: 10/3/2026 ?", Ui.Shown())
@@ -178,8 +158,8 @@ Public Class RecordTests
 
     <Fact>
     Public Sub InitialDateEntrySetsTheDueDateOnly()
-        Dim main = Window({"Alice"}, {"First Aid"})
-        Pick(main, 0, 0)
+        Dim main = Ui.Window("Alice", "First Aid")
+        Ui.Pick(main, 0, 0)
         Ui.Click(main.InitialDateEntryToolStripMenuItem)
         main.DateTimePicker1.Value = #6/15/2026#
         Ui.Click(main.Button39, "Yes")
@@ -191,8 +171,8 @@ Public Class RecordTests
 
     <Fact>
     Public Sub ModifyDateEntryStoresBothDatesAndDeleteClearsThem()
-        Dim main = Window({"Alice"}, {"First Aid"})
-        Pick(main, 0, 0)
+        Dim main = Ui.Window("Alice", "First Aid")
+        Ui.Pick(main, 0, 0)
         Ui.Click(main.AllowInitialDateEntryToolStripMenuItem)
         main.DateTimePicker1.Value = #2/1/2025#
         Assert.Equal(#2/1/2026#, main.DateTimePicker2.Value.Date)
@@ -207,8 +187,8 @@ Public Class RecordTests
 
     <Fact>
     Public Sub AllowNormalDateEntryGoesBackToCompletionDates()
-        Dim main = Window({"Alice"}, {"First Aid"})
-        Pick(main, 0, 0)
+        Dim main = Ui.Window("Alice", "First Aid")
+        Ui.Pick(main, 0, 0)
         Ui.Click(main.InitialDateEntryToolStripMenuItem)
         Ui.Click(main.AllowNormalDateEntryToolStripMenuItem)
         Assert.False(main.Button39.Visible)
@@ -220,12 +200,12 @@ Public Class RecordTests
 
     <Fact>
     Public Sub ChangeValidityRecomputesDueDates()
-        Dim main = Window({"Alice"}, {"First Aid", "CPR"})
+        Dim main = Ui.Window("Alice", "First Aid,CPR")
         Enter(main, 0, 0, #3/10/2025#)
-        Pick(main, 0, 0)
+        Ui.Pick(main, 0, 0)
         Ui.Click(main.ChangeValidityPeriodToolStripMenuItem, "OK", "6")
         Assert.Equal("10/9/2025", Cell(main, 0, 0))
-        Pick(main, 0, 0)
+        Ui.Pick(main, 0, 0)
         Ui.Click(main.ChangeValidityPeriodToolStripMenuItem, "OK", "0")
         Assert.Equal(6, main.Validity(0))
         Assert.Equal(#9/10/2025#, Module1.Dates(0, 0))
@@ -237,8 +217,8 @@ Public Class RecordTests
     <Fact>
     Public Sub EvaluationStopsEntriesAfterTheEleventh()
         Assert.False(IO.File.Exists(Licence))
-        Dim main = Window({"Alice"}, {"First Aid", "CPR"})
-        Pick(main, 0, 0)
+        Dim main = Ui.Window("Alice", "First Aid,CPR")
+        Ui.Pick(main, 0, 0)
         Ui.Click(main.InitialDateEntryToolStripMenuItem)
         For k = 1 To 11
             Ui.Choose(main.ComboBox2, k Mod 2)
@@ -263,7 +243,7 @@ Public Class RecordTests
 
     <Fact>
     Public Sub AddAfterRemoveStartsEmpty()
-        Dim main = Window({"Alice", "Bob"}, {"First Aid", "CPR"})
+        Dim main = Ui.Window("Alice,Bob", "First Aid,CPR")
         Enter(main, 1, 1, #3/10/2025#)
         Enter(main, 0, 1, #3/10/2025#)
         Ui.Choose(main.ComboBox1, 1)
@@ -271,7 +251,7 @@ Public Class RecordTests
         Ui.Click(main.Button3, "Yes")
         Ui.AddName(main, "Carol")
         Assert.Equal("", Cell(main, 1, 1))
-        Pick(main, 0, 1)
+        Ui.Pick(main, 0, 1)
         Ui.Click(main.EditItemToolStripMenuItem1)
         Ui.Click(main.Button4, "Yes")
         Ui.AddItem(main, "Fire", 12)
@@ -281,7 +261,7 @@ Public Class RecordTests
 
     <Fact>
     Public Sub InsertNameStartsAnEmptyActiveRow()
-        Dim main = Window({"Bob", "Alice"}, {"First Aid"})
+        Dim main = Ui.Window("Bob,Alice", "First Aid")
         Enter(main, 0, 0, #3/10/2025#)
         Ui.Click(main.StatusToolStripMenuItem, "No")
         Ui.Click(main.EditNameToolStripMenuItem1)
@@ -293,7 +273,7 @@ Public Class RecordTests
 
     <Fact>
     Public Sub InsertItemStartsAnEmptyColumn()
-        Dim main = Window({"Alice"}, {"First Aid"})
+        Dim main = Ui.Window("Alice", "First Aid")
         Enter(main, 0, 0, #3/10/2025#)
         Ui.Choose(main.ComboBox2, 0)
         Ui.Click(main.EditItemToolStripMenuItem1)
@@ -306,10 +286,10 @@ Public Class RecordTests
 
     <Fact>
     Public Sub EntryWithoutNameOrItemIsRefused()
-        Dim main = Window({"Alice"}, {"First Aid"})
+        Dim main = Ui.Window("Alice", "First Aid")
         Ui.Click(main.AllowNormalDateEntryToolStripMenuItem, "OK")
         Assert.Contains("Choose a name and item", Ui.Shown())
-        Pick(main, 0, 0)
+        Ui.Pick(main, 0, 0)
         Ui.Click(main.InitialDateEntryToolStripMenuItem)
         Ui.Click(main.Button39, "Yes")
         Ui.Click(main.Button39, "OK")
@@ -320,7 +300,7 @@ Public Class RecordTests
 
     <Fact>
     Public Sub AddNameWithAnEmptyAnswerAddsNothing()
-        Dim main = Window({"Alice"}, {})
+        Dim main = Ui.Window("Alice", "")
         Ui.AddName(main, "")
         Assert.Equal(1, main.ComboBox1.Items.Count)
         main.Close()

@@ -1,28 +1,8 @@
 ' Reviews, criteria searches and printouts of the main window (issue 8).
 Public Class ReviewTests
-    ''' <summary>A new main window with these names and items (12 months, full date). Dates is shared by
-    ''' every window, so it starts empty.</summary>
-    Private Function Window(names As String, items As String) As Form1
-        Array.Clear(Dates, 0, Dates.Length)
-        Dim main = Ui.MainWindow()
-        For Each n In names.Split(","c)
-            Ui.AddName(main, n)
-        Next
-        For Each i In items.Split(","c)
-            Ui.AddItem(main, i, 12)
-        Next
-        Return main
-    End Function
-
-    Private Sub Pick(main As Form1, name As Integer, item As Integer)
-        Ui.Choose(main.ComboBox1, name)
-        If main.ComboBox2.SelectedIndex = item Then Ui.Choose(main.ComboBox2, (item + 1) Mod main.ComboBox2.Items.Count)
-        Ui.Choose(main.ComboBox2, item)
-    End Sub
-
     ''' <summary>Actions > Initial Date Entry: a due date in months from today.</summary>
     Private Sub Due(main As Form1, name As Integer, item As Integer, months As Integer)
-        Pick(main, name, item)
+        Ui.Pick(main, name, item)
         Ui.Click(main.InitialDateEntryToolStripMenuItem)
         main.DateTimePicker1.Value = Today.AddMonths(months)
         Ui.Click(main.Button39, "Yes")
@@ -30,7 +10,7 @@ Public Class ReviewTests
 
     ''' <summary>Enter / Approve: a completion date days ago, with who completed it.</summary>
     Private Sub Completed(main As Form1, name As Integer, item As Integer, daysAgo As Integer, who As String)
-        Pick(main, name, item)
+        Ui.Pick(main, name, item)
         main.DateTimePicker1.Value = Today.AddDays(-daysAgo)
         Ui.Click(main.Button1, "Yes", who)
     End Sub
@@ -41,14 +21,6 @@ Public Class ReviewTests
         main.DateTimePicker1.Value = Today.AddMonths(fromMonths)
         main.DateTimePicker2.Value = Today.AddMonths(toMonths)
     End Sub
-
-    ''' <summary>Clicks a print item, answering its print dialog OK; the document prints to a preview.</summary>
-    Private Function Printed(doc As Printing.PrintDocument, target As Object, ParamArray answers() As String) As Bitmap()
-        Dim preview As New Printing.PreviewPrintController
-        doc.PrintController = preview
-        Ui.Click(target, answers.Concat({"OK"}).ToArray())
-        Return preview.GetPreviewPageInfo().Select(Function(p) CType(p.Image, Bitmap)).ToArray()
-    End Function
 
     ''' <summary>Pixels of this colour's hue (any dark pixel for black) on the pages.</summary>
     Private Function Ink(pages As Bitmap(), c As Color) As Integer
@@ -69,12 +41,12 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub ItemDueDatesForANameShowColouredAndPrint()
-        Dim main = Window("Ann,Bob", "Fire,Gas")
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
         Due(main, 0, 0, -1)
         Due(main, 0, 1, 6)
         Ui.Choose(main.ComboBox1, 0)
         Assert.Equal("Review Item Due Dates For Ann", main.PrintLicenseCopyToolStripMenuItem.Text)
-        Dim pages = Printed(main.PrintDocument4, main.PrintLicenseCopyToolStripMenuItem, "Yes")
+        Dim pages = Ui.Printed(main.PrintDocument4, main.PrintLicenseCopyToolStripMenuItem, "Yes")
         Assert.True(main.ListView3.Visible)
         Assert.Equal({"Fire", "Gas"}, main.ListView3.Items.Cast(Of ListViewItem).Select(Function(r) r.Text))
         Assert.Equal(Color.Red, main.ListView3.Items(0).SubItems(1).ForeColor)
@@ -91,11 +63,11 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub DueDatesForAnItemByNameShowEveryNameAndPrint()
-        Dim main = Window("Ann,Bob", "Fire,Gas")
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
         Due(main, 1, 0, -1)
-        Pick(main, 0, 0)
+        Ui.Pick(main, 0, 0)
         Assert.Equal("Review Due Dates For Fire By Name", main.ReviewNameDueDatesByItemToolStripMenuItem.Text)
-        Dim pages = Printed(main.PrintDocument13, main.ReviewNameDueDatesByItemToolStripMenuItem, "Yes")
+        Dim pages = Ui.Printed(main.PrintDocument13, main.ReviewNameDueDatesByItemToolStripMenuItem, "Yes")
         Assert.Equal({"Ann", "Bob"}, main.ListView3.Items.Cast(Of ListViewItem).Select(Function(r) r.Text))
         Assert.Equal("", main.ListView3.Items(0).SubItems(1).Text)
         Assert.Equal(Color.Red, main.ListView3.Items(1).SubItems(1).ForeColor)
@@ -107,7 +79,7 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub ExpiredItemsAreListedInRed()
-        Dim main = Window("Ann,Bob", "Fire,Gas")
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
         Due(main, 0, 0, 2)
         Due(main, 1, 0, -1)
         Ui.Click(main.ReviewExpiredItemsToolStripMenuItem)
@@ -120,7 +92,7 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub UpcomingRequirementsListWhatFallsDueWithinTheMonthsAsked()
-        Dim main = Window("Ann,Bob", "Fire,Gas")
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
         Due(main, 0, 0, 2)
         Due(main, 1, 0, 8)
         Due(main, 0, 1, 8)
@@ -135,7 +107,7 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub LookForwardListsExpiredAndDueRowsInColourUntilDone()
-        Dim main = Window("Ann,Bob,Cy,Di", "Fire,Gas")
+        Dim main = Ui.Window("Ann,Bob,Cy,Di", "Fire,Gas")
         Ui.Click(main.FormatAmberToolStripMenuItem, "2")
         Due(main, 0, 0, -1)
         Due(main, 1, 0, 1)
@@ -159,7 +131,7 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub CompletedListsTrainingDoneWithinTheRange()
-        Dim main = Window("Ann,Bob", "Fire,Gas")
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
         Completed(main, 0, 0, 10, "Mr Smith")
         Completed(main, 1, 0, 100, "Mr Jones")
         Range(main, -1, 0)
@@ -175,7 +147,7 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub AFromDateAfterTheToDateIsRefusedAndCloseRestoresTheCombos()
-        Dim main = Window("Ann", "Fire")
+        Dim main = Ui.Window("Ann", "Fire")
         Due(main, 0, 0, 1)
         Range(main, 1, 0)
         Ui.Click(main.Button9, "OK")
@@ -191,7 +163,7 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub LookForwardMenuFindsPrintsAndCloses()
-        Dim main = Window("Ann,Bob", "Fire,Gas")
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
         Due(main, 0, 0, -1)
         Due(main, 1, 0, 6)
         Range(main, 0, 12)
@@ -201,11 +173,11 @@ Public Class ReviewTests
         Dim row = Assert.Single(main.ListView6.Items.Cast(Of ListViewItem))
         Assert.StartsWith("Ann  Fire", row.Text)
         Assert.Equal(Color.Red, row.ForeColor)
-        Dim pages = Printed(main.PrintDocument10, main.PrintToolStripMenuItem5)
+        Dim pages = Ui.Printed(main.PrintDocument10, main.PrintToolStripMenuItem5)
         Assert.True(Ink(pages, Color.Red) > 0 And Ink(pages, Color.Green) = 0)
         Ui.Click(main.CloseToolStripMenuItem)
         Assert.False(main.ListView6.Visible)
-        pages = Printed(main.PrintDocument9, main.PrintToolStripMenuItem4)
+        pages = Ui.Printed(main.PrintDocument9, main.PrintToolStripMenuItem4)
         Assert.Single(pages)
         Assert.True(Ink(pages, Color.Red) > 0 And Ink(pages, Color.Green) > 0)
         main.Close()
@@ -213,7 +185,7 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub CompletedMenuFindsPrintsAndCloses()
-        Dim main = Window("Ann,Bob", "Fire,Gas")
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
         Completed(main, 0, 0, 5, "Mr Smith")
         Completed(main, 1, 0, 5, "Mr Jones")
         Range(main, -1, 0)
@@ -221,17 +193,17 @@ Public Class ReviewTests
         Ui.Click(main.CriteriaToolStripMenuItem3, "1", "Jones", "Yes")
         Assert.True(main.ListView7.Visible)
         Assert.Equal("Bob", Assert.Single(main.ListView7.Items.Cast(Of ListViewItem)).Text)
-        Assert.Single(Printed(main.PrintDocument11, main.CriteriaToolStripMenuItem2))
+        Assert.Single(Ui.Printed(main.PrintDocument11, main.CriteriaToolStripMenuItem2))
         Ui.Click(main.HelloToolStripMenuItem)
         Assert.False(main.ListView7.Visible)
-        Dim pages = Printed(main.PrintDocument12, main.ListViewPrintToolStripMenuItem)
+        Dim pages = Ui.Printed(main.PrintDocument12, main.ListViewPrintToolStripMenuItem)
         Assert.True(Ink(pages, Color.Black) > 0)
         main.Close()
     End Sub
 
     <Fact>
     Public Sub ListMenuNarrowsExcludesPrintsAndCloses()
-        Dim main = Window("Ann,Bob", "Fire,Gas")
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
         Due(main, 0, 0, -1)
         Due(main, 0, 1, -2)
         Due(main, 1, 0, -3)
@@ -242,7 +214,7 @@ Public Class ReviewTests
         Ui.Click(main.ExcludeToolStripMenuItem, "Ann")
         Assert.Equal(3, main.ListBox1.Items.Count)
         Assert.StartsWith("Bob   Fire", main.ListBox1.Items(2))
-        Dim pages = Printed(main.PrintDocument6, main.PrintToolStripMenuItem2)
+        Dim pages = Ui.Printed(main.PrintDocument6, main.PrintToolStripMenuItem2)
         Assert.True(Ink(pages, Color.Black) > 0)
         Ui.Click(main.CloseToolStripMenuItem1)
         Assert.False(main.ListBox1.Visible Or main.Button34.Visible)
@@ -251,7 +223,7 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub FormatAmberTurnsDueDatesWithinTheMonthsOrange()
-        Dim main = Window("Ann", "Fire")
+        Dim main = Ui.Window("Ann", "Fire")
         Due(main, 0, 0, 2)
         Assert.Equal(Color.Green, main.ListView1.Items(0).SubItems(1).ForeColor)
         Ui.Click(main.FormatAmberToolStripMenuItem, "3")
@@ -261,7 +233,7 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub TaskListKeepsItsTextAfterSave()
-        Dim main = Window("Ann", "Fire")
+        Dim main = Ui.Window("Ann", "Fire")
         Ui.Click(main.TaskListToolStripMenuItem)
         Assert.True(main.TextBox7.Visible)
         main.TextBox7.Text = "Book the fire course"
@@ -275,7 +247,7 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub FormatAmberCancelKeepsTheMonthsAndALargeAnswerIsTaken()
-        Dim main = Window("Ann", "Fire")
+        Dim main = Ui.Window("Ann", "Fire")
         Due(main, 0, 0, 2)
         Ui.Click(main.FormatAmberToolStripMenuItem, "3")
         Ui.Click(main.FormatAmberToolStripMenuItem, "Cancel")
@@ -287,19 +259,19 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub DueDatesByNamePrintColoursEachRowByItsOwnDate()
-        Dim main = Window("Ann,Bob", "Fire,Gas")
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
         Ui.Click(main.FormatAmberToolStripMenuItem, "3")
         Due(main, 0, 0, -1)
         Due(main, 1, 0, 1)
-        Pick(main, 0, 0)
-        Dim pages = Printed(main.PrintDocument13, main.ReviewNameDueDatesByItemToolStripMenuItem, "Yes")
+        Ui.Pick(main, 0, 0)
+        Dim pages = Ui.Printed(main.PrintDocument13, main.ReviewNameDueDatesByItemToolStripMenuItem, "Yes")
         Assert.True(Ink(pages, Color.Orange) > 0)
         main.Close()
     End Sub
 
     <Fact>
     Public Sub CompletedCriteriaAnsweredNoMatchesTheCompletedRows()
-        Dim main = Window("Ann,Bob", "Fire,Gas")
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
         Completed(main, 0, 0, 5, "Mr Smith")
         Completed(main, 1, 0, 5, "Mr Jones")
         Range(main, -1, 0)
@@ -311,7 +283,7 @@ Public Class ReviewTests
 
     <Fact>
     Public Sub SeeSchedulingShowsOnlyScheduledRows()
-        Dim main = Window("Ann", "Fire")
+        Dim main = Ui.Window("Ann", "Fire")
         Due(main, 0, 0, -1)
         Range(main, 0, 12)
         Ui.Click(main.Button9)

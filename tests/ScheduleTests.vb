@@ -1,30 +1,17 @@
 ' Issue 6: SEARCH, the ENTER button (schedule, reminder, comment), DELETE, Done, Clear All and the status menus.
 Public Class ScheduleTests
-    ' Alice and First Aid, completed today unless undated. Dates is shared by every window of the run, so it is cleared.
+    ' Alice and First Aid, completed today unless undated.
     Private Function Window(Optional dated As Boolean = True) As Form1
-        Dim main = Ui.MainWindow()
-        Array.Clear(Dates, 0, Dates.Length)
-        Ui.AddName(main, "Alice")
-        Ui.AddItem(main, "First Aid", 12)
+        Dim main = Ui.Window("Alice", "First Aid")
         If dated Then
-            Pick(main)
+            Ui.Pick(main, 0, 0)
             Ui.Click(main.Button1, "Yes", "Bob")
         End If
         Return main
     End Function
 
-    ' Picks Alice and First Aid; picking the shown entry again raises SelectedIndexChanged as on Windows.
-    Private Sub Pick(main As Form1)
-        Dim raise = GetType(ComboBox).GetMethod("OnSelectedIndexChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        For Each combo In {main.ComboBox1, main.ComboBox2}
-            combo.SelectedIndex = 0
-            combo.Text = combo.Items(0)
-            Ui.Run(Sub() raise.Invoke(combo, {EventArgs.Empty}))
-        Next
-    End Sub
-
     Private Sub Search(main As Form1, ParamArray answers() As String)
-        Pick(main)
+        Ui.Pick(main, 0, 0)
         Ui.Click(main.Button16, answers)
     End Sub
 
@@ -142,7 +129,7 @@ Public Class ScheduleTests
     <Fact>
     Public Sub NameStatusInactiveTakesTheRowOff()
         Dim main = Window()
-        Pick(main)
+        Ui.Pick(main, 0, 0)
         Ui.Click(main.StatusToolStripMenuItem, "No")
         Assert.Equal(" - Alice", main.ComboBox1.Items(0))
         Assert.Equal(0, main.ListView1.Items.Count)
@@ -152,7 +139,7 @@ Public Class ScheduleTests
     <Fact>
     Public Sub ItemStatusInactiveHidesTheColumn()
         Dim main = Window()
-        Pick(main)
+        Ui.Pick(main, 0, 0)
         Ui.Click(main.StatusToolStripMenuItem1, "No")
         Assert.Equal(" - First Aid", main.ComboBox2.Items(0))
         Assert.Equal(0, main.ListView1.Columns(1).Width)
@@ -164,7 +151,7 @@ Public Class ScheduleTests
     <Fact>
     Public Sub ResetAllMakesEveryNameActive()
         Dim main = Window()
-        Pick(main)
+        Ui.Pick(main, 0, 0)
         Ui.Click(main.StatusToolStripMenuItem, "No")
         Ui.Click(main.ResetAllToolStripMenuItem)
         Assert.Equal("Alice", main.ComboBox1.Items(0))
@@ -175,7 +162,7 @@ Public Class ScheduleTests
     <Fact>
     Public Sub ResetAllMakesEveryItemActive()
         Dim main = Window()
-        Pick(main)
+        Ui.Pick(main, 0, 0)
         Ui.Click(main.StatusToolStripMenuItem1, "No")
         Ui.Click(main.ResetAllToolStripMenuItem1)
         Assert.Equal("First Aid", main.ComboBox2.Items(0))

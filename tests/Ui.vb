@@ -20,9 +20,22 @@ Public Module Ui
         Run(Sub() target.PerformClick(), answersInOrder)
     End Sub
 
-    ''' <summary>Chooses a combo box entry, answering the dialogs its handler opens.</summary>
+    ''' <summary>Chooses a combo box entry, answering the dialogs its handler opens. Choosing the entry
+    ''' already shown raises SelectedIndexChanged, as a user's pick from the list does under Mono.</summary>
     Public Sub Choose(combo As ComboBox, index As Integer, ParamArray answersInOrder() As String)
-        Run(Sub() combo.SelectedIndex = index, answersInOrder)
+        If combo.SelectedIndex <> index Then
+            Run(Sub() combo.SelectedIndex = index, answersInOrder)
+        Else
+            Dim raise = GetType(ComboBox).GetMethod("OnSelectedIndexChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            combo.Text = combo.Items(index)
+            Run(Sub() raise.Invoke(combo, {EventArgs.Empty}), answersInOrder)
+        End If
+    End Sub
+
+    ''' <summary>Chooses a name and an item in the main window.</summary>
+    Public Sub Pick(main As Form1, name As Integer, item As Integer)
+        Choose(main.ComboBox1, name)
+        Choose(main.ComboBox2, item)
     End Sub
 
     Public Sub Run(action As Action, ParamArray answersInOrder() As String)
@@ -46,10 +59,33 @@ Public Module Ui
     End Sub
 
     ''' <summary>A new main window, opened as the program opens it (no licence file: the welcome message).</summary>
+    ''' Dates is shared by every window of a run (it is Module1's), so it starts empty.
     Public Function MainWindow() As Form1
+        Array.Clear(Dates, 0, Dates.Length)
         Dim main As New Form1()
         Run(Sub() main.Show(), "OK")
         Return main
+    End Function
+
+    ''' <summary>A main window with these names and items (comma-separated; 12 months, full date).</summary>
+    Public Function Window(names As String, items As String) As Form1
+        Dim main = MainWindow()
+        For Each n In names.Split({","c}, StringSplitOptions.RemoveEmptyEntries)
+            AddName(main, n)
+        Next
+        For Each i In items.Split({","c}, StringSplitOptions.RemoveEmptyEntries)
+            AddItem(main, i, 12)
+        Next
+        Return main
+    End Function
+
+    ''' <summary>Clicks a print item, answering its print dialog OK; the document prints to a preview,
+    ''' whose pages are returned.</summary>
+    Public Function Printed(doc As Printing.PrintDocument, target As Object, ParamArray answers() As String) As Bitmap()
+        Dim preview As New Printing.PreviewPrintController
+        doc.PrintController = preview
+        Click(target, answers.Concat({"OK"}).ToArray())
+        Return preview.GetPreviewPageInfo().Select(Function(p) CType(p.Image, Bitmap)).ToArray()
     End Function
 
     ''' <summary>Actions > Add Name.</summary>

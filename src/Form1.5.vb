@@ -78,11 +78,11 @@ Partial Public Class Form1
                     ' This text marks a cell with no date. The row builders compare against
                     ' exactly this value and show a blank cell, so the marker and every check must
                     ' change together.
-                    Dates(Insertname, Itemc) = "12:00:00 AM"
-                    Datedone(Insertname, Itemc) = "12:00:00 AM"
+                    ClearCell(Insertname, Itemc)
                     Itemc = Itemc + 1
                 End While
                 Itemc = 0
+                Namestatus(Insertname) = 0
                 Nameitemcount = 0
                 Selected = 0
 
@@ -211,9 +211,7 @@ Partial Public Class Form1
                 ' The item is inserted only after all three prompts have passed. Cancel, or a
                 ' validity of 0 or non-numeric, leaves every array unchanged.
                 ComboBox2.Items.Insert(Insertitem, Itemname)
-                Validity(Insertitem) = Item
-                If buttonpressed2 = 6 Then Formatdate(Insertitem) = "Yes" Else Formatdate(Insertitem) = "No"
-                If buttonpressed = 6 Then Interval(Insertitem) = "Month" : buttonpressed = "month" Else Interval(Insertitem) = "Day" : buttonpressed = "day"
+                If buttonpressed = 6 Then buttonpressed = "month" Else buttonpressed = "day"
                 Dim Itemcount As Integer = ComboBox2.Items.Count
                 ' Namec is still 0 here only because every earlier loop reset it. A loop that
                 ' leaves it non-zero makes this shift skip the first names.
@@ -228,9 +226,6 @@ Partial Public Class Form1
                         Datess(Namec, Itemcount) = Datess(Namec, Itemcount - 1)
                         DateScehduledxx(Namec, Itemcount) = DateScehduledxx(Namec, Itemcount - 1)
                         Sheddetailsx(Namec, Itemcount) = Sheddetailsx(Namec, Itemcount - 1)
-                        Candidatesros(Namec, Itemcount) = Candidatesros(Namec, Itemcount - 1)
-                        CellColors(Namec, Itemcount) = CellColors(Namec, Itemcount - 1)
-                        Clrtext(Namec, Itemcount) = Clrtext(Namec, Itemcount - 1)
 
 
                         Itemcount = Itemcount - 1
@@ -246,18 +241,18 @@ Partial Public Class Form1
                     Itemstatus(Itemcount) = Itemstatus(Itemcount - 1)
                     Itemcount = Itemcount - 1
                 End While
-                ' Writes the new item's settings at Insertitem again, after the shift has moved
-                ' later entries up by one.
+                ' Writes the new item's settings at Insertitem only after the shift has moved
+                ' later entries up by one, so the displaced item keeps its own.
                 Validity(Insertitem) = Item
                 Interval(Insertitem) = buttonpressed
                 If buttonpressed2 = 6 Then Formatdate(Insertitem) = "Yes" Else Formatdate(Insertitem) = "No"
                 Namec = 0
                 While Not Namec = ComboBox1.Items.Count
-                    Dates(Namec, Insertitem) = "12:00:00 AM"
-                    Datedone(Namec, Insertitem) = "12:00:00 AM"
+                    ClearCell(Namec, Insertitem)
                     Namec = Namec + 1
                 End While
                 Namec = 0
+                Itemstatus(Insertitem) = 0
                 Itemcount = 0
                 Selected = 0
 
@@ -368,9 +363,6 @@ Partial Public Class Form1
                     Datess(Namec, Removeitem) = Datess(Namec, Removeitem + 1)
                     DateScehduledxx(Namec, Removeitem) = DateScehduledxx(Namec, Removeitem + 1)
                     Sheddetailsx(Namec, Removeitem) = Sheddetailsx(Namec, Removeitem + 1)
-                    Candidatesros(Namec, Removeitem) = Candidatesros(Namec, Removeitem + 1)
-                    CellColors(Namec, Removeitem) = CellColors(Namec, Removeitem + 1)
-                    Clrtext(Namec, Removeitem) = Clrtext(Namec, Removeitem + 1)
 
                     Removeitem = Removeitem + 1
 

@@ -310,6 +310,14 @@ Partial Public Class Form1
         ' starts at 0, so they are reset after every use.
         Itemc = 0
 
+        ' The new row may still hold a removed name's entries, so it is cleared for every item.
+        Namestatus(Count - 1) = 0
+        While Not Itemc = ComboBox2.Items.Count
+            ClearCell(Count - 1, Itemc)
+            Itemc = Itemc + 1
+        End While
+        Itemc = 0
+
         'Populates other items fully when selecting a name
         'Relevant items also needs addition
 
@@ -445,6 +453,20 @@ Partial Public Class Form1
         Count = 0
     End Sub
 
+    ''' <summary>
+    ''' Empties one name and item cell, as a cell that was never entered, for a new or freed row or column.
+    ''' </summary>
+    Private Sub ClearCell(n As Integer, i As Integer)
+        Dates(n, i) = "12:00:00 AM"
+        Datedone(n, i) = "12:00:00 AM"
+        DateScehduledxx(n, i) = "12:00:00 AM"
+        Datess(n, i) = Nothing
+        Trainer(n, i) = Nothing
+        SchDate(n, i) = Nothing
+        Expired(n, i) = Nothing
+        Sheddetailsx(n, i) = Nothing
+    End Sub
+
     Private Sub AddItemToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles AddItemToolStripMenuItem1.Click
 
         'Makes the maximum number of items limited to 1000
@@ -516,6 +538,15 @@ Partial Public Class Form1
 
         End If
 
+
+        ' The new column may still hold a removed item's entries, so it is cleared for every name.
+        CountItm = ComboBox2.Items.Count - 1
+        Itemstatus(CountItm) = 0
+        While Not Namec = ComboBox1.Items.Count
+            ClearCell(Namec, CountItm)
+            Namec = Namec + 1
+        End While
+        Namec = 0
 
         ' Opens the item list so the new entry is shown.
         ComboBox2.DroppedDown = True

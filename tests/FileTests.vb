@@ -1,14 +1,7 @@
 Public Class FileTests
-    ' Dates lives in Module1 and outlasts a window; each test starts as a fresh program does.
-    Public Sub New()
-        Array.Clear(Dates, 0, Dates.Length)
-    End Sub
-
     <Fact>
     Public Sub NewClearsNamesItemsAndGrid()
-        Dim main = Ui.MainWindow()
-        Ui.AddName(main, "Alice")
-        Ui.AddItem(main, "First Aid", 12)
+        Dim main = Ui.Window("Alice", "First Aid")
         Ui.Click(main.NewToolStripMenuItem)
         Assert.Empty(main.ComboBox1.Items)
         Assert.Empty(main.ComboBox2.Items)
@@ -19,10 +12,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub SaveThenOpenGivesBackTheRecord()
-        Dim main = Ui.MainWindow()
-        Ui.AddName(main, "Alice")
-        Ui.AddName(main, "Bob")
-        Ui.AddItem(main, "First Aid", 12)
+        Dim main = Ui.Window("Alice,Bob", "First Aid")
         Ui.Click(main.AddItemToolStripMenuItem1, "Manual", "No", "30", "No")
         Enter(main, 0, 0, Today.AddDays(-3))
         main.TextBox2.Text = "Team"
@@ -48,10 +38,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub ASavedInactiveNameComesBackInactive()
-        Dim main = Ui.MainWindow()
-        Ui.AddName(main, "Alice")
-        Ui.AddName(main, "Bob")
-        Ui.AddItem(main, "First Aid", 12)
+        Dim main = Ui.Window("Alice,Bob", "First Aid")
         Enter(main, 0, 0, Today)
         Ui.Choose(main.ComboBox1, 1)
         Ui.Click(main.StatusToolStripMenuItem, "No")
@@ -64,13 +51,8 @@ Public Class FileTests
 
     <Fact>
     Public Sub AScheduleOnAnOpenedRecordKeepsItsNamesInTheReview()
-        Dim main = Ui.MainWindow()
-        Ui.AddName(main, "Alice")
-        Ui.AddName(main, "Bob")
-        Ui.AddItem(main, "First Aid", 12)
-        Dim opened = Reopen(main)
-        Ui.Choose(opened.ComboBox2, 0)
-        Ui.Choose(opened.ComboBox1, 1)
+        Dim opened = Reopen(Ui.Window("Alice,Bob", "First Aid"))
+        Ui.Pick(opened, 1, 0)
         Ui.Click(opened.Button16, "Yes")
         opened.TextBox3.Text = "Room 4"
         Ui.Click(opened.Button31, "OK")
@@ -92,22 +74,22 @@ Public Class FileTests
     Public Sub OpenColoursOverdueDueSoonAndCurrentItems()
         Dim main = Ui.MainWindow()
         Ui.Click(main.NewToolStripMenuItem)
-        Ui.AddName(main, "Alice")
         For Each item In {"Overdue", "Soon", "Current"}
             Ui.AddItem(main, item, 12)
         Next
+        Ui.AddName(main, "Alice")
         Enter(main, 0, 0, Today.AddMonths(-13))
         Enter(main, 0, 1, Today.AddMonths(-12).AddDays(10))
         Enter(main, 0, 2, Today)
-        Dim row = Reopen(main).ListView1.Items(0)
+        Dim opened = Reopen(main)
+        Dim row = opened.ListView1.Items(0)
         Assert.Equal({Color.Red, Color.Orange, Color.Green}, {row.SubItems(1).ForeColor, row.SubItems(2).ForeColor, row.SubItems(3).ForeColor})
-        row.ListView.FindForm().Close()
+        opened.Close()
     End Sub
 
     <Fact>
     Public Sub SaveWithNoItemRefuses()
-        Dim main = Ui.MainWindow()
-        Ui.AddName(main, "Alice")
+        Dim main = Ui.Window("Alice", "")
         Ui.Click(main.SaveToolStripMenuItem, "OK")
         Assert.Equal("Enter Items: At least one item needs to be entered.", Ui.Shown())
         main.Close()
@@ -115,18 +97,16 @@ Public Class FileTests
 
     ''' <summary>Enters a completion date for a name and an item with Enter / Approve.</summary>
     Private Sub Enter(main As Form1, name As Integer, item As Integer, done As Date)
-        Ui.Choose(main.ComboBox1, name)
-        Ui.Choose(main.ComboBox2, item)
+        Ui.Pick(main, name, item)
         main.DateTimePicker1.Value = done
         Ui.Click(main.Button1, "Yes", "Trainer X")
     End Sub
 
-    ''' <summary>Saves the record to a temp file, clears it with File > New (Dates is shared by every
-    ''' window) and opens the file in a new window.</summary>
+    ''' <summary>Saves the record to a temp file, closes the window and opens the file in a new one
+    ''' (whose start empties the shared Dates).</summary>
     Private Function Reopen(main As Form1) As Form1
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".rcf")
         Ui.Click(main.SaveToolStripMenuItem, file)
-        Ui.Click(main.NewToolStripMenuItem)
         main.Close()
         Dim opened = Ui.MainWindow()
         Ui.Click(opened.OpenToolStripMenuItem, file)

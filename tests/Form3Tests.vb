@@ -140,13 +140,8 @@ Public Class Form3Tests
         Fill(f, p, 4)
         f.TextBox16.Text = "Good drive"
         Ui.Click(f.SaveCompletedFormToolStripMenuItem, "Yes", Temp(".cof"))
-        Dim form As New Printing.PreviewPrintController(), comments As New Printing.PreviewPrintController()
-        f.PrintDocument3.PrintController = form
-        f.PrintDocument2.PrintController = comments
-        Ui.Click(f.FormToolStripMenuItem, "OK")
-        Ui.Click(f.AdditionalCommentsToolStripMenuItem, "OK")
-        Assert.Equal(2, form.GetPreviewPageInfo().Length)
-        Assert.Single(comments.GetPreviewPageInfo())
+        Assert.Equal(2, Ui.Printed(f.PrintDocument3, f.FormToolStripMenuItem).Length)
+        Assert.Single(Ui.Printed(f.PrintDocument2, f.AdditionalCommentsToolStripMenuItem))
     End Sub
 
     <Fact>

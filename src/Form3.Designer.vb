@@ -366,7 +366,6 @@ Partial Class Form3
         Me.Label18.Text = "Misc"
         Me.Label18.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label18.Visible = False
-        Me.ToolTip1.SetToolTip(Me.Label18, "Click to rename this field")
         '
         'TextBox17
         '
@@ -438,7 +437,6 @@ Partial Class Form3
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(260, 20)
         Me.TextBox1.TabIndex = 22
-        Me.ToolTip1.SetToolTip(Me.TextBox1, "New element: type it, then press Enter or Add")
         '
         'ComboBox3
         '
@@ -539,7 +537,6 @@ Partial Class Form3
         Me.TextBox18.Name = "TextBox18"
         Me.TextBox18.Size = New System.Drawing.Size(170, 20)
         Me.TextBox18.TabIndex = 33
-        Me.ToolTip1.SetToolTip(Me.TextBox18, "New area of competency: type it, then press Add Area")
         '
         'Button7
         '

@@ -8,6 +8,7 @@ Public Module Ui
     Public ReadOnly Seen As New List(Of String)
     Private ReadOnly Answers As New Queue(Of String)
     Private Failure As Exception
+    Private Pressing As Boolean
 
     Sub New()
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
@@ -42,6 +43,7 @@ Public Module Ui
         Answers.Clear()
         Seen.Clear()
         Failure = Nothing
+        Pressing = False
         For Each a In answersInOrder
             Answers.Enqueue(a)
         Next
@@ -108,7 +110,7 @@ Public Module Ui
         For Each f As Form In Application.OpenForms
             If f.Modal AndAlso f.Visible Then dialog = f
         Next
-        If dialog Is Nothing Then Exit Sub
+        If dialog Is Nothing OrElse Pressing Then Exit Sub
         Dim text = dialog.Text
         Dim field = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         If field IsNot Nothing Then text &= ": " & CStr(field.GetValue(dialog))
@@ -137,7 +139,12 @@ Public Module Ui
         For Each caption In captions
             Dim b = Find(Of Button)(dialog, Function(c) c.Visible AndAlso c.Text.Replace("&", "") = caption)
             If b IsNot Nothing Then
-                b.PerformClick()
+                ' Clicked after this tick returns, so a dialog the click opens (an overwrite prompt) is answered too.
+                Pressing = True
+                dialog.BeginInvoke(New MethodInvoker(Sub()
+                                                         Pressing = False
+                                                         b.PerformClick()
+                                                     End Sub))
                 Return True
             End If
         Next

@@ -436,36 +436,11 @@ skipov:
     ''' filter are kept, since the cells are indexed by day offset from Startdate.
     ''' </summary>
     Private Sub Button28_Click(sender As Object, e As EventArgs)
-        ' The names are reloaded after clearing, as Refresh does, so none is listed twice.
+        ' Button41 lists the names and rebuilds the 32 dates from DateTimePicker3; the names are
+        ' cleared first so that none is listed twice.
         ComboBox1.Items.Clear()
-        Dim k7 As Integer = 0
-        Do Until k7 = FirstComboSelection
-            ComboBox1.Items.Add(LeftList(k7))
-            k7 += 1
-        Loop
-        k7 = 0
+        Button41_Click(sender, e)
         ComboBox1.Text = "Choose name"
-
-        Startdate = DateTimePicker3.Value
-        DateTimePicker3.Visible = False
-        ComboBox2.Items.Clear()
-        Dim j As Integer = 1
-        Dim k As Integer = 0
-
-        Rosterdates(0) = Startdate
-        Rosterdatest(0) = DateAndTime.Day(Rosterdates(0)) & "/" & Month(Rosterdates(0))
-
-        ComboBox2.Items.Add(Rosterdatest(0))
-
-        Do Until j = 32
-            Rosterdates(j) = Rosterdates(k).AddDays(1)
-            Rosterdatest(j) = DateAndTime.Day(Rosterdates(j)) & "/" & Month(Rosterdates(j))
-            ComboBox2.Items.Add(Rosterdatest(j))
-            j += 1
-            k += 1
-        Loop
-        j = 1
-        k = 0
 
         ' Button47 rebuilds the grid from the selected date with the filter and colours, so
         ' selecting Viewed keeps the days shown as they were.
@@ -473,7 +448,6 @@ skipov:
         Button47_Click(Nothing, Nothing)
         ComboBox2.Text = "Choose date"
         Button28.Visible = False
-        Button41.Visible = False
     End Sub
 
 

@@ -285,6 +285,8 @@ Partial Public Class Form1
         ' Mono raises this with index -1 when RemoveAt takes the selected name. Nothing runs then,
         ' so Button3 keeps Removename.
         If Roster = 0 And ComboBox1.SelectedIndex <> -1 Then
+            ' Under Mono a placeholder text keeps the old entry selected; choosing it again keeps the placeholder.
+            ComboBox1.Text = ComboBox1.SelectedItem
 
             removenamet = ComboBox1.SelectedItem
             insertnamet = ComboBox1.SelectedItem

@@ -420,6 +420,8 @@ Partial Public Class Form1
         ' item selection does nothing here (Mono raises it with index -1 when RemoveAt takes the
         ' selected item).
         If Roster = 0 And ComboBox2.SelectedIndex <> -1 Then
+            ' Under Mono a placeholder text keeps the old entry selected; choosing it again keeps the placeholder.
+            ComboBox2.Text = ComboBox2.SelectedItem
             ' The same selected index is kept as the item to remove and the item to insert.
             Removeitem = ComboBox2.SelectedIndex
             Insertitem = ComboBox2.SelectedIndex

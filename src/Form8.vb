@@ -1043,7 +1043,8 @@ skipov:
     End Sub
 
     Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
-
+        ' Under Mono a placeholder text keeps the old entry selected; choosing it again keeps the placeholder.
+        If ComboBox2.SelectedIndex <> -1 Then ComboBox2.Text = ComboBox2.SelectedItem
 
     End Sub
 
@@ -1321,6 +1322,7 @@ skipov:
     ''' same text.
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
+        If ComboBox1.SelectedIndex <> -1 Then ComboBox1.Text = ComboBox1.SelectedItem
         Removename = ComboBox1.SelectedIndex
         Insertname = ComboBox1.SelectedIndex
         Removenamet = ComboBox1.SelectedItem

@@ -91,6 +91,16 @@ Public Class Form8Tests
         Assert.False(f.ListBox1.Visible)
     End Sub
 
+    ' Issue 12: the same date chosen again after the placeholder came back.
+    <Fact>
+    Public Sub EnterTwiceOnTheSameDate()
+        Dim f = Roster("Ann")
+        Start(f)
+        Enter(f, 0, 3, "AB", 2, "Red")
+        Enter(f, 0, 3, "CD", 1, "Blue")
+        Assert.Equal({"CD", "AB"}, {3, 4}.Select(Function(d) Cell(f, 0, d).Text))
+    End Sub
+
     <Fact>
     Public Sub FilterAddsAndRemovesNamesAndUnfilterShowsAll()
         Dim f = Roster("Ann", "Bob", "Cid")

@@ -148,6 +148,18 @@ Public Class ScheduleTests
         main.Close()
     End Sub
 
+    ' Issue 12: the same name chosen again after the placeholder came back.
+    <Fact>
+    Public Sub StatusTwiceOnTheSameName()
+        Dim main = Window()
+        Ui.Pick(main, 0, 0)
+        Ui.Click(main.StatusToolStripMenuItem, "No")
+        Ui.Pick(main, 0, 0)
+        Ui.Click(main.StatusToolStripMenuItem, "Yes")
+        Assert.Equal("Alice", main.ListView1.Items(0).Text)
+        main.Close()
+    End Sub
+
     <Fact>
     Public Sub ResetAllMakesEveryNameActive()
         Dim main = Window()

@@ -28,7 +28,6 @@ Public Module Ui
             Run(Sub() combo.SelectedIndex = index, answersInOrder)
         Else
             Dim raise = GetType(ComboBox).GetMethod("OnSelectedIndexChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            combo.Text = combo.Items(index)
             Run(Sub() raise.Invoke(combo, {EventArgs.Empty}), answersInOrder)
         End If
     End Sub

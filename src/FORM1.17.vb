@@ -209,6 +209,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PrintDocument7_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument7.PrintPage
+        PageUnits(sender, e)
         Dim MyFont As New Font("ariel", 8, FontStyle.Regular)
         Dim MyFont2 As New Font("ariel", 14, FontStyle.Regular)
         Dim ItemHead As New Font("ariel", 12, FontStyle.Regular)

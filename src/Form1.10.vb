@@ -410,6 +410,7 @@ bail2:
     End Sub
 
     Private Sub PrintDocument4_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument4.PrintPage
+        PageUnits(sender, e)
 
         Dim Drawfont As New Font("ariel", 8, FontStyle.Regular)
         Dim Drawfont1 As New Font("ariel", 14, FontStyle.Regular)
@@ -435,7 +436,7 @@ bail2:
         ' CompletedTally counts the pages already printed. Remainder is the index where this page
         ' stops.
         If Pages > CompletedTally Then
-            Remainder = Linesprinted + 30
+            Remainder = Math.Min(Linesprinted + 30, ListView3.Items.Count)
         Else
             Remainder = ListView3.Items.Count
         End If

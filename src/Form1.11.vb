@@ -216,6 +216,7 @@ Partial Public Class Form1
         TextBox9.Text = k
     End Sub
     Private Sub PrintDocument6_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument6.PrintPage
+        PageUnits(sender, e)
 
 
         Dim Fontstand As Font = New Font("ariel", 8, FontStyle.Regular)

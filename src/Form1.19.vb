@@ -212,6 +212,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PrintDocument8_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument8.PrintPage
+        PageUnits(sender, e)
         Dim newFont As New Font("ariel", 8, FontStyle.Regular)
         Dim newFont2 As New Font("ariel", 14, FontStyle.Regular)
         Dim newFont3 As New Font("ariel", 12, FontStyle.Regular)
@@ -280,6 +281,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PrintDocument9_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument9.PrintPage
+        PageUnits(sender, e)
         Dim newFont As New Font("ariel", 8, FontStyle.Regular)
         Dim newFont2 As New Font("ariel", 14, FontStyle.Regular)
         Dim newFont3 As New Font("ariel", 12, FontStyle.Regular)
@@ -434,6 +436,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PrintDocument10_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument10.PrintPage
+        PageUnits(sender, e)
         Dim newFont As New Font("ariel", 8, FontStyle.Regular)
         Dim newFont2 As New Font("ariel", 14, FontStyle.Regular)
         Dim newFont3 As New Font("ariel", 12, FontStyle.Regular)

@@ -166,7 +166,7 @@ Partial Public Class Form1
             Else
                 If Entryx(N).Contains(ansp) = True Or Entryx(N).Contains(ansp1) = True Or Entryx(N).Contains(ansp2) = True Or Entryx(N).Contains(ansp3) = True Or Entryx(N).Contains(ansp4) = True Then
                     Entryxx(rr) = Entry(N)
-
+                    Colxx(rr) = Col(N)
                     Trainerxx(rr) = (Trainerl(N))
 
                     rr = rr + 1
@@ -241,6 +241,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PrintDocument11_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument11.PrintPage
+        PageUnits(sender, e)
 
         Dim printFont As New Font("ariel", 8, FontStyle.Regular)
         Dim printFont2 As New Font("ariel", 14, FontStyle.Regular)
@@ -642,6 +643,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PrintDocument12_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument12.PrintPage
+        PageUnits(sender, e)
 
         Dim printFont As New Font("ariel", 8, FontStyle.Regular)
         Dim printFont2 As New Font("ariel", 14, FontStyle.Regular)
@@ -701,6 +703,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PrintDocument13_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument13.PrintPage
+        PageUnits(sender, e)
 
         Dim printFont As New Font("ariel", 8, FontStyle.Regular)
         Dim printFont2 As New Font("ariel", 14, FontStyle.Regular)
@@ -730,7 +733,7 @@ Partial Public Class Form1
         ' pages.
         Pages = Math.Ceiling(ListView3.Items.Count / 30)
         If SchedulePrintPageIndex < Pages Then
-            Remainder = Linesprinted + 30
+            Remainder = Math.Min(Linesprinted + 30, ListView3.Items.Count)
         Else
             Remainder = ListView3.Items.Count - Linesprinted
 

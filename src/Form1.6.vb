@@ -689,6 +689,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        PageUnits(sender, e)
 
 
         Dim Font1 As Font = New Font("ariel", 8, FontStyle.Regular)

@@ -115,6 +115,7 @@ Partial Public Class Form1
     ''' then one row per item.
     ''' </summary>
     Private Sub PrintDocument2_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
+        PageUnits(sender, e)
 
         '    'Assign Formats to print result listview
         Dim drFont As Font = New Font("ariel", 8, FontStyle.Regular)
@@ -174,6 +175,7 @@ Partial Public Class Form1
     ''' allows.
     ''' </summary>
     Private Sub PrintDocument3_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument3.PrintPage
+        PageUnits(sender, e)
 
         '    'Assign Formats to print result listview
         Dim drFont As Font = New Font("ariel", 8, FontStyle.Regular)

@@ -613,6 +613,7 @@ Partial Public Class Form3
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, _
         ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
         Handles PrintDocument1.PrintPage
+        PageUnits(sender, e)
         Dim font6 As New Font("ariel", 8, FontStyle.Regular)
         Dim font4 As New Font("ariel", 14, FontStyle.Regular)
         Dim font5 As New Font("ariel", 12, FontStyle.Regular)

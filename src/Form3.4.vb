@@ -8,6 +8,7 @@ Partial Public Class Form3
     ''' starts about 0.3 inch in from the top left.
     ''' </summary>
     Private Sub PrintDocument2_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument2.PrintPage
+        PageUnits(sender, e)
         Dim printFont As New Font("ariel", 8, FontStyle.Regular)
         Dim printFont1 As New Font("ariel", 14, FontStyle.Regular)
         Dim printFont2 As New Font("ariel", 12, FontStyle.Regular)

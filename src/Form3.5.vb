@@ -8,6 +8,7 @@ Partial Public Class Form3
     ''' move on from one page to the next.
     ''' </summary>
     Private Sub PrintDocument3_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument3.PrintPage
+        PageUnits(sender, e)
         Dim font As Font = New Font("ariel", 8, FontStyle.Regular)
         Dim font16 As Font = New Font("ariel", 14, FontStyle.Regular)
         Dim font12 As Font = New Font("ariel", 12, FontStyle.Regular)

@@ -765,6 +765,7 @@ skipov:
     ''' sits at 30 and the days from 200 in steps of 30.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        PageUnits(sender, e)
 
         Dim Nj As Integer
         Dim titleFont As Font

@@ -45,4 +45,12 @@ Module Module1
     Public Countitem4 As Integer
     Public Rempoint As Integer
     Public Selected As Integer
+
+    ''' <summary>
+    ''' The PrintPage handlers draw in hundredths of an inch, as a printer's page does on Windows. Under Mono
+    ''' a printer's page is drawn in points (1/72 inch), so it is scaled back; a preview needs no scaling.
+    ''' </summary>
+    Public Sub PageUnits(sender As Object, e As Printing.PrintPageEventArgs)
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not sender.PrintController.IsPreview Then e.Graphics.ScaleTransform(0.72F, 0.72F)
+    End Sub
 End Module

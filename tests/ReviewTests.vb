@@ -281,6 +281,44 @@ Public Class ReviewTests
         main.Close()
     End Sub
 
+    ' Issue 13: a one-page list printed no lines past its own after a longer Look Forward list.
+    <Fact>
+    Public Sub DueDatePrintoutsStopAtTheEndOfTheirList()
+        Dim main = Ui.Window("Ann,Bob,Cy,Di", "Fire,Gas")
+        For n = 0 To 3
+            Due(main, n, 0, 1)
+            Due(main, n, 1, 2)
+        Next
+        Range(main, 0, 12)
+        Ui.Click(main.Button9)
+        Ui.Click(main.Button12)
+        Ui.Choose(main.ComboBox1, 0)
+        Dim page = Ui.Printed(main.PrintDocument4, main.PrintLicenseCopyToolStripMenuItem, "Yes").Single()
+        Assert.Equal(0, Ink({page.Clone(New Rectangle(0, 105, page.Width, page.Height - 105), page.PixelFormat)}, Color.Black))
+        Ui.Click(main.Button35)
+        Ui.Pick(main, 0, 0)
+        page = Ui.Printed(main.PrintDocument13, main.ReviewNameDueDatesByItemToolStripMenuItem, "Yes").Single()
+        Assert.Equal(0, Ink({page.Clone(New Rectangle(0, 145, page.Width, page.Height - 145), page.PixelFormat)}, Color.Black))
+        main.Close()
+    End Sub
+
+    ' Issue 13: Criteria answered "No" after a "Yes" printed the rows in the colours of the "Yes" rows.
+    <Fact>
+    Public Sub LookForwardCriteriaNoPrintsItsRowsInTheirOwnColours()
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
+        Due(main, 0, 0, -1)
+        Due(main, 1, 0, 6)
+        Range(main, 0, 12)
+        Ui.Click(main.Button9)
+        Ui.Click(main.CriteriaToolStripMenuItem, "1", "Bob", "Yes")
+        Ui.Click(main.CloseToolStripMenuItem)
+        Ui.Click(main.CriteriaToolStripMenuItem, "1", "Ann", "No")
+        Assert.StartsWith("Ann  Fire", Assert.Single(main.ListView6.Items.Cast(Of ListViewItem)).Text)
+        Dim pages = Ui.Printed(main.PrintDocument10, main.PrintToolStripMenuItem5)
+        Assert.True(Ink(pages, Color.Red) > 0 And Ink(pages, Color.Green) = 0)
+        main.Close()
+    End Sub
+
     <Fact>
     Public Sub SeeSchedulingShowsOnlyScheduledRows()
         Dim main = Ui.Window("Ann", "Fire")

@@ -678,6 +678,9 @@ Partial Public Class Form1
         TextBox2.Text = ""
         Button9.Visible = False
         Button22.Visible = False
+        TextBox7.Text = ""
+        Tasks = ""
+        Button24_Click_1(Nothing, Nothing)
     End Sub
 
     Private Sub PrintDialog1_Disposed(sender As Object, e As EventArgs) Handles PrintDialog1.Disposed

@@ -296,6 +296,7 @@ Partial Public Class Form3
         TextBox8.Text = ""
         TextBox7.Text = ""
         TextBox9.Text = ""
+        TextBox10.Text = ""
         TextBox16.Text = ""
         pageno = 1
         Label2.Visible = False

@@ -258,7 +258,7 @@ Public Class Form8
         Do Until i1 = SecondComboSelection
             ' A training date on or before the roster date just after the run counts as due within
             ' this period.
-            If Dates(namecx3, i1) <= Rosterdates(ItemTotal + Val(TextBox1.Text)) Then
+            If Dates(namecx3, i1) <= Rosterdates(itemv).AddDays(Val(TextBox1.Text)) Then
                 ' Entries equal to "12:00:00 AM" mark nothing.
                 If Dates(namecx3, i1) = "12:00:00 AM" Then
 

@@ -11,6 +11,17 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub NewClosesThePanelAndEmptiesTheTaskList()
+        Dim main = Ui.Window("Alice", "First Aid")
+        main.TextBox7.Text = "Book the room"
+        Ui.Pick(main, 0, 0)
+        Ui.Click(main.NewToolStripMenuItem)
+        Assert.False(main.Button16.Visible Or main.Button1.Visible)
+        Assert.Equal("", main.TextBox7.Text)
+        main.Close()
+    End Sub
+
+    <Fact>
     Public Sub SaveThenOpenGivesBackTheRecord()
         Dim main = Ui.Window("Alice,Bob", "First Aid")
         Ui.Click(main.AddItemToolStripMenuItem1, "Manual", "No", "30", "No")

@@ -295,4 +295,14 @@ Public Class Form3Tests
         Assert.Equal("X,E2,E3", Cells(f, 0))
         Assert.Equal(",,c3", Cells(f, 2))
     End Sub
+
+    <Fact>
+    Public Sub NewTemplateIsSavedWithoutTheLastResult()
+        Dim f = Open()
+        Fill(f, Template(f, "Drive", {}, "E1"))
+        f.TextBox10.Text = "Pass"
+        Dim p = Template(f, "Next", {}, "N1")
+        Ui.Click(f.EditFormToolStripMenuItem, p)
+        Assert.Equal("", f.TextBox10.Text)
+    End Sub
 End Class

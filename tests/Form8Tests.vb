@@ -229,6 +229,16 @@ Public Class Form8Tests
     End Sub
 
     <Fact>
+    Public Sub ARunPastTheLastDayMarksTrainingDueWithinIt()
+        Dim f = Roster("Ann")
+        Due(StartDay.AddDays(40))
+        Start(f)
+        Enter(f, 0, 31, "AB", 30, "Red")
+        Assert.Equal("AB*", Cell(f, 0, 31).Text)
+        Assert.Contains(f.ListBox1.Items.Cast(Of String)(), Function(s) s.StartsWith("First Aid"))
+    End Sub
+
+    <Fact>
     Public Sub RefreshShowsUnsetCellsOfAnOpenedRosterBlank()
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "form8unset.rof")
         IO.File.Delete(path)

@@ -39,6 +39,11 @@ Public Class ReviewTests
         Return n
     End Function
 
+    ''' <summary>Dark pixels of the page from row y down.</summary>
+    Private Function InkBelow(page As Bitmap, y As Integer) As Integer
+        Return Ink({page.Clone(New Rectangle(0, y, page.Width, page.Height - y), page.PixelFormat)}, Color.Black)
+    End Function
+
     <Fact>
     Public Sub ItemDueDatesForANameShowColouredAndPrint()
         Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
@@ -294,11 +299,11 @@ Public Class ReviewTests
         Ui.Click(main.Button12)
         Ui.Choose(main.ComboBox1, 0)
         Dim page = Ui.Printed(main.PrintDocument4, main.PrintLicenseCopyToolStripMenuItem, "Yes").Single()
-        Assert.Equal(0, Ink({page.Clone(New Rectangle(0, 105, page.Width, page.Height - 105), page.PixelFormat)}, Color.Black))
+        Assert.Equal(0, InkBelow(page, 105))
         Ui.Click(main.Button35)
         Ui.Pick(main, 0, 0)
         page = Ui.Printed(main.PrintDocument13, main.ReviewNameDueDatesByItemToolStripMenuItem, "Yes").Single()
-        Assert.Equal(0, Ink({page.Clone(New Rectangle(0, 145, page.Width, page.Height - 145), page.PixelFormat)}, Color.Black))
+        Assert.Equal(0, InkBelow(page, 145))
         main.Close()
     End Sub
 

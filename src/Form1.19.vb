@@ -453,7 +453,7 @@ Partial Public Class Form1
         ' OffsetIndex counts the pages of this document. Rows come from Entryxx, Trainerxx and
         ' Colxx, which are packed from index 0, so line N matches the Nth scheduled entry.
         If OffsetIndex < Pages Then
-            Remainder = Linesprinted + 30
+            Remainder = Math.Min(Linesprinted + 30, ListView6.Items.Count)
         Else
             Remainder = ListView6.Items.Count - Linesprinted
         End If

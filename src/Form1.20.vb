@@ -263,7 +263,7 @@ Partial Public Class Form1
         ' pages.
         Pages = Math.Ceiling(ListView7.Items.Count / 30)
         If CriteriaPrintPageIndex < Pages Then
-            Remainder = Linesprinted + 30
+            Remainder = Math.Min(Linesprinted + 30, ListView7.Items.Count)
         Else
             Remainder = ListView4.Items.Count - Linesprinted
         End If

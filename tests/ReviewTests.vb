@@ -307,6 +307,32 @@ Public Class ReviewTests
         main.Close()
     End Sub
 
+    ' Issue 17: a criteria printout held rows of a longer list printed or searched before it.
+    <Fact>
+    Public Sub CriteriaPrintoutsStopAtTheEndOfTheirList()
+        Dim main = Ui.Window("Ann,Bob", "Fire,Oil")
+        For n = 0 To 1
+            Due(main, n, 0, 1)
+            Completed(main, n, 1, 5, "Mr " & n)
+        Next
+        Range(main, -1, 12)
+        Ui.Click(main.Button9)
+        Ui.Click(main.CriteriaToolStripMenuItem, "2", "Ann", "Bob", "Yes")
+        Ui.Click(main.CloseToolStripMenuItem)
+        Ui.Click(main.CriteriaToolStripMenuItem, "1", "Ann", "Yes")
+        Ui.Printed(main.PrintDocument9, main.PrintToolStripMenuItem4)
+        Dim page = Ui.Printed(main.PrintDocument10, main.PrintToolStripMenuItem5).Single()
+        Assert.Equal(0, InkBelow(page, 92))
+        Range(main, -1, 0)
+        Ui.Click(main.Button23)
+        Ui.Click(main.CriteriaToolStripMenuItem3, "1", "Mr", "Yes")
+        Ui.Click(main.HelloToolStripMenuItem)
+        Ui.Click(main.CriteriaToolStripMenuItem3, "1", "Mr 1", "Yes")
+        page = Ui.Printed(main.PrintDocument11, main.CriteriaToolStripMenuItem2).Single()
+        Assert.Equal(0, InkBelow(page, 78))
+        main.Close()
+    End Sub
+
     ' Issue 13: Criteria answered "No" after a "Yes" printed the rows in the colours of the "Yes" rows.
     <Fact>
     Public Sub LookForwardCriteriaNoPrintsItsRowsInTheirOwnColours()

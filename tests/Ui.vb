@@ -63,6 +63,10 @@ Public Module Ui
     ''' Dates is shared by every window of a run (it is Module1's), so it starts empty.
     Public Function MainWindow() As Form1
         Array.Clear(Dates, 0, Dates.Length)
+        ' Mono's libgdiplus can crash when the finalizer thread deletes a font while the test draws text, and
+        ' the crash report then hangs the run: the windows and fonts of earlier tests are finalized here.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Dim main As New Form1()
         Run(Sub() main.Show(), "OK")
         Return main

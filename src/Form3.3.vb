@@ -518,6 +518,7 @@ Partial Public Class Form3
         Comment(selxx) = TextBox5.Text
         Dim J As Integer
         ListBox2.Items.Clear()
+        Countitem = ListView1.Items.Count
         ListView1.Items.Clear()
         While J <> ListBox1.Items.Count
             If Mark(J) = 0 Then
@@ -631,7 +632,7 @@ Partial Public Class Form3
         End While
         Y = 1
         Longest = Len(Item(0))
-        While Y <> ListView1.Items.Count
+        While Y < ListView1.Items.Count
             If Len((Item(Y))) > Longest Then
                 Longest = Len((Item(Y)))
             End If
@@ -700,7 +701,7 @@ Partial Public Class Form3
         e.Graphics.DrawString("Comment", font5, Brushes.Black, X, Y1)
         Y1 = Y1 + 30
         X = 30
-        Pages = Math.Ceiling((ListBox2.Items.Count / 30) - 1)
+        Pages = Math.Ceiling(ListView1.Items.Count / 30)
         If ListView1.Items.Count > 30 Then
             e.HasMorePages = True
         End If

@@ -342,9 +342,8 @@ Partial Public Class Form3
                 ArnNumber1 = TextBox2.Text
                 ArnNumber2 = TextBox8.Text
                 ArnNumber3 = TextBox9.Text
-                ' The header count comes from ListView1, but the item loop below writes one record
-                ' per ListBox1 row. A reader reads back exactly this count, so both lists must
-                ' hold the same number of rows.
+                ' The header count comes from ListView1, and the item loop below writes one record
+                ' per ListView1 row. A reader reads back exactly this count.
                 Countitem = ListView1.Items.Count
                 Datecheck = DateTimePicker1.Value
                 Seat = TextBox17.Text
@@ -387,7 +386,7 @@ Partial Public Class Form3
                 num = 0
                 ' Each item record is four values in fixed order: item text, mark, comment and
                 ' comment index.
-                Do Until num = ListBox1.Items.Count  'Introduce data to Form File
+                Do Until num = Countitem  'Introduce data to Form File
                     Write(1, Item(num))
                     Write(1, Mark(num))
                     Write(1, Comment(num))

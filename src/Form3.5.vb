@@ -46,7 +46,7 @@ Partial Public Class Form3
         ' element name, which sets the width of the first column.
         Current = 1
         Longest = Len(Item(0))
-        While Current <> ListView1.Items.Count
+        While Current < ListView1.Items.Count
             If Len(Item(Current)) > Longest Then
                 Longest = Len(Item(Current))
             End If
@@ -265,7 +265,7 @@ Partial Public Class Form3
         Dim y As Integer
         x = 0
         y = 0
-        While y <> Countitem
+        While y <> ListView1.Items.Count
 
             ' Elements whose Compx is outside 0-9, such as 10 for no area, match no case and are
             ' left out of the totals.
@@ -462,6 +462,7 @@ Partial Public Class Form3
             Current = 0
             Dim Current9 As Integer
             Current9 = 0
+            ComboBox4.Items.Clear()
             While Current9 <> Countitem4
 
                 Input(1, Comp(Current9))
@@ -733,6 +734,7 @@ Partial Public Class Form3
         ' The index is read before RemoveAt because the selection changes once the item is
         ' removed.
         Current = ComboBox4.SelectedIndex
+        If Current = -1 Then Exit Sub
 
         rx = MsgBox("Confirm you want to remove the selected item?", MsgBoxStyle.YesNo, "Confirmation To Remove Item")
         Select Case rx

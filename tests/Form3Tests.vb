@@ -305,4 +305,36 @@ Public Class Form3Tests
         Ui.Click(f.EditFormToolStripMenuItem, p)
         Assert.Equal("", f.TextBox10.Text)
     End Sub
+
+    <Fact>
+    Public Sub EmptyFormPrintsAndRemoveAreaWantsAChoice()
+        Dim f = Open()
+        Ui.Click(f.NewToolStripMenuItem)
+        Areas(f, "A")
+        Ui.Click(f.Button10)
+        Assert.Equal({"A"}, f.ComboBox4.Items.Cast(Of String)())
+        Fill(f, Template(f, "Empty", {}))
+        Ui.Click(f.SaveCompletedFormToolStripMenuItem, "Yes", Temp(".cof"))
+        Assert.Single(Ui.Printed(f.PrintDocument3, f.FormToolStripMenuItem))
+    End Sub
+
+    <Fact>
+    Public Sub ElementsAddedWhileFillingAreCountedAndSaved()
+        Dim f = Open()
+        Ui.Click(f.OpenBlankFormToolStripMenuItem, Template(f, "", {"A"}, "E1:0"))
+        Pick(f, 0)
+        Add(f, "E2")
+        Ui.Click(f.AnalysisToolStripMenuItem)
+        Dim w = Application.OpenForms.OfType(Of Form9)().Single()
+        Assert.Equal("2", w.ListView1.Items(0).SubItems(6).Text)
+        f.TextBox5.Text = "ok"
+        Ui.Click(f.Button5)
+        Assert.Equal("E1,E2", Cells(f, 0))
+        Pick(f, 0)
+        Ui.Click(f.Button3, "X")
+        Dim c = Temp(".cof")
+        Ui.Click(f.SaveCompletedFormToolStripMenuItem, "Yes", c)
+        Ui.Click(f.OpenToolStripMenuItem, c)
+        Assert.Equal("X,E1,E2", Cells(f, 0))
+    End Sub
 End Class

@@ -334,7 +334,7 @@ Partial Public Class Form3
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If ListView1.Items.Count = 0 Then
             MsgBox("There are no elements listed to delete.", MsgBoxStyle.OkOnly, "No Element to Delete")
-            ListView1.FocusedItem.ForeColor = Color.Black
+            ListView1.ForeColor = Color.Black
             Exit Sub
         End If
         Dim X As String
@@ -405,7 +405,7 @@ Partial Public Class Form3
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         If ListView1.Items.Count = 0 Then
             MsgBox("An item needs to be entered first", MsgBoxStyle.OkOnly, "No Items Listed")
-            ListView1.FocusedItem.ForeColor = Color.Black
+            ListView1.ForeColor = Color.Black
             Exit Sub
         End If
         Dim X As String

@@ -45,6 +45,11 @@ Partial Public Class Form3
         printStringFormat.LineAlignment = StringAlignment.Near
         printStringFormat.Alignment = StringAlignment.Near
         e.Graphics.DrawString(Morecomments, printFont3, Brushes.Black, printArea, printStringFormat)
+        printFont.Dispose()
+        printFont1.Dispose()
+        printFont2.Dispose()
+        printFont3.Dispose()
+        printStringFormat.Dispose()
     End Sub
     ''' <summary>
     ''' Laptop and desktop layouts differ only in the list height, 480 versus 755 pixels.

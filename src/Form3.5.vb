@@ -155,6 +155,10 @@ Partial Public Class Form3
             Linesprinted = 0
 
         End If
+        font.Dispose()
+        font16.Dispose()
+        font12.Dispose()
+        font10.Dispose()
     End Sub
 
     Private Sub Label1_Click(sender As Object, e As EventArgs) Handles Label1.Click

@@ -306,10 +306,12 @@ Partial Public Class Form1
                 PrintDocument13.DefaultPageSettings.Landscape = False
                 PrintDocument13.Print()
             End If
+            Itemc = 0
         Else ' action for "No"
 
             ' Answering No leaves here, so the menu item and the name box are only reset after the
             ' print path.
+            Itemc = 0
             Exit Sub 'Exit the procedure
         End If
 

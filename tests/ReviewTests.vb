@@ -363,4 +363,23 @@ Public Class ReviewTests
         Assert.Empty(main.ListView6.Items)
         main.Close()
     End Sub
+
+    ' Due dates by name for an item other than the first left the shared item counter on that item,
+    ' so the next grid rebuild started its first row mid-row.
+    <Fact>
+    Public Sub DueDatesByNameForALaterItemLeaveTheGridRebuildInLine()
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
+        Due(main, 0, 1, 6)
+        Ui.Pick(main, 0, 1)
+        Ui.Click(main.ReviewNameDueDatesByItemToolStripMenuItem, "No")
+        Ui.Click(main.FormatAmberToolStripMenuItem, "3")
+        Dim ann = main.ListView1.Items(0).SubItems
+        Assert.Equal({"", main.Datess(0, 1)}, {ann(1).Text, ann(2).Text})
+        Ui.Pick(main, 0, 1)
+        Ui.Printed(main.PrintDocument13, main.ReviewNameDueDatesByItemToolStripMenuItem, "Yes")
+        Ui.Click(main.FormatAmberToolStripMenuItem, "3")
+        ann = main.ListView1.Items(0).SubItems
+        Assert.Equal({"", main.Datess(0, 1)}, {ann(1).Text, ann(2).Text})
+        main.Close()
+    End Sub
 End Class

@@ -21,9 +21,10 @@ Partial Public Class Form1
         Loop
 
         numitems = 0
-        ' Val gives 0 for blank or non-numeric input, and 0 cancels the search.
+        ' Val gives 0 for blank or non-numeric input, and 0, or a count outside the five terms
+        ' searched, cancels the search.
         numsearch = Val(InputBox("How many criteria items do you want to search?", "Criteia Items"))
-        If numsearch = 0 Then
+        If numsearch < 1 Or numsearch > 5 Then
             Return
         End If
         numitems = 0
@@ -111,9 +112,9 @@ Partial Public Class Form1
         Do Until numitems = ListView2.Items.Count
 
             If ansp3x = 6 Then
-                ' Both answers to the prompt match a record when it contains any one of the terms.
-                ' This branch also strips the "*" and "> " markers from Entry itself before
-                ' copying it, so the stored text changes for later searches.
+                ' Yes matches a record when it contains any one of the terms, No when it contains
+                ' all of them. This branch also strips the "*" and "> " markers from Entry itself
+                ' before copying it, so the stored text changes for later searches.
                 If Entryx(numitems).Contains(ansp) Or Entryx(numitems).Contains(ansp1) Or Entryx(numitems).Contains(ansp2) Or Entryx(numitems).Contains(ansp3) Or Entryx(numitems).Contains(ansp4) Then
 
                     ' h counts matches, so Entryxx and Trainerxx stay packed from index 0 in the
@@ -165,7 +166,7 @@ Partial Public Class Form1
             Else
                 ' Matches are copied into Entryxx as they stand, with any "*" and "> " markers
                 ' kept.
-                If Entryx(numitems).Contains(ansp) Or Entryx(numitems).Contains(ansp1) Or Entryx(numitems).Contains(ansp2) Or Entryx(numitems).Contains(ansp3) Or Entryx(numitems).Contains(ansp4) Then
+                If Entryx(numitems).Contains(ansp) And Entryx(numitems).Contains(ansp1) And Entryx(numitems).Contains(ansp2) And Entryx(numitems).Contains(ansp3) And Entryx(numitems).Contains(ansp4) Then
                     Entryxx(h) = Entry(numitems)
                     Trainerxx(h) = Trainerl(numitems)
                     h = h + 1

@@ -440,11 +440,11 @@ Partial Public Class Form1
         Dim p As Integer ' indicate number of criteria items
         Dim stringArray(0 To 5) As String ' used in search critera
         ' Val gives 0 for empty or non-numeric input, so cancelling or typing text ends the search
-        ' here.
+        ' here, as does a count outside the five criteria searched.
         p = Val(InputBox("How many criteria items do you want to search?", "Criteia Items", ""))
 
 
-        If p = 0 Then
+        If p < 1 Or p > 5 Then
             Exit Sub
         End If
         x = 0

@@ -377,7 +377,7 @@ Partial Public Class Form1
         Dim ques(5) As String
         Dim ques1(1000) As String
         t = Val(InputBox("How many criteria items do you want to search?", "Criteia Items"))
-        If t = 0 Or 2 Then
+        If t < 1 Or t > 5 Then
             Exit Sub
         Else
             x = 0

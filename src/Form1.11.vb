@@ -237,9 +237,9 @@ Partial Public Class Form1
         Pages = Math.Ceiling(ListBox1.Items.Count / 30)
 
         If _spareCounter < Pages Then
-            ' A page that is not the last one prints the next 30 entries of Listeditems,
-            ' continuing from Linesprinted.
-            Remainder = Linesprinted + 30
+            ' Each page prints the next 30 entries of Listeditems, continuing from Linesprinted,
+            ' and the last page stops at the end of the list.
+            Remainder = Math.Min(Linesprinted + 30, ListBox1.Items.Count)
 
         Else
             Remainder = ListBox2.Items.Count - Linesprinted

@@ -246,6 +246,7 @@ Partial Public Class Form1
             If Dates(Namec, Itemc) = CDate("12:00:00 AM") Then
 
                 lvt.SubItems.Add("")
+                xxxDate(Namec, Itemc) = ""
                 Namec = Namec + 1
             Else
 

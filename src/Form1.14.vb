@@ -19,8 +19,8 @@ Partial Public Class Form1
         Button23.Visible = False
         ' The range tests below use strict > and <, so each end is pushed out one day to let items
         ' dated on the picked first and last day pass.
-        Fromdate = DateTimePicker1.Value.AddDays(-1)
-        Todate = DateTimePicker2.Value.AddDays(1)
+        Fromdate = DateTimePicker1.Value.Date.AddDays(-1)
+        Todate = DateTimePicker2.Value.Date.AddDays(1)
         DateTimePicker1.Visible = True
         DateTimePicker2.Visible = True
         Button29.Visible = False
@@ -263,6 +263,7 @@ Partial Public Class Form1
         ' Second pass over the v rows collected above. It rebuilds each line from the saved copies
         ' and applies the colour.
         Dim g As Integer = 0
+        ListView2.Items.Clear()
         Do Until g = v
 
             ' Only the display copy Datesl is altered; Datessl keeps the "*" and "> " markers.
@@ -289,8 +290,8 @@ Partial Public Class Form1
                     li.SubItems(Itemc + 1).ForeColor = Color.Black
                 Else
                     Dim li As ListViewItem
-                    ' Namec is 0 after the loops, so this adds the first name in ComboBox1.
-                    li = ListView2.Items.Add(ComboBox1.Items(Namec))
+                    ' The row's own name, kept in Candidatel by the first pass.
+                    li = ListView2.Items.Add(Candidatel(g))
                     ListView2.Items.Item(g).ForeColor = Color.Red
                     li.SubItems.Add("")
                     li.UseItemStyleForSubItems = False
@@ -310,7 +311,7 @@ Partial Public Class Form1
                             lh.SubItems(Itemc + 1).ForeColor = Color.Black
                         Else
                             Dim lh As ListViewItem
-                            lh = ListView2.Items.Add(ComboBox1.Items(Namec))
+                            lh = ListView2.Items.Add(Candidatel(g))
                             ListView2.Items.Item(g).ForeColor = Color.Orange
                             lh.SubItems.Add("")
                             lh.UseItemStyleForSubItems = False
@@ -328,7 +329,7 @@ Partial Public Class Form1
                             lh.SubItems.Add(Trainerl(g))
                         Else
                             Dim lh As ListViewItem
-                            lh = ListView2.Items.Add(ComboBox1.Items(Namec))
+                            lh = ListView2.Items.Add(Candidatel(g))
                             ListView2.Items.Item(g).ForeColor = Color.Black
                             lh.SubItems.Add("")
                         End If

@@ -248,7 +248,6 @@ Partial Public Class Form1
         Dim Clear As String
         Clear = MsgBox("Confirm you want to clear all schedules, reminders and comments?", vbYesNo, "Clear All ?")
         If Clear = vbYes Then
-            Button27.Visible = False
             Button34.Visible = False
             Namec = 0
             Itemc = 0
@@ -309,8 +308,8 @@ Partial Public Class Form1
 
                     Do Until Itemc = ComboBox2.Items.Count
                         If Dates(Namec, Itemc) <> "12:00:00 AM" Then
-                            ' Red only once the due date has passed.
-                            If Dates(Namec, Itemc) < Today Then
+                            ' Red from the due date on, as in the other grid rebuilds.
+                            If Dates(Namec, Itemc) <= Today Then
                                 If Formatdate(Itemc) = "Yes" Then
                                     LI.SubItems.Add(Datess(Namec, Itemc))
                                     LI.UseItemStyleForSubItems = False
@@ -377,6 +376,8 @@ Partial Public Class Form1
             DateTimePicker1.Value = Today
 
             ComboBox2.Text = "Choose item"
+            ' Hidden after the loop, whose clearing of TextBox3 shows it again.
+            Button27.Visible = False
             Button11.Visible = False
             ListView2.Visible = False
             ListView1.Visible = True

@@ -25,10 +25,10 @@ Partial Public Class Form1
         Next
         N = 0
         ' Val gives 0 for a cancelled box or non-numeric text, and that ends the search with the
-        ' previous results left in place.
+        ' previous results left in place. So does a count outside the 1 to 5 terms the search holds.
         ee = Val(InputBox("How many criteria items do you want to search?", "Criteia Items"))
 
-        If ee = 0 Then
+        If ee < 1 Or ee > 5 Then
             Exit Sub
         End If
         N = 0
@@ -164,7 +164,7 @@ Partial Public Class Form1
                 End If
                 ee = 1
             Else
-                If Entryx(N).Contains(ansp) = True Or Entryx(N).Contains(ansp1) = True Or Entryx(N).Contains(ansp2) = True Or Entryx(N).Contains(ansp3) = True Or Entryx(N).Contains(ansp4) = True Then
+                If Entryx(N).Contains(ansp) = True And Entryx(N).Contains(ansp1) = True And Entryx(N).Contains(ansp2) = True And Entryx(N).Contains(ansp3) = True And Entryx(N).Contains(ansp4) = True Then
                     Entryxx(rr) = Entry(N)
                     Colxx(rr) = Col(N)
                     Trainerxx(rr) = (Trainerl(N))
@@ -265,7 +265,7 @@ Partial Public Class Form1
         If CriteriaPrintPageIndex < Pages Then
             Remainder = Math.Min(Linesprinted + 30, ListView7.Items.Count)
         Else
-            Remainder = ListView4.Items.Count - Linesprinted
+            Remainder = ListView7.Items.Count - Linesprinted
         End If
 
         ' Linesprinted is the row cursor. It carries over between PrintPage calls, so each page
@@ -312,9 +312,9 @@ Partial Public Class Form1
         Dim z() As String
         z = New String(1000) {}
         ' Val gives 0 for a cancelled box or non-numeric text, and that ends the search with the
-        ' previous results left in place.
+        ' previous results left in place. So does a count outside the 1 to 5 terms the search holds.
         ee = Val(InputBox("How many criteria items do you want to search?", "Criteia Items"))
-        If ee = 0 Then
+        If ee < 1 Or ee > 5 Then
             Exit Sub
         End If
         N = 0
@@ -414,7 +414,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If Entry(N).Contains(ansp) = True Or Entry(N).Contains(ansp1) = True Or Entry(N).Contains(ansp2) = True Or Entry(N).Contains(ansp3) = True Or Entry(N).Contains(ansp4) = True Then
+                If Entry(N).Contains(ansp) = True And Entry(N).Contains(ansp1) = True And Entry(N).Contains(ansp2) = True And Entry(N).Contains(ansp3) = True And Entry(N).Contains(ansp4) = True Then
                     Candidatelx(rr) = (Candidatel(N))
                     Checklx(rr) = (Checkl(N))
                     Datedonelx(rr) = (Datedonel(N))
@@ -449,9 +449,9 @@ Partial Public Class Form1
         Dim z() As String
         z = New String(1000) {}
         ' Val gives 0 for a cancelled box or non-numeric text, and that ends the search with the
-        ' previous results left in place.
+        ' previous results left in place. So does a count outside the 1 to 5 terms the search holds.
         ee = Val(InputBox("How many criteria items do you want to search?", "Criteia Items"))
-        If ee = 0 Then
+        If ee < 1 Or ee > 5 Then
             Exit Sub
         End If
         N = 0
@@ -551,7 +551,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                If Entry(N).Contains(ansp) = True Or Entry(N).Contains(ansp1) = True Or Entry(N).Contains(ansp2) = True Or Entry(N).Contains(ansp3) = True Or Entry(N).Contains(ansp4) = True Then
+                If Entry(N).Contains(ansp) = True And Entry(N).Contains(ansp1) = True And Entry(N).Contains(ansp2) = True And Entry(N).Contains(ansp3) = True And Entry(N).Contains(ansp4) = True Then
                     Candidatelx(rr) = (Candidatel(N))
                     Checklx(rr) = (Checkl(N))
                     Datedonelx(rr) = (Datedonel(N))
@@ -665,7 +665,7 @@ Partial Public Class Form1
         ' pages.
         Pages = Math.Ceiling(ListView4.Items.Count / 30)
         If BatchSize < Pages Then
-            Remainder = Linesprinted + 30
+            Remainder = Math.Min(Linesprinted + 30, ListView4.Items.Count)
         Else
             Remainder = ListView4.Items.Count - Linesprinted
         End If

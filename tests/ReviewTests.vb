@@ -382,4 +382,31 @@ Public Class ReviewTests
         Assert.Equal({"", main.Datess(0, 1)}, {ann(1).Text, ann(2).Text})
         main.Close()
     End Sub
+
+    ' The criteria searches: "No" to "either criteria?" keeps the rows holding every term; a count past
+    ' the five terms they test is refused; printing a search that found nothing prints no rows.
+    <Fact>
+    Public Sub CriteriaAnsweredNoNeedTheTermsAllAndAnEmptyResultPrintsNoRows()
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
+        Completed(main, 0, 0, 5, "Mr Smith")
+        Completed(main, 0, 1, 5, "Mr Jones")
+        Completed(main, 1, 0, 5, "Mr Smith")
+        Range(main, -1, 12)
+        Ui.Click(main.Button9)
+        Ui.Click(main.CriteriaToolStripMenuItem, "2", "Ann", "Fire", "No")
+        Assert.StartsWith("Ann  Fire", Assert.Single(main.ListView6.Items.Cast(Of ListViewItem)).Text)
+        Ui.Click(main.CriteriaToolStripMenuItem, "7")
+        Assert.Single(main.ListView6.Items)
+        Range(main, -1, 0)
+        Ui.Click(main.Button23)
+        Ui.Click(main.CriteriaToolStripMenuItem3, "2", "Ann", "Smith", "No")
+        Dim row = Assert.Single(main.ListView7.Items.Cast(Of ListViewItem))
+        Assert.Equal({"Ann", "Fire"}, {row.Text, row.SubItems(1).Text})
+        Ui.Click(main.CriteriaToolStripMenuItem3, "7")
+        Ui.Click(main.CriteriaToolStripMenuItem3, "1", "Cy", "Yes")
+        Assert.Empty(main.ListView7.Items)
+        Dim page = Ui.Printed(main.PrintDocument11, main.CriteriaToolStripMenuItem2).Single()
+        Assert.Equal(0, InkBelow(page, 55))
+        main.Close()
+    End Sub
 End Class

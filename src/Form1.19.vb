@@ -96,7 +96,9 @@ Partial Public Class Form1
 
     Private Sub Button50_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button50.Click
         ' Viewed and Currentdate both take the chosen date index. The grid is then rebuilt from
-        ' that date on, using the current Filtered flags.
+        ' that date on, using the current Filtered flags. With no date chosen there is nothing to
+        ' rebuild from.
+        If ComboBox2.SelectedIndex = -1 Then Exit Sub
         Viewed = ComboBox2.SelectedIndex
         Currentdate = ComboBox2.SelectedIndex
         Button47.Visible = False
@@ -229,15 +231,13 @@ Partial Public Class Form1
         ' call draws one page and moves Linesprinted on by up to 30.
         Pages = Math.Ceiling(ListView4.Items.Count / 30)
         ' RetryTally counts the pages already drawn in this run. While it is below Pages, the page
-        ' ends 30 lines on from where the last one stopped. With no items, Pages is 0, nothing is
-        ' drawn below the title, and the run ends after one page.
+        ' ends 30 lines on from where the last one stopped, or at the last item. With no items,
+        ' Pages is 0, nothing is drawn below the title, and the run ends after one page.
         If RetryTally < Pages Then
-            Remainder = Linesprinted + 30
+            Remainder = Math.Min(Linesprinted + 30, ListView4.Items.Count)
         Else
             Remainder = ListView4.Items.Count - Linesprinted
         End If
-        ' On the last page Linesprinted can run past the item count. Those slots were set to "" by
-        ' the print handler, so they print as blank lines.
         Do Until Linesprinted = Remainder
             e.Graphics.DrawString((Listeditems(Linesprinted)).ToString(), newFont4, Brushes.Black, Xr, Yr)
             Yr = Yr + 15
@@ -298,7 +298,7 @@ Partial Public Class Form1
         ' LimitCount is this document's own page counter. It is kept apart from RetryTally and
         ' OffsetIndex, which count pages for the other two documents.
         If LimitCount < Pages Then
-            Remainder = Linesprinted + 30
+            Remainder = Math.Min(Linesprinted + 30, ListView2.Items.Count)
         Else
             Remainder = ListView2.Items.Count - Linesprinted
         End If

@@ -216,10 +216,10 @@ Public Class Form8
         Button40.Enabled = True
         Dim j As Integer = 1
         ListView1.Items.Clear()
-        ' Every roster date is Startdate plus whole days, so this is the ComboBox2 index less
-        ' Viewed; e.g. 4th entry (index 3) with Viewed 0 gives 3. Week settings have no effect on
-        ' the "d" interval.
-        ItemTotal = (DateDiff("d", Startdate, Rosterdates(ComboBox2.SelectedIndex), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)) - Viewed
+        ' Every roster date is Startdate plus whole days, so this is the ComboBox2 index, whatever
+        ' Viewed is; e.g. 4th entry (index 3) gives 3. Week settings have no effect on the "d"
+        ' interval.
+        ItemTotal = (DateDiff("d", Startdate, Rosterdates(ComboBox2.SelectedIndex), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
         TotalSlots = (DateDiff("d", Startdate, Today(), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
 
         Dim namecx3 As Integer = ComboBox1.SelectedIndex
@@ -248,7 +248,7 @@ Public Class Form8
 
         ' ItemTotal was moved to the end of the run by the loop above and is reset so the due-item
         ' pass rewrites the same cells.
-        ItemTotal = (DateDiff("d", Startdate, Rosterdates(ComboBox2.SelectedIndex), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)) - Viewed
+        ItemTotal = (DateDiff("d", Startdate, Rosterdates(ComboBox2.SelectedIndex), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
         ListBox1.Visible = False
         ListBox1.Items.Clear()
         ListBox1.Items.Add("Items due within this period for")
@@ -288,7 +288,7 @@ Public Class Form8
         Loop
         i1 = 0
 
-        ItemTotal = (DateDiff("d", Startdate, Rosterdates(ComboBox2.SelectedIndex), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)) - Viewed
+        ItemTotal = (DateDiff("d", Startdate, Rosterdates(ComboBox2.SelectedIndex), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
 
 
 
@@ -662,8 +662,7 @@ skipov:
     End Sub
 
     ''' <summary>
-    ''' Makes the chosen date the first shown column; Viewed also offsets new entries in Button40
-    ''' and the first printed column.
+    ''' Makes the chosen date the first shown column; Viewed also sets the first printed column.
     ''' </summary>
     Private Sub Button47_Click(sender As Object, e As EventArgs) Handles Button47.Click
         Viewed = ComboBox2.SelectedIndex

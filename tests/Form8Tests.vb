@@ -254,6 +254,18 @@ Public Class Form8Tests
     End Sub
 
     <Fact>
+    Public Sub EnterInARosterShownFromALaterDayGoesToTheChosenDay()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "form8viewed.rof")
+        ' One name's roster from 5 March, saved while shown from its fourth day (Viewed 3).
+        IO.File.WriteAllText(path, "#2024-03-05#,"""",3,0,0," & String.Concat(Enumerable.Repeat(""""","""",", 32)))
+        Dim f = Roster("Ann")
+        Ui.Click(f.OpenToolStripMenuItem1, path)
+        Enter(f, 0, 5, "AB", 1, "Red")
+        Assert.Equal("10/3", f.ListView1.Columns(3).Text)
+        Assert.Equal("AB", f.ListView1.Items(0).SubItems(3).Text)
+    End Sub
+
+    <Fact>
     Public Sub EnterChecksTrainingItemsPastTheDateColumnCount()
         Dim f = Roster("Ann")
         ' 40 items as Add Item leaves them; the 36th is due.

@@ -1253,7 +1253,7 @@ skipov:
         ' Every "*" is stripped first, so repeated refreshes do not pile up marks.
         Do Until Namecx = FirstComboSelection
             Do Until ItemTotal = ComboBox2.Items.Count
-                If Candidatesros(Namecx, ItemTotal).Contains("*") Then
+                If If(Candidatesros(Namecx, ItemTotal), "").Contains("*") Then
                     Candidatesros(Namecx, ItemTotal) = Candidatesros(Namecx, ItemTotal).Replace("*", "")
                 End If
                 ItemTotal += 1
@@ -1275,7 +1275,8 @@ skipov:
                     If Dates(Namecx, i) = "12:00:00 AM" Then
                     Else
                         Do Until ItemTotal = ComboBox2.Items.Count
-                            Candidatesros(Namecx, ItemTotal) = Candidatesros(Namecx, ItemTotal) + "*"
+                            ' "#ERROR 448#" is a cell never set, marked as an empty one.
+                            Candidatesros(Namecx, ItemTotal) = Replace(Candidatesros(Namecx, ItemTotal), "#ERROR 448#", "") + "*"
                             ItemTotal += 1
                         Loop
                         ItemTotal = 0

@@ -254,6 +254,18 @@ Public Class Form8Tests
     End Sub
 
     <Fact>
+    Public Sub RefreshWorksForNamesWhoseDaysWereNeverSet()
+        main = Ui.MainWindow()
+        ' As Form1 sets them for names loaded from a file, without Add Name's cells.
+        LeftList(0) = "Ann"
+        FirstComboSelection = 1
+        Dim f = OpenRoster()
+        Start(f)
+        Ui.Click(f.RefreshToolStripMenuItem)
+        Assert.Equal("Ann", Names(f))
+    End Sub
+
+    <Fact>
     Public Sub EnterInARosterShownFromALaterDayGoesToTheChosenDay()
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "form8viewed.rof")
         ' One name's roster from 5 March, saved while shown from its fourth day (Viewed 3).

@@ -234,7 +234,7 @@ Public Class Form8
         ' left as it was; otherwise the whole run gets text and colour.
         If ComboBox3.SelectedIndex = 0 Then
             Candidatesros(namecx3, ItemTotal) = TextBox6.Text
-
+            itemmx = ItemTotal + 1
 
         Else
             Do Until ItemTotal = itemmx
@@ -268,9 +268,11 @@ Public Class Form8
                     ' itemmx, so a later due item for the same name adds only a ListBox1 line.
                     Do Until ItemTotal = itemmx
                         Candidatesros(namecx3, ItemTotal) = TextBox6.Text + "*"
-                        Clrtext(namecx3, ItemTotal) = ComboBox4.Text
+                        If ComboBox3.SelectedIndex <> 0 Then
+                            Clrtext(namecx3, ItemTotal) = ComboBox4.Text
 
-                        CellColors(namecx3, ItemTotal) = Color.FromName(ComboBox4.Text)
+                            CellColors(namecx3, ItemTotal) = Color.FromName(ComboBox4.Text)
+                        End If
                         ItemTotal += 1
                     Loop
 
@@ -665,6 +667,10 @@ skipov:
     ''' Makes the chosen date the first shown column; Viewed also sets the first printed column.
     ''' </summary>
     Private Sub Button47_Click(sender As Object, e As EventArgs) Handles Button47.Click
+        If ComboBox2.SelectedIndex = -1 Then
+            MsgBox("Select a date", vbOKOnly, "Date Selection")
+            Exit Sub
+        End If
         Viewed = ComboBox2.SelectedIndex
 
         Currentdate = ComboBox2.SelectedIndex

@@ -66,7 +66,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
-        TextBox6.Text = ListView1.FocusedItem.Index
+        If ListView1.FocusedItem IsNot Nothing Then TextBox6.Text = ListView1.FocusedItem.Index
     End Sub
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Randomize()

@@ -29,6 +29,9 @@ Partial Public Class Form1
                     ' old due date as the base, so early renewal loses no time. No (7) bases it on
                     ' the completion date.
                     answer = CInt(MsgBox("Enter " & Validity(ComboBox2.SelectedIndex) & " " & Interval(ComboBox2.SelectedIndex) & "s from previously entered due date: " & Datess(namenumber, citemnumber) & " ?", MsgBoxStyle.YesNo, "Date Entry"))
+                Else
+                    ' Completing on or after the due date renews from the completion date.
+                    answer = 7
                 End If
 
             Else
@@ -45,9 +48,8 @@ Partial Public Class Form1
             Sheddetails(namenumber, citemnumber) = ""
             Sheddetailsx(namenumber, citemnumber) = ""
             SchDate(namenumber, citemnumber) = InputBox("Who completed this item and any details", "Training Details")
-            ' Only a No reply or an empty cell reach this branch. When the completion date is on
-            ' or after the old due date no question is asked, answer stays unset and does not
-            ' equal 7, so the old due date stays the base.
+            ' A No reply, a completion on or after the old due date, or an empty cell reach this
+            ' branch; only a Yes keeps the old due date as the base.
             If answer = 7 Then
                 Dates(namenumber, citemnumber) = DateTimePicker1.Value
             Else
@@ -298,7 +300,7 @@ Partial Public Class Form1
 
             ' The date picker and Enter button appear only once both a name and an item are
             ' chosen. Button16 also needs Done to be 0.
-            If ComboBox2.Text <> "Choose item" Then
+            If ComboBox2.Text <> "Choose item" And ComboBox2.SelectedIndex <> -1 Then
                 Label3.Visible = True
                 DateTimePicker1.Visible = True
                 DateTimePicker1.Value = Today

@@ -432,7 +432,7 @@ Partial Public Class Form1
             Button7.Enabled = True
             ' A name is already chosen, so the date entry is shown and reset to today ready for a
             ' new record.
-            If ComboBox1.Text <> "Choose name" Then
+            If ComboBox1.Text <> "Choose name" And ComboBox1.SelectedIndex <> -1 Then
                 Label3.Visible = True
                 DateTimePicker1.Visible = True
                 DateTimePicker1.Value = Today

@@ -83,6 +83,7 @@ Partial Public Class Form1
                 End While
                 Itemc = 0
                 Namestatus(Insertname) = 0
+                Candidate(Insertname) = Inputname
                 Nameitemcount = 0
                 Selected = 0
 
@@ -253,6 +254,7 @@ Partial Public Class Form1
                 End While
                 Namec = 0
                 Itemstatus(Insertitem) = 0
+                Check(Insertitem) = Itemname
                 Itemcount = 0
                 Selected = 0
 

@@ -376,7 +376,7 @@ Partial Public Class Form1
         Fromdate = DateTimePicker1.Value.AddDays(1)
         ' With an item chosen, picking a start date moves the end picker by that item's validity.
         ' For example, 1 March plus 12 months gives 1 March of the next year.
-        If Not ComboBox2.Text = "Choose item" Then
+        If Not ComboBox2.Text = "Choose item" And ComboBox2.SelectedIndex <> -1 Then
             ' Both capitalisations of the interval are accepted.
             If Interval(ComboBox2.SelectedIndex) = "Month" Or Interval(ComboBox2.SelectedIndex) = "month" Then
                 DateTimePicker2.Value = DateTimePicker1.Value.AddMonths(Validity(ComboBox2.SelectedIndex))

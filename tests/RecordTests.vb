@@ -305,4 +305,57 @@ Public Class RecordTests
         Assert.Equal(1, main.ComboBox1.Items.Count)
         main.Close()
     End Sub
+
+    <Fact>
+    Public Sub LateCompletionRenewsFromTheCompletionDate()
+        Dim main = Ui.Window("Alice", "First Aid")
+        Enter(main, 0, 0, #3/10/2025#)
+        Enter(main, 0, 0, #12/1/2026#)
+        Assert.Equal(#12/1/2027#, Module1.Dates(0, 0))
+        Assert.Equal("1/12/2027", Cell(main, 0, 0))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ATypedNameOrItemOffersNoEntryUntilOneIsChosen()
+        Dim main = Ui.Window("Alice", "First Aid")
+        main.ComboBox2.Text = "First"
+        Ui.Choose(main.ComboBox1, 0)
+        Assert.False(main.Button1.Visible)
+        main.Close()
+        main = Ui.Window("Alice", "First Aid")
+        main.ComboBox1.Text = "Ali"
+        Ui.Choose(main.ComboBox2, 0)
+        Assert.False(main.Button1.Visible)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SelectingAGridRowIsHarmless()
+        Dim main = Ui.Window("Alice,Bob", "First Aid")
+        Ui.Run(Sub() main.ListView1.Items(1).Selected = True)
+        Assert.True(main.ListView1.Items(1).Selected)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub InsertedNameAndItemPrintUnderTheirOwnNames()
+        Dim main = Ui.Window("Alice,Bob", "First Aid,CPR")
+        Enter(main, 0, 0, #3/10/2025#)
+        Enter(main, 1, 1, #3/10/2025#)
+        Ui.Choose(main.ComboBox1, 0)
+        Ui.Click(main.EditNameToolStripMenuItem1)
+        Ui.Click(main.Button6, "Carol")
+        Ui.Pick(main, 1, 0)
+        Ui.Printed(main.PrintDocument13, main.ReviewNameDueDatesByItemToolStripMenuItem, "Yes")
+        Assert.Equal({"Carol", "Alice", "Bob"}, main.Entry.Take(3))
+        Ui.Click(main.Button35)
+        Ui.Choose(main.ComboBox2, 0)
+        Ui.Click(main.EditItemToolStripMenuItem1)
+        Ui.Click(main.Button7, "Gas", "Yes", "12", "Yes")
+        Ui.Pick(main, 1, 0)
+        Ui.Printed(main.PrintDocument4, main.PrintLicenseCopyToolStripMenuItem, "Yes")
+        Assert.Equal({"Gas", "First Aid", "CPR"}, main.Entry.Take(3))
+        main.Close()
+    End Sub
 End Class

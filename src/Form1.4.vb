@@ -322,11 +322,13 @@ Partial Public Class Form1
             MsgBox("There are no items due within this time period.", , "No Items Due")
         End If
         Searchlist = "Future"
-        DateTimePicker1.Visible = False
-        DateTimePicker2.Visible = False
-        Label3.Visible = False
-        Label5.Visible = False
-        Button9.Visible = False
+        If Trainerccc <> 0 Then
+            DateTimePicker1.Visible = False
+            DateTimePicker2.Visible = False
+            Label3.Visible = False
+            Label5.Visible = False
+            Button9.Visible = False
+        End If
 
     End Sub
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -348,13 +350,14 @@ Partial Public Class Form1
         ' The cut-off is today plus the entered days. For 14 days from 10 May it is 24 May, and
         ' the strict test below lists items after today and before that day.
         datessz = datessz.AddDays(datex)
+        ListView2.Items.Clear()
         ' Like the range search, this relies on Namec and Itemc starting at 0 and resets them
         ' afterwards.
         While Namec <> ComboBox1.Items.Count
             While Itemc <> ComboBox2.Items.Count
                 If Dates(Namec, Itemc) <> "12:00:00 AM" Then
-                    ' Only dates strictly before today count as expired in this search.
-                    If Dates(Namec, Itemc) < Today Then
+                    ' As in the range search, an item dated today counts as expired.
+                    If Dates(Namec, Itemc) <= Today Then
                         ListView2.Visible = True
                         Candidate(Namec) = ComboBox1.Items(Namec)
                         Check(Itemc) = ComboBox2.Items(Itemc)

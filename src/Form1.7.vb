@@ -396,8 +396,8 @@ Partial Public Class Form1
     Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         Dim n As Integer
         'Clear Searchlist
-        n = 0
-        ' n is incremented before use, so this clears indexes 1 through 1000.
+        n = -1
+        ' n is incremented before use, so this clears indexes 0 through 1000.
         While Not n = 1000
             n = n + 1
             Candidatel(n) = ""

@@ -171,6 +171,11 @@ bail2:
         i = ComboBox1.SelectedIndex
         j = ComboBox2.SelectedIndex
 
+        If ComboBox1.Text = "Choose name" Or ComboBox2.Text = "Choose item" Then ' making sure the right selections are made
+            MsgBox("You must select a name and item from the drop down boxes.", , "Make a selection")
+            Exit Sub
+        End If
+
         ' Done = 0 removes only the scheduled details and keeps the expiry and done date. Any
         ' other value clears the whole record.
         If Done = 0 Then ' Deleting details 
@@ -197,11 +202,6 @@ bail2:
 
             Else
                 Exit Sub  ' in case the user later rethinks
-            End If
-
-            If ComboBox1.Text = "Choose name" Or ComboBox2.Text = "Choose item" Then ' making sure the right selections are made
-                MsgBox("You must select a name and item from the drop down boxes.", , "Make a selection")
-                Exit Sub
             End If
 
         Else

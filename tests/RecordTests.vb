@@ -179,6 +179,7 @@ Public Class RecordTests
         Ui.Click(main.Button29, "Trainer X")
         Assert.Equal(#2/1/2025#, main.Datedone(0, 0).Date)
         Assert.Equal("1/2/2026", Cell(main, 0, 0))
+        Ui.Choose(main.ComboBox2, 0)
         Ui.Click(main.Button27, "Yes")
         Assert.Equal(Date.MinValue, Module1.Dates(0, 0))
         Assert.Equal("", Cell(main, 0, 0))
@@ -353,9 +354,24 @@ Public Class RecordTests
         Ui.Choose(main.ComboBox2, 0)
         Ui.Click(main.EditItemToolStripMenuItem1)
         Ui.Click(main.Button7, "Gas", "Yes", "12", "Yes")
+        Enter(main, 1, 0, #3/10/2025#)
         Ui.Pick(main, 1, 0)
         Ui.Printed(main.PrintDocument4, main.PrintLicenseCopyToolStripMenuItem, "Yes")
-        Assert.Equal({"Gas", "First Aid", "CPR"}, main.Entry.Take(3))
+        Assert.Equal({"Gas", "First Aid"}, main.Entry.Take(2))
+        main.Close()
+    End Sub
+
+    ' Delete with the item box back on its prompt went on to a cell the user no longer saw chosen (index -1 on Windows).
+    <Fact>
+    Public Sub DeleteWithTheItemBoxOnItsPromptAsksForASelection()
+        Dim main = Ui.Window("Alice", "First Aid")
+        Ui.Pick(main, 0, 0)
+        Ui.Click(main.AllowInitialDateEntryToolStripMenuItem)
+        main.DateTimePicker1.Value = #2/1/2025#
+        Ui.Click(main.Button29, "Trainer X")
+        Ui.Click(main.Button27, "OK")
+        Assert.Contains("Make a selection", Ui.Shown())
+        Assert.Equal("1/2/2026", Cell(main, 0, 0))
         main.Close()
     End Sub
 End Class

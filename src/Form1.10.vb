@@ -248,7 +248,7 @@ bail2:
 
                 Do Until Itemc = ComboBox2.Items.Count
                     If Dates(Namec, Itemc) <> CDate("12:00:00 AM") Then
-                        If Dates(Namec, Itemc) < Today Then
+                        If Dates(Namec, Itemc) <= Today Then
                             If Formatdate(Itemc) = "Yes" Then
                                 item.SubItems.Add(Datess(Namec, Itemc))
                                 item.UseItemStyleForSubItems = False
@@ -324,6 +324,7 @@ bail2:
     Private Sub PrintLicenseCopyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintLicenseCopyToolStripMenuItem.Click
 
         Dim y As String
+        Dim Printrow As Integer
         Dim newList(1000, 1000) As String
         SaveToolStripMenuItem.Enabled = False 'In case it being printed is a worker with recent changes
 
@@ -351,13 +352,13 @@ bail2:
                 End If
 
                 If Datess(Namec, Itemc).Contains("> ") Then
-                    newList(Namec, Itemc) = Replace(Datess(Namec, Itemc), "> ", "", , , vbBinaryCompare)
+                    newList(Namec, Itemc) = Replace(newList(Namec, Itemc), "> ", "", , , vbBinaryCompare)
                 End If
 
 
-                ' Colour rules match the main list: red before today, orange inside the warning
+                ' Colour rules match the main list: red up to today, orange inside the warning
                 ' window, green beyond it.
-                If Dates(Namec, Itemc) < Today Then
+                If Dates(Namec, Itemc) <= Today Then
                     item.SubItems.Add(newList(Namec, Itemc))
                     item.UseItemStyleForSubItems = False
                     item.SubItems(1).ForeColor = Color.Red
@@ -376,18 +377,23 @@ bail2:
                 Itemc = Itemc + 1
             End If
         Loop
+        Itemc = 0
 
 
         y = MsgBox("Do you want to print a copy?", 4, "Print")
         If y = 6 Then
             Linesprinted = 0
-            ' Entry and Entry2 are filled by item position for every item, including items with no
-            ' date.
+            ' Entry and Entry2 are filled from index 0 with the items that have a date, the rows of
+            ' ListView3.
             Do Until Linesprinted = ComboBox2.Items.Count
-                Entry(Linesprinted) = Check(Linesprinted)
-                Entry2(Linesprinted) = xxxDate(Namec, Linesprinted)
+                If Dates(Namec, Linesprinted) <> CDate("12:00:00 AM") Then
+                    Entry(Printrow) = Check(Linesprinted)
+                    Entry2(Printrow) = xxxDate(Namec, Linesprinted)
+                    Printrow = Printrow + 1
+                End If
                 Linesprinted = Linesprinted + 1
             Loop
+            Namec = 0
             ' PrintPage resumes from Linesprinted, so it has to be 0 before printing starts.
             Linesprinted = 0 ' Resetting the value of linesprinted since it had to be varied since a while loop was used rather than a for statement
 
@@ -401,6 +407,7 @@ bail2:
             End If
 
         Else
+            Namec = 0
             Exit Sub
         End If
 

@@ -409,4 +409,20 @@ Public Class ReviewTests
         Assert.Equal(0, InkBelow(page, 55))
         main.Close()
     End Sub
+
+    ' The item due dates printout left out the last dated item of a name with an undated one before
+    ' it, and the review left the shared counters on that name, so the next grid rebuild lost rows.
+    <Fact>
+    Public Sub ItemDueDatesPrintoutListsTheItemsShownAndLeavesTheGridWhole()
+        Dim main = Ui.Window("Ann,Bob", "Fire,Gas")
+        Due(main, 1, 1, 6)
+        Ui.Choose(main.ComboBox1, 1)
+        Dim page = Ui.Printed(main.PrintDocument4, main.PrintLicenseCopyToolStripMenuItem, "Yes").Single()
+        Assert.Equal("Gas", Assert.Single(main.ListView3.Items.Cast(Of ListViewItem)).Text)
+        Assert.True(InkBelow(page, 55) > 0)
+        Ui.Click(main.FormatAmberToolStripMenuItem, "1")
+        Assert.Equal({"Ann", "Bob"}, main.ListView1.Items.Cast(Of ListViewItem).Select(Function(r) r.Text))
+        Assert.NotEqual("", main.ListView1.Items(1).SubItems(2).Text)
+        main.Close()
+    End Sub
 End Class

@@ -710,7 +710,7 @@ Partial Public Class Form1
         Dim x As Integer
         Dim y As Integer
 
-        ' Only one page is produced per print. Every ListView2 row is drawn on it, 15 units apart.
+        ' ListView2 rows are drawn 30 to a page, 15 units apart, from Linesprinted on.
         e.HasMorePages = False
         Dim TotalPage As Integer
         mPageNumber += 1
@@ -743,6 +743,7 @@ Partial Public Class Form1
 
         Dim pr As ListViewItem
         For Each pr In ListView2.Items
+            If pr.Index < Linesprinted Or pr.Index >= Linesprinted + 30 Then Continue For
 
             e.Graphics.DrawString(pr.Text.ToString, Font4, Brushes.Black, x, y)
             x = x + 400
@@ -752,7 +753,9 @@ Partial Public Class Form1
             x = 30
 
         Next
-
+        Linesprinted = Linesprinted + 30
+        If Linesprinted < ListView2.Items.Count Then e.HasMorePages = True Else Linesprinted = 0
+        Font1.Dispose() : Font2.Dispose() : Font3.Dispose() : Font4.Dispose()
 
     End Sub
 

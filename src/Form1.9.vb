@@ -154,9 +154,10 @@ Partial Public Class Form1
         rowspace = 0
 
 
-        ' All rows go on one page, 15 units apart, because HasMorePages is never set. The text
-        ' columns sit at x 30, 430 and 530.
+        ' Rows go 30 to a page, 15 units apart, from Linesprinted on. The text columns sit at x
+        ' 30, 430 and 530.
         For Each itm As ListViewItem In ListView4.Items
+            If itm.Index < Linesprinted Or itm.Index >= Linesprinted + 30 Then Continue For
 
             e.Graphics.DrawString(itm.Text.ToString, drFontText, Brushes.Black, xpos, ypos)
             xpos = xpos + 400
@@ -166,6 +167,9 @@ Partial Public Class Form1
             ypos = ypos + 15
             xpos = 30
         Next
+        Linesprinted = Linesprinted + 30
+        If Linesprinted < ListView4.Items.Count Then e.HasMorePages = True Else Linesprinted = 0
+        drFont.Dispose() : drFontTitle.Dispose() : drFontHead.Dispose() : drFontText.Dispose()
         Exit Sub
 
     End Sub
@@ -194,17 +198,17 @@ Partial Public Class Form1
         ' 1.
         Pages = Math.Ceiling(ListBox2.Items.Count / 30)
 
-        ' Remainder is the index this page's loop stops before; pages other than the last take a
-        ' bound 30 lines past where the previous page stopped.
+        ' Remainder is the index this page's loop stops before: 30 lines past where the previous
+        ' page stopped, or the end of the list.
         If PendingTally < Pages Then
-            Remainder = Linesprinted + 30
+            Remainder = Math.Min(Linesprinted + 30, ListBox2.Items.Count)
         Else
-            Remainder = ListBox2.Items.Count - Linesprinted
+            Remainder = ListBox2.Items.Count
         End If
         ' Linesprinted and PendingTally live on the form rather than in this method because
         ' PrintPage is raised once per page, and each call must resume where the previous page
         ' stopped.
-        While Not Linesprinted = Remainder - 1
+        While Not Linesprinted = Remainder
             e.Graphics.DrawString(ListBox2.Items(Linesprinted).ToString, drFontText, Brushes.Black, xpos, ypos)
 
             Rowsprinted = Rowsprinted + 1
@@ -224,6 +228,7 @@ Partial Public Class Form1
             PendingTally = 0
             Linesprinted = 0
         End If
+        drFont.Dispose() : drFontTitle.Dispose() : drFontHead.Dispose() : drFontText.Dispose() : myPen.Dispose()
 
     End Sub
 
@@ -362,7 +367,7 @@ Partial Public Class Form1
 
                         'The following items for date comparison are rewritten from scratch to solve the problem for browse name of not illustrating the final date
 
-                        If Dates(Namec, Itemc) < Today Then
+                        If Dates(Namec, Itemc) <= Today Then
 
                             If Formatdate(Itemc) = "Yes" Then
                                 lvi.SubItems.Add(Datess(Namec, Itemc))
@@ -379,7 +384,7 @@ Partial Public Class Form1
                             ' Orange when today falls strictly inside the WarningMonths before the
                             ' due date. With WarningMonths = 2, a due date one month away is
                             ' orange and three months away is green. A due date of today is
-                            ' neither before nor after today, so it is green.
+                            ' red above.
                             If Today > Dates(Namec, Itemc).AddMonths(-WarningMonths) And Today < Dates(Namec, Itemc) Then
 
                                 If Formatdate(Itemc) = "Yes" Then
@@ -588,7 +593,7 @@ Partial Public Class Form1
                 While Not Itemc = ComboBox2.Items.Count
 
                     If Dates(Namec, Itemc) <> CDate("12:00:00 AM") Then
-                        If Dates(Namec, Itemc) < Today Then
+                        If Dates(Namec, Itemc) <= Today Then
 
                             If Formatdate(Itemc) = "Yes" Then
                                 lvi.SubItems.Add(Datess(Namec, Itemc))

@@ -9,9 +9,9 @@ Partial Public Class Form1
         Dim dx(1000) As String
 
         ' Val returns 0 for blank or non-numeric input, so cancelling the box ends the search
-        ' here.
+        ' here, as does a count outside 1 to 5.
         s = Val(InputBox("How many criteria items do you want to search?", "Criteia Items"))
-        If s = 0 Then
+        If s < 1 Or s > 5 Then
             Exit Sub
         End If
 
@@ -216,14 +216,14 @@ Partial Public Class Form1
                     dx(i) = dx(i).Replace("> ", "")
 
                     If ansp3x = 6 Then
-                        If Entry(i).Contains(ansp) Or Entry(i).Contains(ansp1) Or Entry(i).Contains(ansp2) Or Entry(i).Contains(ansp3) Or Entry(i).Contains(ansp4) Then
+                        If Entryx(i).Contains(ansp) Or Entryx(i).Contains(ansp1) Or Entryx(i).Contains(ansp2) Or Entryx(i).Contains(ansp3) Or Entryx(i).Contains(ansp4) Then
                             ListBox1.Items.Add(dx(i))
                         Else
                         End If
                         i = i + 1
 
                     Else
-                        If Entry(i).Contains(ansp) And Entry(i).Contains(ansp1) And Entry(i).Contains(ansp2) And Entry(i).Contains(ansp3) And Entry(i).Contains(ansp4) Then
+                        If Entryx(i).Contains(ansp) And Entryx(i).Contains(ansp1) And Entryx(i).Contains(ansp2) And Entryx(i).Contains(ansp3) And Entryx(i).Contains(ansp4) Then
                             ListBox1.Items.Add(dx(i))
                         Else
                         End If

@@ -33,8 +33,8 @@ Partial Public Class Form1
         ' The range is widened by one day on each side so the strict > and < tests below still
         ' take in both picked days. A range of 1 Mar to 31 Mar gives Fromdate 28 or 29 Feb and
         ' Todate 1 Apr, so an item dated 31 Mar is listed.
-        Fromdate = DateTimePicker1.Value.AddDays(-1)
-        Todate = DateTimePicker2.Value.AddDays(1)
+        Fromdate = DateTimePicker1.Value.Date.AddDays(-1)
+        Todate = DateTimePicker2.Value.Date.AddDays(1)
         DateTimePicker1.Visible = True
         DateTimePicker2.Visible = True
         Button29.Visible = False
@@ -259,7 +259,7 @@ Partial Public Class Form1
             Sortarray(Gggg) = Datessl(Gggg)
             ' The shown date drops the "*" and "> " markers, but Datessl keeps them.
             If Datessl(Gggg).Contains("*") Then Sortarray(Gggg) = Replace(Datessl(Gggg), "*", "")
-            If Datessl(Gggg).Contains("> ") Then Sortarray(Gggg) = Replace(Datessl(Gggg), "> ", "")
+            If Datessl(Gggg).Contains("> ") Then Sortarray(Gggg) = Replace(Sortarray(Gggg), "> ", "")
             If Dateline(Gggg) <= Today Then
                 If Trainerl(Gggg) <> "#ERROR 448#" Then
                     Dim LVx = ListView2.Items.Add(Candidatel(Gggg) & "  " & Checkl(Gggg) & "  " & Sortarray(Gggg) & "  " & Expiredl(Gggg))

@@ -425,8 +425,8 @@ Partial Public Class Form1
             ' Widening the range by one day on each side lets completions on the chosen first and
             ' last days pass the strict comparisons below. For example, 1 to 31 March becomes
             ' bounds of 28 February and 1 April.
-            Fromdate = DateTimePicker1.Value.AddDays(-1)
-            Todate = DateTimePicker2.Value.AddDays(1)
+            Fromdate = DateTimePicker1.Value.Date.AddDays(-1)
+            Todate = DateTimePicker2.Value.Date.AddDays(1)
             DateTimePicker1.Visible = False
             DateTimePicker2.Visible = False
             Button22.Visible = False

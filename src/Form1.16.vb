@@ -195,9 +195,9 @@ Partial Public Class Form1
         Dim [ON] As Integer, TX As Integer
         Dim Items(1000) As String
 
-        ' A non-numeric or empty reply gives 0 and cancels.
+        ' A non-numeric or empty reply gives 0 and cancels, as does a count outside 1 to 5.
         Can = Val(InputBox("How many criteria items do you want to search?", "Criteia Items"))
-        If Can = 0 Then
+        If Can < 1 Or Can > 5 Then
             Exit Sub
         End If
         [ON] = 0
@@ -349,9 +349,12 @@ Partial Public Class Form1
         Loop
         X = 2
         y = ListBox1.Items.Count
-        ' An empty answer, including Cancel, is contained in every line. Every row is then
-        ' removed, and only the heading and spacer remain.
+        ' An empty answer, including Cancel, is contained in every line, so it leaves the list
+        ' untouched.
         Exclude = InputBox("What would you like to exclude?", "Exclude")
+        If Exclude = "" Then
+            Exit Sub
+        End If
         ListBox1.Items.Clear()
         ListBox1.Items.Add(Begin)
         ListBox1.Items.Add("")

@@ -425,4 +425,15 @@ Public Class ReviewTests
         Assert.NotEqual("", main.ListView1.Items(1).SubItems(2).Text)
         main.Close()
     End Sub
+
+    ' The list's Criteria holds five terms: a larger count cancels, as 0 does, and leaves the list.
+    <Fact>
+    Public Sub ListCriteriaCountAboveFiveLeavesTheList()
+        Dim main = Ui.Window("Ann", "Fire")
+        Due(main, 0, 0, -1)
+        Ui.Click(main.ReviewExpiredItemsToolStripMenuItem)
+        Ui.Click(main.CriteriaToolStripMenuItem1, "7")
+        Assert.Equal(3, main.ListBox1.Items.Count)
+        main.Close()
+    End Sub
 End Class

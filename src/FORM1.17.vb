@@ -4,6 +4,10 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub Button43_Click(sender As Object, e As EventArgs) Handles Button43.Click
+        If ComboBox1.SelectedIndex = -1 Then
+            MsgBox("Select a name", , "Name Selection")
+            Exit Sub
+        End If
         Filtered(ComboBox1.SelectedIndex) = 0
         Dim RecalcDay As Integer = 0
         Dim Recalc As Integer

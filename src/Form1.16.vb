@@ -382,7 +382,7 @@ Partial Public Class Form1
             MsgBox("Save details to a file first.", MsgBoxStyle.OkOnly, "Save To File")
             Exit Sub
         End If
-        If ComboBox1.Text = "Choose name" Then
+        If ComboBox1.Text = "Choose name" Or ComboBox1.SelectedIndex = -1 Then
             MsgBox("Choose a name from the drop down list.", MsgBoxStyle.OkOnly, "Choose Name")
             Exit Sub
         End If
@@ -502,7 +502,7 @@ Partial Public Class Form1
             MsgBox("Save details to a file first.", MsgBoxStyle.OkOnly, "Save To File")
             Exit Sub
         End If
-        If ComboBox2.Text = "Choose item" Then
+        If ComboBox2.Text = "Choose item" Or ComboBox2.SelectedIndex = -1 Then
             MsgBox("Choose an item from the drop down list.", MsgBoxStyle.OkOnly, "Choose Item")
             Exit Sub
         End If

@@ -409,8 +409,9 @@ Partial Public Class Form1
 
     Private Sub Button48_Click(sender As Object, e As EventArgs) Handles Button48.Click
         Dim omega, Alpha As Integer
-        ' The placeholder text means no name is chosen, so nothing is filtered.
-        If ComboBox1.Text <> "Choose name" Then
+        ' The placeholder text, or a typed name not on the list, means no name is chosen, so
+        ' nothing is filtered.
+        If ComboBox1.Text <> "Choose name" And ComboBox1.SelectedIndex <> -1 Then
             ' With a filter on, Button49 takes this button's place at 355 and this one moves to
             ' 399. Unfilter moves it back.
             Button48.Left = 399

@@ -124,4 +124,24 @@ Public Class FileTests
         IO.File.Delete(file)
         Return opened
     End Function
+
+    ' A name or item typed into its box that is not on the list is refused as no choice is.
+    <Fact>
+    Public Sub ATypedNameOrItemNotOnTheListIsRefused()
+        Dim opened = Reopen(Ui.Window("Alice", "First Aid"))
+        opened.ComboBox1.Text = "Zed"
+        opened.ComboBox2.Text = "Zed"
+        Ui.Click(opened.StatusToolStripMenuItem, "OK")
+        Assert.Contains("Choose a name", Ui.Shown())
+        Ui.Click(opened.StatusToolStripMenuItem1, "OK")
+        Assert.Contains("Choose an item", Ui.Shown())
+        ' The in-window roster's filter buttons, shown here in place of its lost menu.
+        For Each b In {opened.Button48, opened.Button43}
+            b.Visible = True
+            Ui.Click(b, "OK")
+            Assert.Contains("Select a name", Ui.Shown())
+        Next
+        Assert.Equal({"Alice"}, opened.ComboBox1.Items.Cast(Of String)())
+        opened.Close()
+    End Sub
 End Class

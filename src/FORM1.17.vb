@@ -224,7 +224,8 @@ Partial Public Class Form1
         Dim i As Integer
         i = Viewed
         Dim c As Integer
-        c = i + 31
+        ' 31 days from Viewed, but no further than the 32 roster dates.
+        c = Math.Min(i + 31, 32)
         Dim v As Integer
         v = Name + 31
 
@@ -312,6 +313,10 @@ Partial Public Class Form1
                 Name = 0
             End If
         End If
+        MyFont.Dispose()
+        MyFont2.Dispose()
+        ItemHead.Dispose()
+        ItemHd.Dispose()
     End Sub
     Private Sub Form1_CursorChanged(sender As Object, e As EventArgs) Handles Me.CursorChanged
 
@@ -391,6 +396,10 @@ Partial Public Class Form1
     Private Sub Button44_Click(sender As Object, e As EventArgs) Handles Button44.Click
         Dim s As Integer = 0
 
+        If ComboBox2.SelectedIndex = -1 Then
+            MsgBox("Select a date", , "Date Selection")
+            Exit Sub
+        End If
         Viewed = ComboBox2.SelectedIndex
         List = Viewed
         ListView5.Columns.Clear()

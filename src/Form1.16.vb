@@ -9,11 +9,11 @@ Partial Public Class Form1
     Private Sub Button40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button40.Click
         Dim datef As String, Y As Integer, Z As Integer, w As Integer
         Dim x As Integer, t As Integer, ans$
-        If ComboBox1.Text = "Choose name" Then
+        If ComboBox1.Text = "Choose name" Or ComboBox1.SelectedIndex = -1 Then
             MsgBox("Select a name", MsgBoxStyle.OkCancel, "Name Selection")
             Exit Sub
         End If
-        If ComboBox2.Text = "Choose date" Then
+        If ComboBox2.Text = "Choose date" Or ComboBox2.SelectedIndex = -1 Then
             MsgBox("Select a date", MsgBoxStyle.OkCancel, "Date Selection")
             Exit Sub
         End If
@@ -69,9 +69,10 @@ Partial Public Class Form1
             If ListView1.Columns.Count = t Then
                 Exit Do
             End If
-            ' An item counts as due when its date is on or before the roster date at the end of
-            ' the period. A zero Date means no date is recorded, so that item is skipped.
-            If Dates(Z, t) <= (Rosterdates(ItemTotal + Val(TextBox8.Text))) Then
+            ' An item counts as due when its date is on or before the date just after the period,
+            ' which may lie past the last roster date. A zero Date means no date is recorded, so
+            ' that item is skipped.
+            If Dates(Z, t) <= (Rosterdates(ItemTotal).AddDays(Val(TextBox8.Text))) Then
                 If Dates(Z, t) = #12:00:00 AM# Then
 
                 Else
@@ -108,7 +109,7 @@ Partial Public Class Form1
             ListView5.Columns.Add(ComboBox2.Items(List))
             List = List + 1
         Loop
-        List = Viewed
+        List = 0
         Namec = 0
         Itemc = 0
         Itemc = 0
@@ -178,8 +179,8 @@ Partial Public Class Form1
         Loop
         t = 0
         ListView5.AutoResizeColumn(0, ColumnHeaderAutoResizeStyle.ColumnContent)
-        ComboBox2.Text = "Choose date"
         DateTimePicker1.Value = Rosterdates(ComboBox2.SelectedIndex)
+        ComboBox2.Text = "Choose date"
 
     End Sub
 

@@ -92,6 +92,10 @@ Partial Public Class Form1
 
     Private Sub Button45_Click(sender As Object, e As EventArgs) Handles Button45.Click
         'hiding previous subscriptions
+        If ComboBox2.SelectedIndex = -1 Then
+            MsgBox("Select a date", , "Date Selection")
+            Exit Sub
+        End If
         Currentdate = ComboBox2.SelectedIndex
         Itemc = 0
         Do While Itemc <> ComboBox2.Items.Count()
@@ -99,13 +103,14 @@ Partial Public Class Form1
             Itemc = Itemc + 1
         Loop
         Itemc = 0
-        ' A date must be selected, and index 0 hides nothing. Column Itemc + 1 belongs to date
-        ' Itemc because column 0 holds the names.
+        ' A date must be selected, and index 0 hides nothing. Column Itemc + 1 - Viewed belongs to
+        ' date Itemc because column 0 holds the names and dates before Viewed have no column.
         Do Until Itemc = Currentdate 'from the start to the selected date
-            If Datestatus(Itemc) = 1 Then 'if status hidden remain hidden
-                ListView5.Columns(Itemc + 1).Width = 0
+            If Itemc < Viewed Then
+            ElseIf Datestatus(Itemc) = 1 Then 'if status hidden remain hidden
+                ListView5.Columns(Itemc + 1 - Viewed).Width = 0
             Else
-                ListView5.Columns(Itemc + 1).Width = 50
+                ListView5.Columns(Itemc + 1 - Viewed).Width = 50
             End If
             Itemc = Itemc + 1
         Loop
@@ -120,10 +125,11 @@ Partial Public Class Form1
         Loop
         Itemc = 0
         Do Until Itemc = Currentdate 'hides the previous dates
-            If Datestatus(Itemc) = 1 Then 'if status hidden remain hidden
-                ListView5.Columns(Itemc + 1).Width = 0
+            If Itemc < Viewed Then
+            ElseIf Datestatus(Itemc) = 1 Then 'if status hidden remain hidden
+                ListView5.Columns(Itemc + 1 - Viewed).Width = 0
             Else
-                ListView5.Columns(Itemc + 1).Width = 50
+                ListView5.Columns(Itemc + 1 - Viewed).Width = 50
             End If
             Itemc = Itemc + 1
         Loop
@@ -133,6 +139,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button46_Click(sender As Object, e As EventArgs) Handles Button46.Click
+        If ComboBox2.SelectedIndex = -1 Then
+            MsgBox("Select a date", , "Date Selection")
+            Exit Sub
+        End If
         Itemc = 0
         ' With every status cleared, the loop below gives each column before the selected date a
         ' width of 50 again, showing the dates hidden earlier.
@@ -144,10 +154,11 @@ Partial Public Class Form1
         'highlightining the dates that have been hidden
         ListView1.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
         Do Until Itemc = ComboBox2.SelectedIndex 'from the start to the selected date
-            If Datestatus(Itemc) = 1 Then 'if status hidden remain hidden
-                ListView5.Columns(Itemc + 1).Width = 0
+            If Itemc < Viewed Then
+            ElseIf Datestatus(Itemc) = 1 Then 'if status hidden remain hidden
+                ListView5.Columns(Itemc + 1 - Viewed).Width = 0
             Else
-                ListView5.Columns(Itemc + 1).Width = 50
+                ListView5.Columns(Itemc + 1 - Viewed).Width = 50
             End If
             Itemc = Itemc + 1
         Loop
@@ -334,6 +345,10 @@ Partial Public Class Form1
         Dim Counter As Integer
         ' Unlike the width-0 hiding, this drops the dates before the selection from the grid
         ' altogether. Viewed keeps that offset for later rebuilds until a reset sets it back to 0.
+        If ComboBox2.SelectedIndex = -1 Then
+            MsgBox("Select a date", , "Date Selection")
+            Exit Sub
+        End If
         Viewed = ComboBox2.SelectedIndex
         Currentdate = ComboBox2.SelectedIndex
         ' Assigning 0 to Visible converts to False.

@@ -31,10 +31,9 @@ Partial Public Class Form1
         Y = 1
         ListView5.Items.Clear()
         t = 0
-        ' ItemTotal is the roster column for the chosen date. It is the number of days from
-        ' Startdate to that date, less the Viewed offset. With the date 10 days after Startdate
-        ' and Viewed 3, the column is 7.
-        ItemTotal = DateDiff(DateInterval.Day, Startdate, Rosterdates(ComboBox2.SelectedIndex), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) - Viewed
+        ' ItemTotal is the roster day of the chosen date: the number of days from Startdate to
+        ' that date, whatever Viewed is. With the date 10 days after Startdate it is 10.
+        ItemTotal = DateDiff(DateInterval.Day, Startdate, Rosterdates(ComboBox2.SelectedIndex), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         DaysSinceStart = DateDiff(DateInterval.Day, Startdate, Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         Z = ComboBox1.SelectedIndex
         x = ItemTotal
@@ -57,8 +56,8 @@ Partial Public Class Form1
             Loop
         End If
         ' The fill loop above advanced ItemTotal, so it is recalculated before the due check uses
-        ' it as the start column.
-        ItemTotal = DateDiff(DateInterval.Day, Startdate, Rosterdates(ComboBox2.SelectedIndex), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) - Viewed
+        ' it as the start day.
+        ItemTotal = DateDiff(DateInterval.Day, Startdate, Rosterdates(ComboBox2.SelectedIndex), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
         ListBox4.Visible = False
         ListBox4.Items.Clear()
@@ -98,7 +97,7 @@ Partial Public Class Form1
             Loop
         End If
         ' Recalculated again because the "*" loop advanced ItemTotal.
-        ItemTotal = DateDiff(DateInterval.Day, Startdate, Rosterdates(ComboBox2.SelectedIndex), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) - Viewed
+        ItemTotal = DateDiff(DateInterval.Day, Startdate, Rosterdates(ComboBox2.SelectedIndex), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         ListView5.Items.Clear()
         List = Viewed
         ListView5.Columns.Clear()

@@ -254,6 +254,7 @@ Partial Public Class Form1
             Linesprinted = 0
         End If
 
+        newFont.Dispose() : newFont2.Dispose() : newFont3.Dispose() : newFont4.Dispose() : newPen.Dispose()
     End Sub
 
     Private Sub PrintToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem4.Click
@@ -334,6 +335,7 @@ Partial Public Class Form1
             LimitCount = 0
             Linesprinted = 0
         End If
+        newFont.Dispose() : newFont2.Dispose() : newFont3.Dispose() : newFont4.Dispose() : newPen.Dispose()
     End Sub
 
     Private Sub ContextMenuStrip6_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip6.Opening
@@ -485,6 +487,7 @@ Partial Public Class Form1
             OffsetIndex = 0
             Linesprinted = 0
         End If
+        newFont.Dispose() : newFont2.Dispose() : newFont3.Dispose() : newFont4.Dispose() : newPen.Dispose()
     End Sub
 
     Private Sub PrintToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles PrintToolStripMenuItem5.Click

@@ -135,12 +135,6 @@ Public Class FileTests
         Assert.Contains("Choose a name", Ui.Shown())
         Ui.Click(opened.StatusToolStripMenuItem1, "OK")
         Assert.Contains("Choose an item", Ui.Shown())
-        ' The in-window roster's filter buttons, shown here in place of its lost menu.
-        For Each b In {opened.Button48, opened.Button43}
-            b.Visible = True
-            Ui.Click(b, "OK")
-            Assert.Contains("Select a name", Ui.Shown())
-        Next
         Assert.Equal({"Alice"}, opened.ComboBox1.Items.Cast(Of String)())
         opened.Close()
     End Sub

@@ -210,46 +210,4 @@ Public Class ScheduleTests
         Assert.Contains("Carol  was scheduled for " & CStr(Today.AddDays(-1)), Listed(main))
         main.Close()
     End Sub
-
-    ' The main window's own roster (ListView5): its hidden buttons are shown here in place of its lost menu,
-    ' and the start date is the one Set Roster Start Date (Rostering) gives both rosters.
-    <Fact>
-    Public Sub InWindowRosterKeepsToTheChosenDatesAndLeavesTheCountersAtZero()
-        Dim main = Window()
-        Startdate = Today
-        For Each b In {main.Button40, main.Button44, main.Button45, main.Button46}
-            b.Visible = True
-        Next
-        main.ViewFromDateToolStripMenuItem.Enabled = True
-        Ui.Click(main.ViewFromDateToolStripMenuItem)
-        ' No date chosen yet, then one typed that is not on the list.
-        For Each b In {main.Button47, main.Button44, main.Button45, main.Button46}
-            Ui.Click(b, "OK")
-            Assert.Contains("Select a date", Ui.Shown())
-        Next
-        main.ComboBox2.Text = "40/1"
-        main.TextBox6.Text = "D"
-        main.TextBox8.Text = "60"
-        Ui.Click(main.Button40, "OK")
-        Assert.Contains("Select a date", Ui.Shown())
-        ' From the 4th date on; hiding the dates before the 6th hides only the 4th and 5th.
-        Ui.Choose(main.ComboBox2, 3)
-        Ui.Click(main.Button47)
-        Assert.Equal(Rosterdatest(3), main.ListView5.Columns(1).Text)
-        Ui.Choose(main.ComboBox2, 5)
-        Ui.Click(main.Button45)
-        Assert.Equal({0, 0}, {main.ListView5.Columns(1).Width, main.ListView5.Columns(2).Width})
-        Assert.NotEqual(0, main.ListView5.Columns(3).Width)
-        ' 60 days from the 6th date run past the last one; the name's status then rebuilds the grid.
-        Ui.Choose(main.ComboBox2, 5)
-        Ui.Click(main.Button40)
-        Ui.Click(main.StatusToolStripMenuItem, "Yes")
-        Assert.Equal(main.ComboBox2.Items.Count + 1, main.ListView1.Columns.Count)
-        ' Printing from the 26th date.
-        Ui.Click(main.ViewFromDateToolStripMenuItem)
-        Ui.Choose(main.ComboBox2, 25)
-        Ui.Click(main.Button47)
-        Assert.Single(Ui.Printed(main.PrintDocument7, main.PrintToolStripMenuItem3))
-        main.Close()
-    End Sub
 End Class

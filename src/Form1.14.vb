@@ -354,11 +354,13 @@ Partial Public Class Form1
         Button25.Visible = True
 
         Searchlist = "Future"
-        DateTimePicker1.Visible = False
-        DateTimePicker2.Visible = False
-        Label3.Visible = False
-        Label5.Visible = False
-        Button9.Visible = False
+        If found <> 0 Then
+            DateTimePicker1.Visible = False
+            DateTimePicker2.Visible = False
+            Label3.Visible = False
+            Label5.Visible = False
+            Button9.Visible = False
+        End If
 
     End Sub
 

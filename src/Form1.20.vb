@@ -741,10 +741,10 @@ Partial Public Class Form1
         Do Until Linesprinted = Remainder
             e.Graphics.DrawString(Entry(Linesprinted), printFont2, Brushes.Black, x, y)
             x = x + 200
-            ' A date before today prints red. A date within WarningMonths months ahead prints
+            ' A date up to today prints red. A date within WarningMonths months ahead prints
             ' orange: with WarningMonths = 3, a due date two months away is orange and one five
             ' months away is green.
-            If Dates(Linesprinted, Itemc) < Today Then
+            If Dates(Linesprinted, Itemc) <= Today Then
                 e.Graphics.DrawString(Entry2(Linesprinted), printFont2, Brushes.Red, x, y)
             ElseIf Today > Dates(Linesprinted, Itemc).AddMonths(-WarningMonths) And Today < Dates(Linesprinted, Itemc) Then
                 e.Graphics.DrawString(Entry2(Linesprinted), printFont2, Brushes.Orange, x, y)

@@ -5,7 +5,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub Button49_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button49.Click
-        If Not ComboBox1.Text = "Choose name" Then
+        If Not ComboBox1.Text = "Choose name" And ComboBox1.SelectedIndex <> -1 Then
             Button48.Left = 399
             Button49.Visible = True
             FilterActive = 1

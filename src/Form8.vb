@@ -207,7 +207,7 @@ Public Class Form8
         ' chosen days.
         If TextBox6.Text = "" Then
             answer = MsgBox("Do you want to insert a blank or blanks?", vbYesNo, "Location / Duty")
-            If answer = 7 Then                  '  7 is a 'no' answer so cancel (exit sub)
+            If answer = MsgBoxResult.No Then
                 TextBox6.Focus()
                 Exit Sub
             End If
@@ -409,8 +409,7 @@ skipov:
     Private Sub NewStartDateToolStripMenuItem_Click(sender As Object, e As EventArgs)
         Dim answer As String
         answer = MsgBox("This action will return this original roster pattern but will start from a date you will next be prompted to enter. If names have been filtered out, the new roster will filter these names again. Confirm you would like to continue?", vbYesNo, "Setting New Start Date")
-        ' MsgBox returns 6 for Yes.
-        If answer = 6 Then
+        If answer = MsgBoxResult.Yes Then
             Button28.Visible = True
             DateTimePicker3.Visible = True
         Else
@@ -422,8 +421,8 @@ skipov:
     Private Sub NewStartDateToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles NewStartDateToolStripMenuItem.Click
         Dim answer As String
         answer = MsgBox("This action will return this original roster pattern but will start from a date you will next be prompted to enter. If names have been filtered out, the new roster will filter these names again. Confirm you would like to continue?", vbYesNo, "Setting New Start Date")
-        ' MsgBox returns 6 for Yes; Button28 is moved into the place left by the hidden Button41.
-        If answer = 6 Then
+        ' Button28 is moved into the place left by the hidden Button41.
+        If answer = MsgBoxResult.Yes Then
             Button28.Visible = True
             Button28.Left = 214
             DateTimePicker3.Visible = True
@@ -1065,8 +1064,7 @@ skipov:
         Dim answer As String
 
         answer = MsgBox("Have you saved all changes?", vbQuestion Or vbYesNo Or vbCritical, "Ensure Changes Are Saved")
-        ' MsgBox returns 6 for Yes.
-        If answer = 6 Then
+        If answer = MsgBoxResult.Yes Then
             Me.Close()
         Else
             Exit Sub
@@ -1078,8 +1076,8 @@ skipov:
         Dim answer As String
 
         answer = MsgBox("Have you saved all changes?", vbQuestion Or vbYesNo Or vbCritical, "Ensure Changes Are Saved")
-        ' MsgBox returns 6 for Yes; this is the Exit item.
-        If answer = 6 Then
+        ' NewToolStripMenuItem is the File menu's Exit item.
+        If answer = MsgBoxResult.Yes Then
             Me.Close()
         Else
             Exit Sub

@@ -217,8 +217,7 @@ Public Class Form8
         Dim j As Integer = 1
         ListView1.Items.Clear()
         ' Every roster date is Startdate plus whole days, so this is the ComboBox2 index, whatever
-        ' Viewed is; e.g. 4th entry (index 3) gives 3. Week settings have no effect on the "d"
-        ' interval.
+        ' Viewed is; e.g. 4th entry (index 3) gives 3.
         ItemTotal = (DateDiff("d", Startdate, Rosterdates(ComboBox2.SelectedIndex), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
         TotalSlots = (DateDiff("d", Startdate, Today(), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
 
@@ -326,8 +325,6 @@ Public Class Form8
                             Else
                                 item1.SubItems.Add(Candidatesros(Namecx, ItemCount))
                                 CellColors(Namecx, ItemCount) = Color.FromName(If(Clrtext(Namecx, ItemCount), ""))
-                                ' Per-cell ForeColor is ignored by the ListView unless this is
-                                ' False.
                                 item1.UseItemStyleForSubItems = False
                                 ' Subitem 0 is the name, so day ItemCount sits at 1 + ItemCount -
                                 ' Viewed; e.g. Viewed 5 and day 7 give subitem 3.
@@ -898,8 +895,6 @@ skipov:
 
         If SaveFileDialog1.ShowDialog = DialogResult.OK Then
 
-            ' Write separates fields with commas, puts strings in quotes and dates between #
-            ' signs.
             FileOpen(1, SaveFileDialog1.FileName, OpenMode.Output)
 
             Write(1, Startdate)
@@ -941,7 +936,6 @@ skipov:
             Loop
             Namecx = 0
             ItemCount = 0
-            ' FileClose with no arguments closes every file opened with FileOpen.
             FileClose()
         Else
 

@@ -769,10 +769,10 @@ skipov:
         PageUnits(sender, e)
 
         Dim Nj As Integer
+        Dim gridFont As Font
+        gridFont = New System.Drawing.Font("ariel", 8, FontStyle.Regular)
         Dim titleFont As Font
-        titleFont = New System.Drawing.Font("ariel", 8, FontStyle.Regular)
-        Dim titleFont2 As Font
-        titleFont2 = New System.Drawing.Font("ariel", 14, FontStyle.Regular)
+        titleFont = New System.Drawing.Font("ariel", 14, FontStyle.Regular)
         Dim titleFontdate As Font
         titleFontdate = New System.Drawing.Font("ariel", 12, FontStyle.Regular)
         Dim name As Font
@@ -792,14 +792,14 @@ skipov:
             MsgBox("Too many candidates chosen for one A4 sheet, use the filter option to select 30 names", vbOKOnly, "Too Many Names Chosen")
             Exit Sub
         End If
-        e.Graphics.DrawString(Rostertitle, titleFont2, Brushes.Black, x, y)
+        e.Graphics.DrawString(Rostertitle, titleFont, Brushes.Black, x, y)
         y += 30
         x = 30
-        e.Graphics.DrawString("Name", titleFont, Brushes.Black, x, y)
+        e.Graphics.DrawString("Name", gridFont, Brushes.Black, x, y)
         x = 200
         'Dates calendar for first row Dimension of array is 32 so need to amend loops when change dimension
         Do Until d = t
-            e.Graphics.DrawString(Rosterdatest(d), titleFont, Brushes.Black, x, y)
+            e.Graphics.DrawString(Rosterdatest(d), gridFont, Brushes.Black, x, y)
             x += 30
             d += 1
         Loop
@@ -811,7 +811,7 @@ skipov:
             'Filter Option
             Do Until Nj = ComboBox1.Items.Count
                 If Filtered(Nj) = 1 Then
-                    e.Graphics.DrawString(ComboBox1.Items(Nj), titleFont, Brushes.Black, x, y)     'name calendar
+                    e.Graphics.DrawString(ComboBox1.Items(Nj), gridFont, Brushes.Black, x, y)     'name calendar
                     x = 200
                     d = Viewed
                     Do Until d = t
@@ -820,19 +820,19 @@ skipov:
                         ' Clrtext is anything else, such as "", prints nothing.
                         Select Case t1
                             Case "Red"
-                                e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Red, x, y)
+                                e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Red, x, y)
                             Case "Orange"
-                                e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Orange, x, y)
+                                e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Orange, x, y)
                             Case "Yellow"
-                                e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Yellow, x, y)
+                                e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Yellow, x, y)
                             Case "Blue"
-                                e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Blue, x, y)
+                                e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Blue, x, y)
                             Case "Green"
-                                e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Green, x, y)
+                                e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Green, x, y)
                             Case "Black"
-                                e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Black, x, y)
+                                e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Black, x, y)
                             Case "Violet"
-                                e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Violet, x, y)
+                                e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Violet, x, y)
                         End Select
                         x += 30
                         d += 1
@@ -846,7 +846,7 @@ skipov:
             Nj = 0
         Else
             Do Until Nj = ComboBox1.Items.Count
-                e.Graphics.DrawString(ComboBox1.Items(Nj), titleFont, Brushes.Black, x, y)     'name calendar
+                e.Graphics.DrawString(ComboBox1.Items(Nj), gridFont, Brushes.Black, x, y)     'name calendar
                 x = 200
                 d = Viewed
                 Do Until d = t
@@ -854,19 +854,19 @@ skipov:
                     t2 = Clrtext(Nj, d)
                     Select Case t2
                         Case "Red"
-                            e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Red, x, y)
+                            e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Red, x, y)
                         Case "Orange"
-                            e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Orange, x, y)
+                            e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Orange, x, y)
                         Case "Yellow"
-                            e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Yellow, x, y)
+                            e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Yellow, x, y)
                         Case "Blue"
-                            e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Blue, x, y)
+                            e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Blue, x, y)
                         Case "Green"
-                            e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Green, x, y)
+                            e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Green, x, y)
                         Case "Black"
-                            e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Black, x, y)
+                            e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Black, x, y)
                         Case "Violet"
-                            e.Graphics.DrawString(Candidatesros(Nj, d), titleFont, Brushes.Violet, x, y)
+                            e.Graphics.DrawString(Candidatesros(Nj, d), gridFont, Brushes.Violet, x, y)
                     End Select
                     x += 30
                     d += 1

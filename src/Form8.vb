@@ -909,13 +909,13 @@ skipov:
             ' Field order is Startdate, Rostertitle, Viewed, FilterIndex, one Filtered value per
             ' name, then each name's days. The Filtered count equals the number of names at save
             ' time, so a reader must know that count before the cells.
-            Do Until Namecx = +ComboBox1.Items.Count
+            Do Until Namecx = ComboBox1.Items.Count
                 Write(1, Filtered(Namecx))
                 Namecx += 1
             Loop
             Namecx = 0
 
-            Namecountx = +ListView1.Items.Count
+            Namecountx = ListView1.Items.Count
             Namecx = 0
             ItemCount = 0
 
@@ -1141,7 +1141,7 @@ skipov:
 
         Namecx = 0
 
-        Namecountx = +ListView1.Items.Count
+        Namecountx = ListView1.Items.Count
         Namecx = 0
         ItemCount = 0
 

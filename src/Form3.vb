@@ -2,10 +2,6 @@
 Partial Public Class Form3
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' InitializeComponent creates every control field declared below. Until it returns they are
-    ''' Nothing, so any setup that touches controls must follow this call.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -14,15 +10,10 @@ Partial Public Class Form3
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
-            ' components stays Nothing when the designer adds no container-based components. It is
-            ' disposed only on an explicit Dispose call, not when the finalizer passes disposing
-            ' as False.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
         Finally
-            ' This runs in Finally so the base form still releases its handle and controls even
-            ' when disposing the component container throws.
             MyBase.Dispose(disposing)
         End Try
     End Sub
@@ -59,11 +50,6 @@ Partial Public Class Form3
     Friend WithEvents Button9 As Button
     Friend WithEvents Button10 As Button
 
-    ''' <summary>
-    ''' VB array bounds are upper limits, so Item, Comment and Entry each hold 1001 slots, indexes 0
-    ''' to 1000. Index 1001 throws IndexOutOfRangeException. These fields are Public, so any code
-    ''' holding this form can change them.
-    ''' </summary>
     Public Item(1000) As String
     Public Title As String
     Public Namex As String
@@ -88,9 +74,6 @@ Partial Public Class Form3
     Public pageno As Integer
     Public Longest As Integer
     Public Listcount As Integer
-    ''' <summary>
-    ''' Elements holds 10001 slots, indexes 0 to 10000.
-    ''' </summary>
     Public Elements(10000) As String
     Public Unlocked As String
     Public Resd As Decimal

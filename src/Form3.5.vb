@@ -124,7 +124,7 @@ Partial Public Class Form3
         ' Pages are 30 rows each. Every page but the last prints 30 rows from Linesprinted, and
         ' the last page prints up to the final row. With 65 elements, Pages is 3, so the pages
         ' show rows 0-29, 30-59 and 60-64.
-        If _markIndex < Pages - 1 Then
+        If FormPrintPageIndex < Pages - 1 Then
             Remainder = Linesprinted + 30
         Else
             Remainder = ListView1.Items.Count
@@ -140,18 +140,18 @@ Partial Public Class Form3
             Current = Current + 1
 
         End While
-        ' _markIndex and Linesprinted are kept between PrintPage calls so that each page continues
-        ' where the previous one stopped.
-        _markIndex = _markIndex + 1
+        ' FormPrintPageIndex and Linesprinted are kept between PrintPage calls so that each page
+        ' continues where the previous one stopped.
+        FormPrintPageIndex = FormPrintPageIndex + 1
 
-        If _markIndex < Pages Then
+        If FormPrintPageIndex < Pages Then
 
             e.HasMorePages = True
         Else
             e.HasMorePages = False
             ' After the last page both counters go back to zero, so the next print job starts
             ' again at the first row and first page.
-            _markIndex = 0
+            FormPrintPageIndex = 0
             Linesprinted = 0
 
         End If

@@ -90,5 +90,5 @@ Partial Public Class Form3
     Public Remainder As Integer
     Public Entry(1000) As String
     Private _lineIndex As Integer
-    Private _markIndex As Integer
+    Private FormPrintPageIndex As Integer
 End Class

@@ -321,11 +321,9 @@ Partial Public Class Form3
         End If
     End Sub
     Private Sub SaveCompletedFormToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveCompletedFormToolStripMenuItem.Click
-        ' MsgBox returns the pressed button, and 6 is the Yes result; any other answer leaves the
-        ' form unsaved.
         Dim answer As String = MsgBox("Confirm you want to save all these entries on this form, it will not be possible to make any changes to this form when opened again.", MsgBoxStyle.YesNo, "Confirm Entries Are All Complete And Correct")
         Dim num As Integer
-        If answer = 6 Then 'YES
+        If answer = MsgBoxResult.Yes Then
             With SaveFileDialog1  'Save Completed Form
                 .Title = "Save To File"
                 .Filter = "Form Files|*.cof"

@@ -113,8 +113,6 @@ Partial Public Class Form3
             .FileName = TextBox4.Text & "  " & TextBox3.Text
         End With
         If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            ' Output mode replaces any existing file. OverwritePrompt asks the user before that
-            ' happens.
             FileOpen(1, SaveFileDialog1.FileName, OpenMode.Output, OpenAccess.Write)
             Namex = TextBox4.Text
             Title = TextBox3.Text
@@ -192,8 +190,6 @@ Partial Public Class Form3
                 i += 1
             Loop
             i = 0
-            ' FileClose with no arguments closes every file opened with FileOpen, including file
-            ' number 1.
             FileClose()
         Else
 

@@ -19,7 +19,6 @@ Partial Public Class Form3
         ' Rows step down 30 units: title at 30, date at 60 and assessor at 90. The trainer label
         ' is at 120, the trainer name at 135 and the comments heading at 165.
         intDown = intDown + 30
-        ' The date is turned to text with the current culture's date format.
         e.Graphics.DrawString(" Date Completed: " & Datecheck, printFont2, Brushes.Black, intRight, intDown)
         intDown = intDown + 30
         intRight = 30
@@ -337,8 +336,6 @@ Partial Public Class Form3
                 'transfer variables and array items to relevant variables for Form Files
                 Namex = TextBox4.Text
                 Title = TextBox3.Text
-                ' Val reads the leading number, so "4" gives 4 and text with no leading digits
-                ' gives 0.
                 Defmark = Val(ComboBox1.Text)
                 Trainer = TextBox7.Text
                 Other = TextBox6.Text

@@ -182,8 +182,7 @@ Partial Public Class Form3
             Comp(ComboBox4.Items.Count - 1) = (TextBox18.Text)
             ComboBox4.DroppedDown = True
             TextBox18.Text = ""
-            ' Current starts at 0 because Integer locals default to 0. This copies the combo box
-            ' items into Comp so the two stay in the same order.
+            ' This copies the combo box items into Comp so the two stay in the same order.
             While Current <> ComboBox4.Items.Count
                 Comp(Current) = ComboBox4.Items(Current)
                 Current = Current + 1

@@ -19,7 +19,6 @@ Partial Public Class Form3
         ' Rows step down 30 units: title at 30, date at 60 and assessor at 90. The trainer label
         ' is at 120, the trainer name at 135 and the comments heading at 165.
         intDown = intDown + 30
-        ' The date is turned to text with the current culture's date format.
         e.Graphics.DrawString(" Date Completed: " & Datecheck, printFont2, Brushes.Black, intRight, intDown)
         intDown = intDown + 30
         intRight = 30
@@ -321,11 +320,9 @@ Partial Public Class Form3
         End If
     End Sub
     Private Sub SaveCompletedFormToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveCompletedFormToolStripMenuItem.Click
-        ' MsgBox returns the pressed button, and 6 is the Yes result; any other answer leaves the
-        ' form unsaved.
         Dim answer As String = MsgBox("Confirm you want to save all these entries on this form, it will not be possible to make any changes to this form when opened again.", MsgBoxStyle.YesNo, "Confirm Entries Are All Complete And Correct")
         Dim num As Integer
-        If answer = 6 Then 'YES
+        If answer = MsgBoxResult.Yes Then
             With SaveFileDialog1  'Save Completed Form
                 .Title = "Save To File"
                 .Filter = "Form Files|*.cof"
@@ -339,8 +336,6 @@ Partial Public Class Form3
                 'transfer variables and array items to relevant variables for Form Files
                 Namex = TextBox4.Text
                 Title = TextBox3.Text
-                ' Val reads the leading number, so "4" gives 4 and text with no leading digits
-                ' gives 0.
                 Defmark = Val(ComboBox1.Text)
                 Trainer = TextBox7.Text
                 Other = TextBox6.Text

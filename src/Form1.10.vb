@@ -440,9 +440,9 @@ bail2:
 
         ' Each page holds 30 lines. For example, 65 items give Ceiling(65/30) = 3 pages.
         Pages = Math.Ceiling(ListView3.Items.Count / 30) '30 (page length) items to be shown at a time
-        ' CompletedTally counts the pages already printed. Remainder is the index where this page
+        ' ItemDueDatesPrintPageIndex counts the pages already printed. Remainder is the index where this page
         ' stops.
-        If Pages > CompletedTally Then
+        If Pages > ItemDueDatesPrintPageIndex Then
             Remainder = Math.Min(Linesprinted + 30, ListView3.Items.Count)
         Else
             Remainder = ListView3.Items.Count
@@ -462,12 +462,12 @@ bail2:
 
 
         ' After the last page both counters are reset so the next print starts again at page one.
-        CompletedTally = CompletedTally + 1
-        If CompletedTally < Pages Then
+        ItemDueDatesPrintPageIndex = ItemDueDatesPrintPageIndex + 1
+        If ItemDueDatesPrintPageIndex < Pages Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
-            CompletedTally = 0
+            ItemDueDatesPrintPageIndex = 0
             Linesprinted = 0
 
         End If

@@ -236,7 +236,7 @@ Partial Public Class Form1
         ' 65 lines in ListBox1 give Math.Ceiling(65 / 30) = 3 pages.
         Pages = Math.Ceiling(ListBox1.Items.Count / 30)
 
-        If _spareCounter < Pages Then
+        If ReviewListPrintPageIndex < Pages Then
             ' Each page prints the next 30 entries of Listeditems, continuing from Linesprinted,
             ' and the last page stops at the end of the list.
             Remainder = Math.Min(Linesprinted + 30, ListBox1.Items.Count)
@@ -253,9 +253,9 @@ Partial Public Class Form1
 
 
 
-        ' _spareCounter counts the pages printed in this run.
-        _spareCounter = _spareCounter + 1
-        If _spareCounter < Pages Then
+        ' ReviewListPrintPageIndex counts the pages printed in this run.
+        ReviewListPrintPageIndex = ReviewListPrintPageIndex + 1
+        If ReviewListPrintPageIndex < Pages Then
 
             e.HasMorePages = True
         Else
@@ -263,7 +263,7 @@ Partial Public Class Form1
             e.HasMorePages = False
             ' The page counter and Linesprinted are reset after the last page, so the next print
             ' job starts again from the first line.
-            _spareCounter = 0
+            ReviewListPrintPageIndex = 0
             Linesprinted = 0
 
         End If

@@ -230,10 +230,10 @@ Partial Public Class Form1
         ' Pages is the item count over 30, rounded up, so 65 items give 3 pages. Each PrintPage
         ' call draws one page and moves Linesprinted on by up to 30.
         Pages = Math.Ceiling(ListView4.Items.Count / 30)
-        ' RetryTally counts the pages already drawn in this run. While it is below Pages, the page
+        ' CompletedItemsPrintPageIndex counts the pages already drawn in this run. While it is below Pages, the page
         ' ends 30 lines on from where the last one stopped, or at the last item. With no items,
         ' Pages is 0, nothing is drawn below the title, and the run ends after one page.
-        If RetryTally < Pages Then
+        If CompletedItemsPrintPageIndex < Pages Then
             Remainder = Math.Min(Linesprinted + 30, ListView4.Items.Count)
         Else
             Remainder = ListView4.Items.Count - Linesprinted
@@ -243,14 +243,14 @@ Partial Public Class Form1
             Yr = Yr + 15
             Linesprinted = Linesprinted + 1
         Loop
-        RetryTally = RetryTally + 1
-        If RetryTally < Pages Then
+        CompletedItemsPrintPageIndex = CompletedItemsPrintPageIndex + 1
+        If CompletedItemsPrintPageIndex < Pages Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
             ' Both counters go back to 0 after the last page so that the next print run starts at
             ' the first line. Linesprinted is shared with the other two print documents.
-            RetryTally = 0
+            CompletedItemsPrintPageIndex = 0
             Linesprinted = 0
         End If
 
@@ -296,9 +296,9 @@ Partial Public Class Form1
         e.Graphics.DrawString("Training Requirements  " & DatePart(DateInterval.Day, DateTimePicker1.Value) & "/" & DatePart(DateInterval.Month, DateTimePicker1.Value) & "/" & DatePart(DateInterval.Year, DateTimePicker1.Value) & " To " & DatePart(DateInterval.Day, DateTimePicker2.Value) & "/" & DatePart(DateInterval.Month, DateTimePicker2.Value) & "/" & DatePart(DateInterval.Year, DateTimePicker2.Value).ToString, newFont4, Brushes.Black, Xr, Yr)
         Yr = Yr + 30
         Pages = Math.Ceiling(ListView2.Items.Count / 30)
-        ' LimitCount is this document's own page counter. It is kept apart from RetryTally and
-        ' OffsetIndex, which count pages for the other two documents.
-        If LimitCount < Pages Then
+        ' RequirementsPrintPageIndex is this document's own page counter. It is kept apart from CompletedItemsPrintPageIndex and
+        ' RequirementsCriteriaPrintPageIndex, which count pages for the other two documents.
+        If RequirementsPrintPageIndex < Pages Then
             Remainder = Math.Min(Linesprinted + 30, ListView2.Items.Count)
         Else
             Remainder = ListView2.Items.Count - Linesprinted
@@ -327,12 +327,12 @@ Partial Public Class Form1
             Yr = Yr + 15
             Linesprinted = Linesprinted + 1
         Loop
-        LimitCount = LimitCount + 1
-        If LimitCount < Pages Then
+        RequirementsPrintPageIndex = RequirementsPrintPageIndex + 1
+        If RequirementsPrintPageIndex < Pages Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
-            LimitCount = 0
+            RequirementsPrintPageIndex = 0
             Linesprinted = 0
         End If
         newFont.Dispose() : newFont2.Dispose() : newFont3.Dispose() : newFont4.Dispose() : newPen.Dispose()
@@ -452,9 +452,9 @@ Partial Public Class Form1
         e.Graphics.DrawString("Training Requirements  " & DatePart(DateInterval.Day, DateTimePicker1.Value) & "/" & DatePart(DateInterval.Month, DateTimePicker1.Value) & "/" & DatePart(DateInterval.Year, DateTimePicker1.Value) & " To " & DatePart(DateInterval.Day, DateTimePicker2.Value) & "/" & DatePart(DateInterval.Month, DateTimePicker2.Value) & "/" & DatePart(DateInterval.Year, DateTimePicker2.Value).ToString, newFont4, Brushes.Black, Xr, Yr)
         Yr = Yr + 30
         Pages = Math.Ceiling(ListView6.Items.Count / 30)
-        ' OffsetIndex counts the pages of this document. Rows come from Entryxx, Trainerxx and
+        ' RequirementsCriteriaPrintPageIndex counts the pages of this document. Rows come from Entryxx, Trainerxx and
         ' Colxx, which are packed from index 0, so line N matches the Nth scheduled entry.
-        If OffsetIndex < Pages Then
+        If RequirementsCriteriaPrintPageIndex < Pages Then
             Remainder = Math.Min(Linesprinted + 30, ListView6.Items.Count)
         Else
             Remainder = ListView6.Items.Count - Linesprinted
@@ -479,12 +479,12 @@ Partial Public Class Form1
             Yr = Yr + 15
             Linesprinted = Linesprinted + 1
         Loop
-        OffsetIndex = OffsetIndex + 1
-        If OffsetIndex < Pages Then
+        RequirementsCriteriaPrintPageIndex = RequirementsCriteriaPrintPageIndex + 1
+        If RequirementsCriteriaPrintPageIndex < Pages Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
-            OffsetIndex = 0
+            RequirementsCriteriaPrintPageIndex = 0
             Linesprinted = 0
         End If
         newFont.Dispose() : newFont2.Dispose() : newFont3.Dispose() : newFont4.Dispose() : newPen.Dispose()

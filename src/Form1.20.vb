@@ -664,7 +664,7 @@ Partial Public Class Form1
         ' Thirty rows fit on a page. Math.Ceiling rounds a partial page up, so 65 rows give 3
         ' pages.
         Pages = Math.Ceiling(ListView4.Items.Count / 30)
-        If BatchSize < Pages Then
+        If TrainingCompletedPrintPageIndex < Pages Then
             Remainder = Math.Min(Linesprinted + 30, ListView4.Items.Count)
         Else
             Remainder = ListView4.Items.Count - Linesprinted
@@ -689,15 +689,15 @@ Partial Public Class Form1
 
         End While
 
-        ' After the last page, BatchSize and the row cursor are reset. Without this, the next
+        ' After the last page, TrainingCompletedPrintPageIndex and the row cursor are reset. Without this, the next
         ' print job would start part way through the list.
-        BatchSize = BatchSize + 1
+        TrainingCompletedPrintPageIndex = TrainingCompletedPrintPageIndex + 1
 
-        If BatchSize < Pages Then
+        If TrainingCompletedPrintPageIndex < Pages Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
-            BatchSize = 0
+            TrainingCompletedPrintPageIndex = 0
             Linesprinted = 0
         End If
     End Sub

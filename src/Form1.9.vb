@@ -200,12 +200,12 @@ Partial Public Class Form1
 
         ' Remainder is the index this page's loop stops before: 30 lines past where the previous
         ' page stopped, or the end of the list.
-        If PendingTally < Pages Then
+        If SearchListPrintPageIndex < Pages Then
             Remainder = Math.Min(Linesprinted + 30, ListBox2.Items.Count)
         Else
             Remainder = ListBox2.Items.Count
         End If
-        ' Linesprinted and PendingTally live on the form rather than in this method because
+        ' Linesprinted and SearchListPrintPageIndex live on the form rather than in this method because
         ' PrintPage is raised once per page, and each call must resume where the previous page
         ' stopped.
         While Not Linesprinted = Remainder
@@ -215,8 +215,8 @@ Partial Public Class Form1
             ypos = ypos + 15
             Linesprinted = Linesprinted + 1
         End While
-        PendingTally = PendingTally + 1
-        If PendingTally < Pages Then
+        SearchListPrintPageIndex = SearchListPrintPageIndex + 1
+        If SearchListPrintPageIndex < Pages Then
 
             ' Setting HasMorePages makes the print job raise PrintPage again for the next page.
             e.HasMorePages = True
@@ -225,7 +225,7 @@ Partial Public Class Form1
             e.HasMorePages = False
             ' The counters are cleared only after the last page, so the next print job starts
             ' again from the first line.
-            PendingTally = 0
+            SearchListPrintPageIndex = 0
             Linesprinted = 0
         End If
         drFont.Dispose() : drFontTitle.Dispose() : drFontHead.Dispose() : drFontText.Dispose() : myPen.Dispose()

@@ -101,13 +101,13 @@ Partial Public Class Form1
     ''' These Private counters start at 0 when the form is created and keep their value between
     ''' calls. A count that must start fresh on each run has to be reset explicitly before that run.
     ''' </summary>
-    Private PendingTally As Integer
-    Private CompletedTally As Integer
-    Private _spareCounter As Integer
-    Private RetryTally As Integer
-    Private LimitCount As Integer
-    Private OffsetIndex As Integer
+    Private SearchListPrintPageIndex As Integer
+    Private ItemDueDatesPrintPageIndex As Integer
+    Private ReviewListPrintPageIndex As Integer
+    Private CompletedItemsPrintPageIndex As Integer
+    Private RequirementsPrintPageIndex As Integer
+    Private RequirementsCriteriaPrintPageIndex As Integer
     Private CriteriaPrintPageIndex As Integer
-    Private BatchSize As Integer
+    Private TrainingCompletedPrintPageIndex As Integer
     Private SchedulePrintPageIndex As Integer
 End Class

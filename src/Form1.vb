@@ -2,10 +2,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' These Public fields are shared state for the whole form. Every handler reads and writes the
-    ''' same values, and they keep them between events until something reassigns them.
-    ''' </summary>
     Public List As Integer
     Public Namec As Integer
     Public Itemc As Integer
@@ -18,30 +14,14 @@ Partial Public Class Form1
     Public insertnamet As String
     Public removeitemt As String
     Public insertitemt As String
-    ''' <summary>
-    ''' Integer arithmetic is overflow-checked by default. A count that goes past 2,147,483,647
-    ''' throws OverflowException rather than wrapping to a negative value.
-    ''' </summary>
     Public Counter As Integer
     Public SchMonths As Integer
     Public SchDays As Integer
     Public Title As String
-    ''' <summary>
-    ''' Until it is assigned, a Date field holds Date.MinValue. Any comparison made before then
-    ''' treats every real date as later than this one.
-    ''' </summary>
     Public Cutoff As Date
     Public Search As String
     Public Prcolour As String
-    ''' <summary>
-    ''' Decimal keeps base-10 fractions exact. For example, 0.1 + 0.2 here equals 0.3, which is not
-    ''' true for Double, so equality checks on totals behave as written.
-    ''' </summary>
     Public Totalcount As Decimal
-    ''' <summary>
-    ''' Fromdate and Todate both start at Date.MinValue. A range that is never set has equal ends,
-    ''' so only a date of 1 January 0001 falls inside it.
-    ''' </summary>
     Public Fromdate As Date
     Public Todate As Date
     Public Searching As String
@@ -97,10 +77,6 @@ Partial Public Class Form1
 
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' These Private counters start at 0 when the form is created and keep their value between
-    ''' calls. A count that must start fresh on each run has to be reset explicitly before that run.
-    ''' </summary>
     Private SearchListPrintPageIndex As Integer
     Private ItemDueDatesPrintPageIndex As Integer
     Private ReviewListPrintPageIndex As Integer

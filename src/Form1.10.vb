@@ -24,8 +24,7 @@ Partial Public Class Form1
 
         Dim Confirm As String
         Confirm = MsgBox("Current Validity period is " & Validity(ComboBox2.SelectedIndex) & " " & Unit, MsgBoxStyle.OkCancel, "Current Validity")
-        ' MsgBox returns 2 for Cancel. The string holding it is compared as a number.
-        If Confirm = 2 Then
+        If Confirm = MsgBoxResult.Cancel Then
             GoTo bail2
         End If
         ' Val gives 0 for blank, cancelled or non-numeric input, so those leave the validity
@@ -180,10 +179,9 @@ bail2:
         ' other value clears the whole record.
         If Done = 0 Then ' Deleting details 
 
-            ' Style 4 is Yes/No, and 6 means Yes.
-            Z = MsgBox("Confirm you want to delete details?", 4, "Delete Details")
+            Z = MsgBox("Confirm you want to delete details?", MsgBoxStyle.YesNo, "Delete Details")
 
-            If Z = 6 Then
+            If Z = MsgBoxResult.Yes Then
                 TextBox3.Text = ""
                 DateScehduledxx(i, j) = CDate("12:00:00 AM")
                 Sheddetailsx(i, j) = ""
@@ -206,9 +204,8 @@ bail2:
 
         Else
 
-            Y = MsgBox("Confirm you want to delete the record for " & ComboBox1.SelectedItem & "  " & ComboBox2.SelectedItem, 4, "Delete Record")
-            ' 7 means No.
-            If Y = 7 Then Exit Sub
+            Y = MsgBox("Confirm you want to delete the record for " & ComboBox1.SelectedItem & "  " & ComboBox2.SelectedItem, MsgBoxStyle.YesNo, "Delete Record")
+            If Y = MsgBoxResult.No Then Exit Sub
 
             ' The default Date marks the cell as empty, so the rebuild below shows it blank.
             Dates(i, j) = CDate("12:00:00 AM") ' The array is returned to its initial value
@@ -380,8 +377,8 @@ bail2:
         Itemc = 0
 
 
-        y = MsgBox("Do you want to print a copy?", 4, "Print")
-        If y = 6 Then
+        y = MsgBox("Do you want to print a copy?", MsgBoxStyle.YesNo, "Print")
+        If y = MsgBoxResult.Yes Then
             Linesprinted = 0
             ' Entry and Entry2 are filled from index 0 with the items that have a date, the rows of
             ' ListView3.

@@ -111,7 +111,7 @@ Partial Public Class Form1
         ' least that many entries.
         Do Until numitems = ListView2.Items.Count
 
-            If ansp3x = 6 Then
+            If ansp3x = MsgBoxResult.Yes Then
                 ' Yes matches a record when it contains any one of the terms, No when it contains
                 ' all of them. This branch also strips the "*" and "> " markers from Entry itself
                 ' before copying it, so the stored text changes for later searches.

@@ -289,7 +289,7 @@ Partial Public Class Form1
         ' Filtering starts at 2 to skip the heading and spacer.
         p = 2
         Do Until p = TX
-            If ansp3x = 6 Then
+            If ansp3x = MsgBoxResult.Yes Then
                 If Items(p).Contains(ansp) Or Items(p).Contains(ansp1) Or Items(p).Contains(ansp2) Or Items(p).Contains(ansp3) Or Items(p).Contains(ansp4) Then
                     ListBox1.Items.Add(Items(p))
                 End If
@@ -390,9 +390,9 @@ Partial Public Class Form1
         Ind = ComboBox1.SelectedIndex
         Itm = ComboBox2.SelectedIndex
         App = MsgBox("Is this name active?", MsgBoxStyle.YesNo, "Name Status")
-        ' 6 is Yes. An active name gets Namestatus 0 and loses the " - " prefix. An inactive name
+        ' An active name gets Namestatus 0 and loses the " - " prefix. An inactive name
         ' gets 1 and the prefix.
-        If App = 6 Then
+        If App = MsgBoxResult.Yes Then
             Namestatus(Ind) = 0
             ComboBox1.Items(Ind) = ComboBox1.Items(Ind).Replace(" - ", "")
         Else
@@ -509,7 +509,7 @@ Partial Public Class Form1
 
         Itm = ComboBox2.SelectedIndex
         App = MsgBox("Is this item active?", MsgBoxStyle.YesNo, "Item Status")
-        If App = 6 Then
+        If App = MsgBoxResult.Yes Then
             Itemstatus(Itm) = 0
             ComboBox2.Items(Itm) = ComboBox2.Items(Itm).Replace(" - ", "")
         Else

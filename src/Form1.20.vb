@@ -114,9 +114,7 @@ Partial Public Class Form1
         ListView6.Items.Clear()
         N = 0
         Do Until N = ListView2.Items.Count
-            ' MsgBox returns 6 (vbYes) when Yes is chosen. ansp3x holds that result as text, and
-            ' here it is compared back to the number.
-            If ansp3x = 6 Then
+            If ansp3x = MsgBoxResult.Yes Then
                 If Entryx(N).Contains(ansp) = True Or Entryx(N).Contains(ansp1) = True Or Entryx(N).Contains(ansp2) = True Or Entryx(N).Contains(ansp3) = True Or Entryx(N).Contains(ansp4) = True Then
                     ' rr counts matches only, so the copied arrays are packed from index 0. Row i
                     ' of the result list then lines up with index i of Trainerxx, Entryxx and
@@ -391,9 +389,8 @@ Partial Public Class Form1
         N = 0
         Dim rr As Integer
         Do Until N = ListView4.Items.Count
-            ' MsgBox returns 6 (vbYes) when Yes is chosen. Both branches test Entry, which holds
-            ' the rows of ListView4.
-            If ansp3x = 6 Then
+            ' Both branches test Entry, which holds the rows of ListView4.
+            If ansp3x = MsgBoxResult.Yes Then
                 If Entry(N).Contains(ansp) = True Or Entry(N).Contains(ansp1) = True Or Entry(N).Contains(ansp2) = True Or Entry(N).Contains(ansp3) = True Or Entry(N).Contains(ansp4) = True Then
                     ' rr counts matches only, so the copied arrays are packed from index 0. Row i
                     ' of ListView7 then lines up with index i of the x arrays, which
@@ -528,9 +525,8 @@ Partial Public Class Form1
         N = 0
         Dim rr As Integer
         Do Until N = ListView4.Items.Count
-            ' MsgBox returns 6 (vbYes) when Yes is chosen. Both branches test Entry, which holds
-            ' the rows of ListView4.
-            If ansp3x = 6 Then
+            ' Both branches test Entry, which holds the rows of ListView4.
+            If ansp3x = MsgBoxResult.Yes Then
                 If Entry(N).Contains(ansp) = True Or Entry(N).Contains(ansp1) = True Or Entry(N).Contains(ansp2) = True Or Entry(N).Contains(ansp3) = True Or Entry(N).Contains(ansp4) = True Then
                     ' rr counts matches only, so the copied arrays are packed from index 0. Row i
                     ' of ListView7 then lines up with index i of the x arrays, which

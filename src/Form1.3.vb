@@ -230,13 +230,11 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        ' MsgBox codes: 2 is Cancel and aborts with nothing added, 6 is Yes for months, 7 is No
-        ' for days.
         Dim testr As String = MsgBox("Enter validity in months?", MsgBoxStyle.YesNoCancel, "Validity Interval Type")
-        If testr = 2 Then
+        If testr = MsgBoxResult.Cancel Then
             Exit Sub
         End If
-        If testr = 6 Then
+        If testr = MsgBoxResult.Yes Then
             Interval = "months"
         Else
             Interval = "days"
@@ -250,7 +248,7 @@ Partial Public Class Form1
         End If
 
         Dim dateformat As String = MsgBox("View full date?", MsgBoxStyle.YesNoCancel, "Date Format To Use")
-        If dateformat = 2 Then
+        If dateformat = MsgBoxResult.Cancel Then
             Exit Sub
         End If
         ' The item is added only after every prompt passed, so a cancel never leaves an item
@@ -260,7 +258,7 @@ Partial Public Class Form1
         ' Settings go in the slot matching the new combo index, so arrays indexed by item must
         ' already have room for it.
         Me.Validity(ComboBox2.Items.Count - 1) = validityText
-        If testr = 6 Then
+        If testr = MsgBoxResult.Yes Then
             Me.Interval(ComboBox2.Items.Count - 1) = "Month"
             Interval = "months"
         Else
@@ -269,7 +267,7 @@ Partial Public Class Form1
         End If
         ' "Yes" shows full dates. "No" shows month/year and turns on end-of-month snapping in
         ' Button1_Click.
-        If dateformat = 6 Then
+        If dateformat = MsgBoxResult.Yes Then
             Me.Formatdate(ComboBox2.Items.Count - 1) = "Yes"
         Else
             Me.Formatdate(ComboBox2.Items.Count - 1) = "No"

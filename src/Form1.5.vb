@@ -199,20 +199,18 @@ Partial Public Class Form1
             Else
                 Dim buttonpressed As String
                 buttonpressed = MsgBox("Enter validity in months?", MsgBoxStyle.YesNoCancel, "Validity Interval Type")
-                ' MsgBox returns 2 for Cancel and 6 for Yes. The result is stored as a String and
-                ' converted back for these comparisons.
-                If buttonpressed = 2 Then Exit Sub
-                If buttonpressed = 6 Then Valuetype = "months" Else Valuetype = "days"
+                If buttonpressed = MsgBoxResult.Cancel Then Exit Sub
+                If buttonpressed = MsgBoxResult.Yes Then Valuetype = "months" Else Valuetype = "days"
                 ' Val turns non-numeric text into 0, which is rejected on the next line.
                 Dim Item As Integer = Val(InputBox("For how many " & Valuetype & " is this item valid?", "Validity"))
                 If Item = 0 Then Exit Sub
                 Dim buttonpressed2 As String
                 buttonpressed2 = MsgBox("View full date?", MsgBoxStyle.YesNoCancel, "Date Format To Use")
-                If buttonpressed2 = 2 Then Exit Sub
+                If buttonpressed2 = MsgBoxResult.Cancel Then Exit Sub
                 ' The item is inserted only after all three prompts have passed. Cancel, or a
                 ' validity of 0 or non-numeric, leaves every array unchanged.
                 ComboBox2.Items.Insert(Insertitem, Itemname)
-                If buttonpressed = 6 Then buttonpressed = "month" Else buttonpressed = "day"
+                If buttonpressed = MsgBoxResult.Yes Then buttonpressed = "month" Else buttonpressed = "day"
                 Dim Itemcount As Integer = ComboBox2.Items.Count
                 ' Namec is still 0 here only because every earlier loop reset it. A loop that
                 ' leaves it non-zero makes this shift skip the first names.
@@ -246,7 +244,7 @@ Partial Public Class Form1
                 ' later entries up by one, so the displaced item keeps its own.
                 Validity(Insertitem) = Item
                 Interval(Insertitem) = buttonpressed
-                If buttonpressed2 = 6 Then Formatdate(Insertitem) = "Yes" Else Formatdate(Insertitem) = "No"
+                If buttonpressed2 = MsgBoxResult.Yes Then Formatdate(Insertitem) = "Yes" Else Formatdate(Insertitem) = "No"
                 Namec = 0
                 While Not Namec = ComboBox1.Items.Count
                     ClearCell(Namec, Insertitem)
@@ -347,7 +345,7 @@ Partial Public Class Form1
         Dim buttonpressed As String
         buttonpressed = MsgBox("Are you sure you want to delete " & ComboBox2.SelectedItem & " ?", MsgBoxStyle.YesNo, "Delete Name")
         Dim Itemcount As Integer
-        If buttonpressed = 6 Then
+        If buttonpressed = MsgBoxResult.Yes Then
             ComboBox2.Items.RemoveAt(Removeitem)
             Itemcount = Removeitem
             ' Namec is still 0 here only because every earlier loop reset it. The shift would skip

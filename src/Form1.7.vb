@@ -16,7 +16,7 @@ Partial Public Class Form1
         ' Caps the item list at 1000. The new item's settings go into Validity, Interval and
         ' Formatdate at the same index as the combo entry.
         If ComboBox2.Items.Count = 1000 Then
-            MsgBox("The maximum number of items has been added", 48, "Maximum Number Reached")
+            MsgBox("The maximum number of items has been added", MsgBoxStyle.Exclamation, "Maximum Number Reached")
             Exit Sub
         End If
 
@@ -28,14 +28,12 @@ Partial Public Class Form1
 
         Dim rd As String
         Dim fd As String
-        ' Style 3 is Yes/No/Cancel. The answer is 6 for Yes, which means months, 7 for No, which
-        ' means days, and 2 for Cancel.
-        rd = CStr(MsgBox("Enter validity in months?", 3, "Validity Interval Type"))
-        If rd = 2 Then
+        rd = CStr(MsgBox("Enter validity in months?", MsgBoxStyle.YesNoCancel, "Validity Interval Type"))
+        If rd = MsgBoxResult.Cancel Then
             Exit Sub
         End If
         Dim RD2 As String
-        If rd = 6 Then
+        If rd = MsgBoxResult.Yes Then
             RD2 = "months"
         Else
             RD2 = "days"
@@ -47,8 +45,8 @@ Partial Public Class Form1
         If Lab = 0 Then
             Exit Sub
         End If
-        fd = CStr(MsgBox("View full date?", 3, "Date Format To Use"))
-        If fd = 2 Then
+        fd = CStr(MsgBox("View full date?", MsgBoxStyle.YesNoCancel, "Date Format To Use"))
+        If fd = MsgBoxResult.Cancel Then
             Exit Sub
         End If
 
@@ -57,7 +55,7 @@ Partial Public Class Form1
         ' item's index only after the Add.
         ComboBox2.Items.Add(Inp)
         Validity(ComboBox2.Items.Count - 1) = CInt(Lab)
-        If rd = 6 Then
+        If rd = MsgBoxResult.Yes Then
             Interval(ComboBox2.Items.Count - 1) = "Month"
             RD2 = "months"
 
@@ -65,7 +63,7 @@ Partial Public Class Form1
             Interval(ComboBox2.Items.Count - 1) = "Day"
             RD2 = "days"
         End If
-        If fd = 6 Then
+        If fd = MsgBoxResult.Yes Then
             Formatdate(ComboBox2.Items.Count - 1) = "Yes"
         Else
             Formatdate(ComboBox2.Items.Count - 1) = "No"
@@ -182,7 +180,7 @@ Partial Public Class Form1
     Private Sub AddNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Caps the name list at 1000.
         If ComboBox1.Items.Count = 1000 Then
-            MsgBox("The maximum number of names has been added", 48, "Maximum Number Reached")
+            MsgBox("The maximum number of names has been added", MsgBoxStyle.Exclamation, "Maximum Number Reached")
             Exit Sub
         End If
         Dim Inp As String
@@ -413,7 +411,7 @@ Partial Public Class Form1
         ' The range is checked before any control changes, so a reversed range leaves the screen
         ' as it was.
         If DateTimePicker1.Value > DateTimePicker2.Value Then
-            MsgBox("Search start date selected is later than the search end date.", 0, "Check Date Selection")
+            MsgBox("Search start date selected is later than the search end date.", MsgBoxStyle.OkOnly, "Check Date Selection")
         Else
             Button25.Enabled = True
             Button10.Visible = False

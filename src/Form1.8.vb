@@ -129,9 +129,9 @@ Partial Public Class Form1
                 dx(i) = dx(i).Replace("*", "")
                 dx(i) = dx(i).Replace("> ", "")
 
-                ' 6 is the Yes answer to the earlier prompt. Yes keeps a record that matches any
+                ' Yes to the earlier prompt keeps a record that matches any
                 ' term, and No keeps only records containing every term.
-                If ansp3x = 6 Then
+                If ansp3x = MsgBoxResult.Yes Then
                     If Entry(i).Contains(ansp) Or Entry(i).Contains(ansp1) Or Entry(i).Contains(ansp2) Or Entry(i).Contains(ansp3) Or Entry(i).Contains(ansp4) Then
                         ListBox1.Items.Add(dx(i))
                     Else
@@ -170,7 +170,7 @@ Partial Public Class Form1
                                 ' Reminder entries are never listed in the schedule review.
                                 If Sheddetailsx(Namec, Itemc).Contains("Reminder") Then
                                 Else
-                                    If ansp3x = 6 Then
+                                    If ansp3x = MsgBoxResult.Yes Then
                                         If Sheddetailsx(Namec, Itemc).Contains(ansp) Or Sheddetailsx(Namec, Itemc).Contains(ansp1) Or Sheddetailsx(Namec, Itemc).Contains(ansp2) Or Sheddetailsx(Namec, Itemc).Contains(ansp3) Or Sheddetailsx(Namec, Itemc).Contains(ansp4) Then
                                             ' The replacement is written back into Sheddetailsx,
                                             ' so the heading text is removed from the stored
@@ -215,7 +215,7 @@ Partial Public Class Form1
                     dx(i) = dx(i).Replace("*", "")
                     dx(i) = dx(i).Replace("> ", "")
 
-                    If ansp3x = 6 Then
+                    If ansp3x = MsgBoxResult.Yes Then
                         If Entryx(i).Contains(ansp) Or Entryx(i).Contains(ansp1) Or Entryx(i).Contains(ansp2) Or Entryx(i).Contains(ansp3) Or Entryx(i).Contains(ansp4) Then
                             ListBox1.Items.Add(dx(i))
                         Else

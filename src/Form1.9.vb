@@ -496,13 +496,11 @@ Partial Public Class Form1
         'If the input is empty then exit sub 
         If k = "" Then Exit Sub
 
-        ' MsgBox returns 6 for Yes, 7 for No and 2 for Cancel. Yes means the validity is in months
-        ' and No means days.
         Months = MsgBox("Enter validity in months?", MsgBoxStyle.YesNoCancel, "Validity Interval Type")
 
-        If Months = 2 Then Exit Sub
+        If Months = MsgBoxResult.Cancel Then Exit Sub
 
-        If Months = 6 Then
+        If Months = MsgBoxResult.Yes Then
             Day = "months"
         Else
             Day = "days"
@@ -515,7 +513,7 @@ Partial Public Class Form1
 
         FullView = MsgBox("View full date?", MsgBoxStyle.YesNoCancel, "Date Format To Use")
 
-        If FullView = 2 Then Exit Sub
+        If FullView = MsgBoxResult.Cancel Then Exit Sub
 
 
         ' The item is added only after every prompt has succeeded, so cancelling any prompt leaves
@@ -526,7 +524,7 @@ Partial Public Class Form1
         Validity(ComboBox2.Items.Count - 1) = Days
 
         'Record which interval days or month 
-        If Months = 6 Then
+        If Months = MsgBoxResult.Yes Then
             Interval(ComboBox2.Items.Count - 1) = "Month"
             Day = "months"
 
@@ -537,7 +535,7 @@ Partial Public Class Form1
 
 
         'Record Date format for entering for item
-        If FullView = 6 Then
+        If FullView = MsgBoxResult.Yes Then
             Formatdate(ComboBox2.Items.Count - 1) = "Yes"
 
         Else

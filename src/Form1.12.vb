@@ -78,14 +78,14 @@ Partial Public Class Form1
 
                         ' A due date of today or earlier is overdue and shown red, whatever
                         ' Formatdate says.
-                        If CDate(Dates(Namec, Itemc)) <= Today Then
+                        If Dates(Namec, Itemc) <= Today Then
                             If Formatdate(Itemc) = "Yes" Then
-                                lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                lvt.SubItems.Add(Datess(Namec, Itemc))
                                 lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                                 lvt.SubItems(Itemc + 1).ForeColor = Color.Red
 
                             Else
-                                lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                lvt.SubItems.Add(Datess(Namec, Itemc))
                                 lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                                 lvt.SubItems(Itemc + 1).ForeColor = Color.Red
 
@@ -94,14 +94,14 @@ Partial Public Class Form1
                             ' Orange marks the WarningMonths before the due date, bounds excluded.
                             ' With WarningMonths = 3 and a due date of 15 June, 1 April is orange,
                             ' while 15 March itself falls through to green.
-                            If (Today > CDate(Dates(Namec, Itemc).AddMonths(-WarningMonths))) And (Today < CDate(Dates(Namec, Itemc))) Then
+                            If (Today > Dates(Namec, Itemc).AddMonths(-WarningMonths)) And (Today < Dates(Namec, Itemc)) Then
                                 If Formatdate(Itemc) = "Yes" Then
 
-                                    lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    lvt.SubItems.Add(Datess(Namec, Itemc))
                                     lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                                     lvt.SubItems(Itemc + 1).ForeColor = Color.Orange
                                 Else
-                                    lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    lvt.SubItems.Add(Datess(Namec, Itemc))
                                     lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                                     lvt.SubItems(Itemc + 1).ForeColor = Color.Orange
 
@@ -109,11 +109,11 @@ Partial Public Class Form1
                             Else
                                 If Formatdate(Itemc) = "Yes" Then
 
-                                    lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    lvt.SubItems.Add(Datess(Namec, Itemc))
                                     lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                                     lvt.SubItems(Itemc + 1).ForeColor = Color.Green
                                 Else
-                                    lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    lvt.SubItems.Add(Datess(Namec, Itemc))
                                     lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                                     lvt.SubItems(Itemc + 1).ForeColor = Color.Green
                                 End If
@@ -234,9 +234,9 @@ Partial Public Class Form1
             ' "Yes" items print day/month/year, others month/year only, with no leading zeros. Day
             ' 5, month 3 gives "5/3/" and the year, or "3/" and the year.
             If Formatdate(Itemc) = "Yes" Then
-                xxxDate(Namec, Itemc) = CStr(Microsoft.VisualBasic.DateAndTime.DatePart(DateInterval.Day, CDate(Dates(Namec, Itemc)))) + "/" + CStr(Microsoft.VisualBasic.DateAndTime.DatePart(DateInterval.Month, CDate(Dates(Namec, Itemc)))) + "/" + CStr((Microsoft.VisualBasic.DateAndTime.DatePart(DateInterval.Year, CDate(Dates(Namec, Itemc)))))
+                xxxDate(Namec, Itemc) = CStr(Microsoft.VisualBasic.DateAndTime.DatePart(DateInterval.Day, Dates(Namec, Itemc))) + "/" + CStr(Microsoft.VisualBasic.DateAndTime.DatePart(DateInterval.Month, Dates(Namec, Itemc))) + "/" + CStr((Microsoft.VisualBasic.DateAndTime.DatePart(DateInterval.Year, Dates(Namec, Itemc))))
             Else
-                xxxDate(Namec, Itemc) = CStr(Microsoft.VisualBasic.DateAndTime.DatePart(DateInterval.Month, CDate(Dates(Namec, Itemc)))) + "/" + CStr((Microsoft.VisualBasic.DateAndTime.DatePart(DateInterval.Year, CDate(Dates(Namec, Itemc)))))
+                xxxDate(Namec, Itemc) = CStr(Microsoft.VisualBasic.DateAndTime.DatePart(DateInterval.Month, Dates(Namec, Itemc))) + "/" + CStr((Microsoft.VisualBasic.DateAndTime.DatePart(DateInterval.Year, Dates(Namec, Itemc))))
             End If
 
             Dim lvt As ListViewItem 'declare the itemholder for ListView1
@@ -250,21 +250,21 @@ Partial Public Class Form1
                 Namec = Namec + 1
             Else
 
-                If CDate(Dates(Namec, Itemc)) <= Today Then
+                If Dates(Namec, Itemc) <= Today Then
 
 
-                    lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                    lvt.SubItems.Add(Datess(Namec, Itemc))
                     lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                     lvt.SubItems(1).ForeColor = Color.Red
                     Namec = Namec + 1
                 Else
-                    If (Today > CDate(Dates(Namec, Itemc).AddMonths(-WarningMonths))) And (Today < CDate(Dates(Namec, Itemc))) Then
-                        lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                    If (Today > Dates(Namec, Itemc).AddMonths(-WarningMonths)) And (Today < Dates(Namec, Itemc)) Then
+                        lvt.SubItems.Add(Datess(Namec, Itemc))
                         lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                         lvt.SubItems(1).ForeColor = Color.Orange
                         Namec = Namec + 1
                     Else
-                        lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                        lvt.SubItems.Add(Datess(Namec, Itemc))
                         lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                         lvt.SubItems(1).ForeColor = Color.Green
                         Namec = Namec + 1
@@ -361,28 +361,28 @@ Partial Public Class Form1
 
                     Else
 
-                        If CDate(Dates(Namec, Itemc)) <= Today Then
+                        If Dates(Namec, Itemc) <= Today Then
                             If Formatdate(Itemc) = "Yes" Then
-                                lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                lvt.SubItems.Add(Datess(Namec, Itemc))
                                 lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                                 lvt.SubItems(Itemc + 1).ForeColor = Color.Red
 
                             Else
-                                lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                lvt.SubItems.Add(Datess(Namec, Itemc))
                                 lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                                 lvt.SubItems(Itemc + 1).ForeColor = Color.Red
 
                             End If
                        
                         Else
-                            If (Today > CDate(Dates(Namec, Itemc).AddMonths(-WarningMonths))) And (Today < CDate(Dates(Namec, Itemc))) Then
+                            If (Today > Dates(Namec, Itemc).AddMonths(-WarningMonths)) And (Today < Dates(Namec, Itemc)) Then
                                 If Formatdate(Itemc) = "Yes" Then
 
-                                    lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    lvt.SubItems.Add(Datess(Namec, Itemc))
                                     lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                                     lvt.SubItems(Itemc + 1).ForeColor = Color.Orange
                                 Else
-                                    lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    lvt.SubItems.Add(Datess(Namec, Itemc))
                                     lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                                     lvt.SubItems(Itemc + 1).ForeColor = Color.Orange
 
@@ -390,11 +390,11 @@ Partial Public Class Form1
                             Else
                                 If Formatdate(Itemc) = "Yes" Then
 
-                                    lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    lvt.SubItems.Add(Datess(Namec, Itemc))
                                     lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                                     lvt.SubItems(Itemc + 1).ForeColor = Color.Green
                                 Else
-                                    lvt.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    lvt.SubItems.Add(Datess(Namec, Itemc))
                                     lvt.UseItemStyleForSubItems = False 'Set use the style on formatting
                                     lvt.SubItems(Itemc + 1).ForeColor = Color.Green
                                 End If
@@ -460,7 +460,7 @@ Partial Public Class Form1
         ' place each search criterial varable into a stringarray to be called in AND results code
         While x <> p
             ' An empty answer for any criterion abandons the whole search.
-            stringArray(x) = CStr(InputBox("What would you like to search for?", "Search First Criteria", ""))
+            stringArray(x) = InputBox("What would you like to search for?", "Search First Criteria", "")
             If stringArray(x) = "" Then
                 Exit Sub
             End If

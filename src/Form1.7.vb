@@ -97,17 +97,17 @@ Partial Public Class Form1
                     ' A Date of exactly midnight with no day part marks an empty cell, as in the
                     ' header note. An empty cell still adds a blank subitem, so the SubItems index
                     ' stays Itemc + 1.
-                    If Not CDate(Dates(Namec, Itemc)) = CDate("12:00:00 AM") Then
-                        If CDate(Dates(Namec, Itemc)) < Today() Then
+                    If Not Dates(Namec, Itemc) = CDate("12:00:00 AM") Then
+                        If Dates(Namec, Itemc) < Today() Then
                             If Formatdate(Itemc) = "Yes" Then
-                                items.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                items.SubItems.Add(Datess(Namec, Itemc))
                                 items.UseItemStyleForSubItems = False
                                 ' Subitem 0 is the Name column, so item Itemc is subitem Itemc +
                                 ' 1. This only holds while every item adds exactly one subitem in
                                 ' order.
                                 items.SubItems(Itemc + 1).ForeColor = Color.Red
                             Else
-                                items.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                items.SubItems.Add(Datess(Namec, Itemc))
                                 items.UseItemStyleForSubItems = False
                                 items.SubItems(Itemc + 1).ForeColor = Color.Red
                             End If
@@ -116,23 +116,23 @@ Partial Public Class Form1
                             ' Orange only when today is strictly after the expiry minus
                             ' WarningMonths and strictly before the expiry. For example, expiry 30
                             ' June with WarningMonths 2 gives orange from 1 May to 29 June.
-                            If Today() > CDate(Dates(Namec, Itemc)).AddMonths(-WarningMonths) And Today() < CDate(Dates(Namec, Itemc)) Then
+                            If Today() > Dates(Namec, Itemc).AddMonths(-WarningMonths) And Today() < Dates(Namec, Itemc) Then
                                 If Formatdate(Itemc) = "Yes" Then
-                                    items.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items.SubItems.Add(Datess(Namec, Itemc))
                                     items.UseItemStyleForSubItems = False
                                     items.SubItems(Itemc + 1).ForeColor = Color.Orange
                                 Else
-                                    items.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items.SubItems.Add(Datess(Namec, Itemc))
                                     items.UseItemStyleForSubItems = False
                                     items.SubItems(Itemc + 1).ForeColor = Color.Orange
                                 End If
                             Else
                                 If Formatdate(Itemc) = "Yes" Then
-                                    items.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items.SubItems.Add(Datess(Namec, Itemc))
                                     items.UseItemStyleForSubItems = False
                                     items.SubItems(Itemc + 1).ForeColor = Color.Green
                                 Else
-                                    items.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items.SubItems.Add(Datess(Namec, Itemc))
                                     items.UseItemStyleForSubItems = False
                                     items.SubItems(Itemc + 1).ForeColor = Color.Green
                                 End If
@@ -216,14 +216,14 @@ Partial Public Class Form1
                 Dim items1 As ListViewItem
                 items1 = ListView1.Items.Add(ComboBox1.Items(Namec))
                 Do Until Itemc = ComboBox2.Items.Count
-                    If Not CDate(Dates(Namec, Itemc)) = CDate("12:00:00 AM") Then
-                        If CDate(Dates(Namec, Itemc)) < Today() Then
+                    If Not Dates(Namec, Itemc) = CDate("12:00:00 AM") Then
+                        If Dates(Namec, Itemc) < Today() Then
                             If Formatdate(Itemc) = "Yes" Then
-                                items1.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                items1.SubItems.Add(Datess(Namec, Itemc))
                                 items1.UseItemStyleForSubItems = False
                                 items1.SubItems(Itemc + 1).ForeColor = Color.Red
                             Else
-                                items1.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                items1.SubItems.Add(Datess(Namec, Itemc))
                                 items1.UseItemStyleForSubItems = False
                                 items1.SubItems(Itemc + 1).ForeColor = Color.Red
                             End If
@@ -231,23 +231,23 @@ Partial Public Class Form1
                         Else
                             ' Same orange window as the item grid: strictly between expiry minus
                             ' WarningMonths and expiry.
-                            If Today() > CDate(Dates(Namec, Itemc).AddMonths(-WarningMonths)) And Today() < CDate(Dates(Namec, Itemc)) Then
+                            If Today() > Dates(Namec, Itemc).AddMonths(-WarningMonths) And Today() < Dates(Namec, Itemc) Then
                                 If Formatdate(Itemc) = "Yes" Then
-                                    items1.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items1.SubItems.Add(Datess(Namec, Itemc))
                                     items1.UseItemStyleForSubItems = False
                                     items1.SubItems(Itemc + 1).ForeColor = Color.Orange
                                 Else
-                                    items1.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items1.SubItems.Add(Datess(Namec, Itemc))
                                     items1.UseItemStyleForSubItems = False
                                     items1.SubItems(Itemc + 1).ForeColor = Color.Orange
                                 End If
                             Else
                                 If Formatdate(Itemc) = "Yes" Then
-                                    items1.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items1.SubItems.Add(Datess(Namec, Itemc))
                                     items1.UseItemStyleForSubItems = False
                                     items1.SubItems(Itemc + 1).ForeColor = Color.Green
                                 Else
-                                    items1.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items1.SubItems.Add(Datess(Namec, Itemc))
                                     items1.UseItemStyleForSubItems = False
                                     items1.SubItems(Itemc + 1).ForeColor = Color.Green
                                 End If
@@ -451,8 +451,8 @@ Partial Public Class Form1
             While Not Namec = ComboBox1.Items.Count
                 While Not Itemc = ComboBox2.Items.Count
                     ' A midnight-only Datedone means not done, and it is skipped.
-                    If Not CDate(Datedone(Namec, Itemc)) = CDate("12:00:00 AM") Then
-                        If CDate(Datedone(Namec, Itemc)) > Fromdate And CDate(Datedone(Namec, Itemc)) < Todate Then
+                    If Not Datedone(Namec, Itemc) = CDate("12:00:00 AM") Then
+                        If Datedone(Namec, Itemc) > Fromdate And Datedone(Namec, Itemc) < Todate Then
                             ' Entries whose SchDate holds this marker get no scheduled-date column
                             ' in the grid. The parallel arrays and Entry still store the value.
                             If Not SchDate(Namec, Itemc) = "#ERROR 448#" Then

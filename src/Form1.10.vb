@@ -97,8 +97,6 @@ Partial Public Class Form1
                                 item.SubItems.Add(Datess(Namec, Itemc))
                                 item.UseItemStyleForSubItems = False
                                 ' Subitem 0 is the name, so item Itemc is subitem Itemc+1.
-                                ' Per-cell colours only show once UseItemStyleForSubItems is
-                                ' False.
                                 item.SubItems(Itemc + 1).ForeColor = Color.Red
 
                             Else

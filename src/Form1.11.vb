@@ -73,8 +73,6 @@ Partial Public Class Form1
             ansp1 = ansp
         End If
         Button25.Enabled = False
-        ' MsgBox returns a MsgBoxResult, and Yes is 6, which is what the test further down
-        ' compares ansp3x against.
         ansp3x = MsgBox("Do you want to search for records containing either criteria?", MsgBoxStyle.YesNo, "Search Option")
 
 

@@ -282,8 +282,6 @@ Partial Public Class Form1
         Itemc = ComboBox2.SelectedIndex
         ReviewNameDueDatesByItemToolStripMenuItem.Enabled = False
 
-        ' MsgBox returns a MsgBoxResult; CStr turns it into its numeric text, which is then
-        ' compared with vbYes.
         Dim response As String = CStr(MsgBox("Do you want to print a copy?", MsgBoxStyle.YesNo, "Print"))
 
         If response = vbYes Then ' enter the code to execute 

@@ -96,7 +96,6 @@ Partial Public Class Form1
                         If Dates(Namec, Itemc) <= Today Then
                             If Formatdate(Itemc) = "Yes" Then
                                 LI.SubItems.Add(Datess(Namec, Itemc))
-                                ' Needed so the ForeColor set on a single subitem takes effect.
                                 LI.UseItemStyleForSubItems = False
                                 ' Exactly one subitem is added per item, in item order, so Itemc +
                                 ' 1 is the cell just added.

@@ -104,8 +104,6 @@ Partial Public Class Form1
                                     If Dates(Namec, Itemc) <= Today Then
                                         If Me.Formatdate(Itemc) = "Yes" Then
                                             Item.SubItems.Add(Datess(Namec, Itemc))
-                                            ' Without this, the row's style overrides each
-                                            ' subitem, and the per-cell colours would not show.
                                             Item.UseItemStyleForSubItems = False
                                             ' Subitem 0 is the name column, so the cell for item
                                             ' Itemc is at Itemc + 1. The subitem must be added

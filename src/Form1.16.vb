@@ -129,8 +129,6 @@ Partial Public Class Form1
                             Else
                                 C.SubItems.Add(Candidatesros(Namec, Itemc))
                                 CellColors(Namec, Itemc) = Color.FromName(Clrtext(Namec, Itemc))
-                                ' A per-cell ForeColor is ignored unless the item stops applying
-                                ' its own style to its sub-items.
                                 C.UseItemStyleForSubItems = False
                                 ' Column 0 is the name, so the sub-item for roster day Itemc sits
                                 ' at Itemc + 1 - Viewed. With Viewed 3, day 3 is sub-item 1.
@@ -240,8 +238,7 @@ Partial Public Class Form1
             ansp2 = ansp
             ansp1 = ansp
         End If
-        ' The answer is kept as its numeric code. 6 is Yes, which keeps lines matching any
-        ' criterion; No keeps only lines matching all of them.
+        ' Yes keeps lines matching any criterion; No keeps only lines matching all of them.
         ansp3x = MsgBox("Do you want to search for records containing either criteria?", MsgBoxStyle.YesNo, "Search Option")
         [ON] = 0
         If Can = 5 Then

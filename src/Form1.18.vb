@@ -46,7 +46,6 @@ Partial Public Class Form1
         ListView5.Items.Clear()
         ListView5.Columns.Add("Name")
         Do While List <> ComboBox2.Items.Count 'dates
-            ' Column headers and subitems only display in Details view.
             ListView5.View = View.Details
             ListView5.Columns.Add(ComboBox2.Items(List))
             List = List + 1
@@ -61,8 +60,6 @@ Partial Public Class Form1
                 If Candidatesros(Namec, Itemc) <> "#ERROR 448#" Then
                     item1.SubItems.Add(Candidatesros(Namec, Itemc))
                     CellColors(Namec, Itemc) = Color.FromName(Clrtext(Namec, Itemc))
-                    ' Without this the row's own ForeColor is used for every subitem, and the
-                    ' colour set next would not show.
                     item1.UseItemStyleForSubItems = False
                     item1.SubItems(Itemc + 1).ForeColor = CellColors(Namec, Itemc)
                     ListView5.Columns(Itemc + 1).Width = 50
@@ -351,7 +348,6 @@ Partial Public Class Form1
         End If
         Viewed = ComboBox2.SelectedIndex
         Currentdate = ComboBox2.SelectedIndex
-        ' Assigning 0 to Visible converts to False.
         Button47.Visible = 0
         Counter = 0
         List = Viewed
@@ -430,7 +426,6 @@ Partial Public Class Form1
             ' With a filter on, Button49 takes this button's place at 355 and this one moves to
             ' 399. Unfilter moves it back.
             Button48.Left = 399
-            ' Assigning 1 to Visible converts to True.
             Button49.Visible = 1
             Button49.Left = 355
             FilterActive = 1

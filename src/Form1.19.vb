@@ -60,8 +60,6 @@ Partial Public Class Form1
                             If Not Candidatesros(Namec, Itemc) = "#ERROR 448#" Then
                                 L1.SubItems.Add(Candidatesros(Namec, Itemc))
                                 CellColors(Namec, Itemc) = Color.FromName(Clrtext(Namec, Itemc))
-                                ' Without this, the per-subitem ForeColor is ignored and the whole
-                                ' row takes the item's style.
                                 L1.UseItemStyleForSubItems = False
                                 ' Column 0 holds the name, so date index Itemc maps to subitem
                                 ' Itemc + 1 - Viewed. With Viewed = 5, date 5 lands in subitem 1.

@@ -229,8 +229,6 @@ Partial Public Class Form1
 
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
             PrintDocument9.PrinterSettings = PrintDialog1.PrinterSettings
-            ' Landscape must be set before Print(), since the page settings are read when each
-            ' page is laid out.
             PrintDocument9.DefaultPageSettings.Landscape = True
             PrintDocument9.Print()
         End If
@@ -591,8 +589,6 @@ Partial Public Class Form1
 
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
             PrintDocument11.PrinterSettings = PrintDialog1.PrinterSettings
-            ' Landscape must be set before Print(), since the page settings are read when each
-            ' page is laid out.
             PrintDocument11.DefaultPageSettings.Landscape = True
             PrintDocument11.Print()
         End If
@@ -630,8 +626,6 @@ Partial Public Class Form1
 
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
             PrintDocument12.PrinterSettings = PrintDialog1.PrinterSettings
-            ' Landscape must be set before Print(), since the page settings are read when each
-            ' page is laid out.
             PrintDocument12.DefaultPageSettings.Landscape = True
             PrintDocument12.Print()
         End If
@@ -770,8 +764,6 @@ Partial Public Class Form1
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
-            ' Disposing is true only for an explicit Dispose call. Only then are the designer
-            ' components released, and the base class is always called.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If

@@ -132,8 +132,6 @@ Partial Public Class Form1
                                     vysel.SubItems.Add(Datess(Namec, Itemc))
                                     vysel.UseItemStyleForSubItems = False
                                     ' Subitem 0 is the name, so Itemc + 1 is the cell just added.
-                                    ' UseItemStyleForSubItems must be False or the colour is
-                                    ' ignored.
                                     vysel.SubItems(Itemc + 1).ForeColor = Color.Red
                                 Else
                                     vysel.SubItems.Add(Datess(Namec, Itemc))

@@ -112,8 +112,6 @@ Partial Public Class Form1
                                 ' never pass.
                                 If Not (Dates(Namec, Itemc) > Today) Then
                                     li.SubItems.Add(Datess(Namec, Itemc))
-                                    ' Without this the per-cell ForeColor is ignored and the row's
-                                    ' style is used.
                                     li.UseItemStyleForSubItems = False
                                     ' Subitem 0 is the name, so item Itemc is at index Itemc + 1.
                                     li.SubItems(Itemc + 1).ForeColor = Color.Red

@@ -84,8 +84,6 @@ Partial Public Class Form1
                             If Formatdate(Itemc) = "Yes" Then '<date and not zero is less than or equal to toyday
 
                                 lvitem.SubItems.Add((Datess(Namec, Itemc)))
-                                ' Per-subitem colours are only applied when
-                                ' UseItemStyleForSubItems is False.
                                 lvitem.UseItemStyleForSubItems = False 'listview items are shown if <=toyday months only
                                 ' Subitem 0 is the name column, so item Itemc sits at index Itemc
                                 ' + 1. This only holds because exactly one subitem is added per

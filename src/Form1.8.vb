@@ -337,9 +337,7 @@ Partial Public Class Form1
                             If Module1.Dates(Namec, Itemc) <= Today Then
                                 If Formatdate(Itemc) = "Yes" Then
                                     ItemListViewItem.SubItems.Add(Datess(Namec, Itemc))
-                                    ' Per-cell colours only show once the row stops applying its
-                                    ' own style to subitems. Index Itemc + 1 skips the name held
-                                    ' in subitem 0.
+                                    ' Index Itemc + 1 skips the name held in subitem 0.
                                     ItemListViewItem.UseItemStyleForSubItems = False
                                     ItemListViewItem.SubItems(Itemc + 1).ForeColor = Color.Red
                                 Else

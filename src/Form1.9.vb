@@ -205,9 +205,6 @@ Partial Public Class Form1
         Else
             Remainder = ListBox2.Items.Count
         End If
-        ' Linesprinted and SearchListPrintPageIndex live on the form rather than in this method because
-        ' PrintPage is raised once per page, and each call must resume where the previous page
-        ' stopped.
         While Not Linesprinted = Remainder
             e.Graphics.DrawString(ListBox2.Items(Linesprinted).ToString, drFontText, Brushes.Black, xpos, ypos)
 
@@ -218,7 +215,6 @@ Partial Public Class Form1
         SearchListPrintPageIndex = SearchListPrintPageIndex + 1
         If SearchListPrintPageIndex < Pages Then
 
-            ' Setting HasMorePages makes the print job raise PrintPage again for the next page.
             e.HasMorePages = True
 
         Else

@@ -54,12 +54,12 @@ Partial Public Class Form1
                     If Me.Formatdate(QQ) = "Yes" Then
                     Else
                         If DatePart(DateInterval.Month, Dates(PP, QQ)) = 2 Then
-                            Dim reality As Integer = Fix(DatePart(DateInterval.Year, Dates(PP, QQ)) / 4)
+                            Dim Yearquotient As Integer = Fix(DatePart(DateInterval.Year, Dates(PP, QQ)) / 4)
                             ' A zero fraction means the year divides by 4, and February gets 29
                             ' days. For example, 2024/4 = 506.0 gives 29, while 2023/4 = 505.75
                             ' gives 28.
-                            Dim reality1 As Decimal = (DatePart(DateInterval.Year, Dates(PP, QQ)) / 4) - reality
-                            If reality1 = 0 Then
+                            Dim Yearfraction As Decimal = (DatePart(DateInterval.Year, Dates(PP, QQ)) / 4) - Yearquotient
+                            If Yearfraction = 0 Then
                                 Dim end1 As Integer = 29 - DatePart(DateInterval.Day, Dates(PP, QQ))
                                 Dates(PP, QQ) = Dates(PP, QQ).AddDays(end1)
                             Else

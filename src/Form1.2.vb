@@ -157,8 +157,8 @@ Partial Public Class Form1
         reply = MsgBox("Are you sure you want to delete " & removenamet & " ?", MsgBoxStyle.YesNo, "Delete Name")
         If reply = vbYes Then
             ComboBox1.Items.RemoveAt(Removename)
-            Dim Horsecross2 As Integer
-            Horsecross2 = Removename
+            Dim Removedindex As Integer
+            Removedindex = Removename
             Do Until Itemc = ComboBox2.Items.Count
                 Do Until Removename = ComboBox1.Items.Count
                     Dates(Removename, Itemc) = Dates(Removename + 1, Itemc)
@@ -172,7 +172,7 @@ Partial Public Class Form1
 
                     Removename = Removename + 1
                 Loop
-                Removename = Horsecross2
+                Removename = Removedindex
                 Itemc = Itemc + 1
             Loop
             Itemc = 0
@@ -183,18 +183,18 @@ Partial Public Class Form1
                     Clrtext(Removename, Itemc) = Clrtext(Removename + 1, Itemc)
                     Removename = Removename + 1
                 Loop
-                Removename = Horsecross2
+                Removename = Removedindex
                 Itemc = Itemc + 1
             Loop
             Itemc = 0
             Removename = 0
-            Do Until Horsecross2 = ComboBox1.Items.Count
-                Namestatus(Horsecross2) = Namestatus(Horsecross2 + 1)
-                Candidate(Horsecross2) = Candidate(Horsecross2 + 1)
-                Horsecross2 = Horsecross2 + 1
+            Do Until Removedindex = ComboBox1.Items.Count
+                Namestatus(Removedindex) = Namestatus(Removedindex + 1)
+                Candidate(Removedindex) = Candidate(Removedindex + 1)
+                Removedindex = Removedindex + 1
             Loop
 
-            Horsecross2 = 0
+            Removedindex = 0
             ListView1.Items.Clear()
             ListView1.View = View.Details
             ListView1.Columns.Clear()

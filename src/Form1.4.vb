@@ -4,7 +4,7 @@ Partial Public Class Form1
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         ' Check the input, that the starting selected date is before the end date
-        Dim Trainerccc As Integer
+        Dim Found As Integer
         Dim Countya As Integer
 
         ' Equal dates pass. After the one-day widening they still find items dated on that day.
@@ -48,8 +48,8 @@ Partial Public Class Form1
         ListView2.Items.Clear()
         Dim LV As ListViewItem
         Dim Sortarray(1000) As String
-        Dim Ssss As Integer
-        Dim Gggg As Integer
+        Dim Rowcount As Integer
+        Dim Row As Integer
         Button12.Visible = True
         ' Namec and Itemc are form-level cursors. The scan assumes both are 0 on entry and sets
         ' them back to 0 at the end, so they must not be left moved between runs.
@@ -83,7 +83,7 @@ Partial Public Class Form1
                             If Trainer(Namec, Itemc) <> "#ERROR 448#" Then
                                 LV = ListView2.Items.Add(Candidate(Namec) & "  " & Check(Itemc) & "  " & Datess(Namec, Itemc) & "  " & Expired(Namec, Itemc))
                                 LV.SubItems.Add(Trainer(Namec, Itemc))
-                                Trainerccc = Trainerccc + 1
+                                Found = Found + 1
                                 ' Dateline keeps the real Date so the rebuild below can repeat the
                                 ' colour tests. Datessl only holds display text.
                                 Dateline(Countya) = Dates(Namec, Itemc)
@@ -112,7 +112,7 @@ Partial Public Class Form1
                             Else
                                 LV = ListView2.Items.Add(ComboBox1.Items(Namec))
                                 LV.SubItems.Add("")
-                                Trainerccc = Trainerccc + 1
+                                Found = Found + 1
                                 Dateline(Countya) = Dates(Namec, Itemc)
                                 Datessl(Countya) = Datess(Namec, Itemc)
                                 Candidatel(Countya) = Candidate(Namec)
@@ -145,7 +145,7 @@ Partial Public Class Form1
                                     If Trainer(Namec, Itemc) <> "#ERROR 448#" Then
                                         LV = ListView2.Items.Add(Candidate(Namec) & "  " & Check(Itemc) & "  " & Datess(Namec, Itemc) & "  " & Expired(Namec, Itemc))
                                         LV.SubItems.Add(Trainer(Namec, Itemc))
-                                        Trainerccc = Trainerccc + 1
+                                        Found = Found + 1
                                         Dateline(Countya) = Dates(Namec, Itemc)
                                         Datessl(Countya) = Datess(Namec, Itemc)
                                         Candidatel(Countya) = Candidate(Namec)
@@ -166,7 +166,7 @@ Partial Public Class Form1
                                     Else
                                         LV = ListView2.Items.Add(ComboBox1.Items(Namec))
                                         LV.SubItems.Add("")
-                                        Trainerccc = Trainerccc + 1
+                                        Found = Found + 1
                                         Dateline(Countya) = Dates(Namec, Itemc)
                                         Datessl(Countya) = Datess(Namec, Itemc)
                                         Candidatel(Countya) = Candidate(Namec)
@@ -193,7 +193,7 @@ Partial Public Class Form1
                                     If Trainer(Namec, Itemc) <> "#ERROR 448#" Then
                                         Dim LVy = ListView2.Items.Add(Candidate(Namec) & "  " & Check(Itemc) & "  " & Datess(Namec, Itemc) & "  " & Expired(Namec, Itemc))
                                         LVy.SubItems.Add(Trainer(Namec, Itemc))
-                                        Trainerccc = Trainerccc + 1
+                                        Found = Found + 1
                                         Dateline(Countya) = Dates(Namec, Itemc)
                                         Datessl(Countya) = Datess(Namec, Itemc)
                                         Candidatel(Countya) = Candidate(Namec)
@@ -214,7 +214,7 @@ Partial Public Class Form1
                                     Else
                                         LV = ListView2.Items.Add(ComboBox1.Items(Namec))
                                         LV.SubItems.Add("")
-                                        Trainerccc = Trainerccc + 1
+                                        Found = Found + 1
                                         Dateline(Countya) = Dates(Namec, Itemc)
                                         Datessl(Countya) = Datess(Namec, Itemc)
                                         Candidatel(Countya) = Candidate(Namec)
@@ -250,79 +250,79 @@ Partial Public Class Form1
         Namec = 0
         ' Every item added in the scan is matched by one stored row at index Countya, so the item
         ' count is also the number of stored rows to replay.
-        Ssss = ListView2.Items.Count
-        Gggg = 0
+        Rowcount = ListView2.Items.Count
+        Row = 0
         ' The scan only stored the rows. The list is rebuilt from them so each row can take its
         ' colour and show its date without the markers.
         ListView2.Items.Clear()
-        While Gggg <> Ssss
-            Sortarray(Gggg) = Datessl(Gggg)
+        While Row <> Rowcount
+            Sortarray(Row) = Datessl(Row)
             ' The shown date drops the "*" and "> " markers, but Datessl keeps them.
-            If Datessl(Gggg).Contains("*") Then Sortarray(Gggg) = Replace(Datessl(Gggg), "*", "")
-            If Datessl(Gggg).Contains("> ") Then Sortarray(Gggg) = Replace(Sortarray(Gggg), "> ", "")
-            If Dateline(Gggg) <= Today Then
-                If Trainerl(Gggg) <> "#ERROR 448#" Then
-                    Dim LVx = ListView2.Items.Add(Candidatel(Gggg) & "  " & Checkl(Gggg) & "  " & Sortarray(Gggg) & "  " & Expiredl(Gggg))
+            If Datessl(Row).Contains("*") Then Sortarray(Row) = Replace(Datessl(Row), "*", "")
+            If Datessl(Row).Contains("> ") Then Sortarray(Row) = Replace(Sortarray(Row), "> ", "")
+            If Dateline(Row) <= Today Then
+                If Trainerl(Row) <> "#ERROR 448#" Then
+                    Dim LVx = ListView2.Items.Add(Candidatel(Row) & "  " & Checkl(Row) & "  " & Sortarray(Row) & "  " & Expiredl(Row))
                     ' Each stored row passed one of these same tests during the scan, so each pass
-                    ' here adds one item and Items(Gggg) is the item just added. Both lists must
+                    ' here adds one item and Items(Row) is the item just added. Both lists must
                     ' keep the same tests for that index to stay in step.
-                    ListView2.Items(Gggg).ForeColor = Color.Red
-                    LVx.SubItems.Add(Trainerl(Gggg))
+                    ListView2.Items(Row).ForeColor = Color.Red
+                    LVx.SubItems.Add(Trainerl(Row))
                     LVx.UseItemStyleForSubItems = False
                     ' Itemc is back at 0 once the scan ends, because each name resets it, so Itemc
                     ' + 1 addresses subitem 1, the trainer column. It turns black while the rest
                     ' of the row keeps its colour.
                     LVx.SubItems(Itemc + 1).ForeColor = Color.Black
                 Else
-                    Dim LVx As ListViewItem = ListView2.Items.Add(Candidatel(Gggg))
-                    ListView2.Items(Gggg).ForeColor = Color.Red
+                    Dim LVx As ListViewItem = ListView2.Items.Add(Candidatel(Row))
+                    ListView2.Items(Row).ForeColor = Color.Red
                     LVx.SubItems.Add("")
                     LVx.UseItemStyleForSubItems = False
                     LVx.SubItems(Itemc + 1).ForeColor = Color.Black
                 End If
             Else
-                If Dateline(Gggg) > Fromdate And Dateline(Gggg) < Todate Then
-                    If Today > Dateline(Gggg).AddMonths(-WarningMonths) And Today < Dateline(Gggg) Then
-                        If Trainerl(Gggg) <> "#ERROR 448#" Then
-                            Dim LVy = ListView2.Items.Add(Candidatel(Gggg) & "  " & Checkl(Gggg) & "  " & Sortarray(Gggg) & "  " & Expiredl(Gggg))
-                            ListView2.Items(Gggg).ForeColor = Color.Orange
-                            LVy.SubItems.Add(Trainerl(Gggg))
+                If Dateline(Row) > Fromdate And Dateline(Row) < Todate Then
+                    If Today > Dateline(Row).AddMonths(-WarningMonths) And Today < Dateline(Row) Then
+                        If Trainerl(Row) <> "#ERROR 448#" Then
+                            Dim LVy = ListView2.Items.Add(Candidatel(Row) & "  " & Checkl(Row) & "  " & Sortarray(Row) & "  " & Expiredl(Row))
+                            ListView2.Items(Row).ForeColor = Color.Orange
+                            LVy.SubItems.Add(Trainerl(Row))
                             LVy.UseItemStyleForSubItems = False
                             LVy.SubItems(Itemc + 1).ForeColor = Color.Black
                         Else
-                            Dim LVy As ListViewItem = ListView2.Items.Add(Candidatel(Gggg))
-                            ListView2.Items(Gggg).ForeColor = Color.Orange
+                            Dim LVy As ListViewItem = ListView2.Items.Add(Candidatel(Row))
+                            ListView2.Items(Row).ForeColor = Color.Orange
                             LVy.SubItems.Add("")
                             LVy.UseItemStyleForSubItems = False
                             LVy.SubItems(Itemc + 1).ForeColor = Color.Black
                         End If
                     Else
-                        If Trainerl(Gggg) <> "#ERROR 448#" Then
+                        If Trainerl(Row) <> "#ERROR 448#" Then
                             ' Green rows leave the item style on, so the trainer column shows in
                             ' green as well.
-                            Dim LVy = ListView2.Items.Add(Candidatel(Gggg) & "  " & Checkl(Gggg) & "  " & Sortarray(Gggg) & "  " & Expiredl(Gggg))
-                            ListView2.Items(Gggg).ForeColor = Color.Green
-                            LVy.SubItems.Add(Trainerl(Gggg))
+                            Dim LVy = ListView2.Items.Add(Candidatel(Row) & "  " & Checkl(Row) & "  " & Sortarray(Row) & "  " & Expiredl(Row))
+                            ListView2.Items(Row).ForeColor = Color.Green
+                            LVy.SubItems.Add(Trainerl(Row))
                         Else
-                            Dim LVy As ListViewItem = ListView2.Items.Add(Candidatel(Gggg))
-                            ListView2.Items(Gggg).ForeColor = Color.Green
+                            Dim LVy As ListViewItem = ListView2.Items.Add(Candidatel(Row))
+                            ListView2.Items(Row).ForeColor = Color.Green
                             LVy.SubItems.Add("")
                         End If
                     End If
                 End If
             End If
-            Gggg = Gggg + 1
+            Row = Row + 1
         End While
         ' Nothing matched, so the empty result list is swapped back for ListView1 and the user is
         ' told.
-        If Trainerccc = 0 Then
+        If Found = 0 Then
             ListView2.Visible = False
             ListView1.Visible = True
             Button9.Visible = True
             MsgBox("There are no items due within this time period.", , "No Items Due")
         End If
         Searchlist = "Future"
-        If Trainerccc <> 0 Then
+        If Found <> 0 Then
             DateTimePicker1.Visible = False
             DateTimePicker2.Visible = False
             Label3.Visible = False
@@ -342,7 +342,7 @@ Partial Public Class Form1
         SchDays = datex
         Button9.Visible = False
         Button11.Visible = True
-        Dim Trainerccc As Integer
+        Dim Found As Integer
         Dim Countya As Integer = 0
         Dim datessz As Date
         'Filter date
@@ -367,11 +367,11 @@ Partial Public Class Form1
                             ' This search also shows the scheduled date beside the trainer in the
                             ' second column.
                             LV.SubItems.Add(Trainer(Namec, Itemc) + "  " + SchDate(Namec, Itemc))
-                            Trainerccc = Trainerccc + 1
+                            Found = Found + 1
                         Else
                             Dim LV As ListViewItem = ListView2.Items.Add(ComboBox1.Items(Namec))
                             LV.SubItems.Add("")
-                            Trainerccc = Trainerccc + 1
+                            Found = Found + 1
                         End If
                         ' The row's name and item indexes are kept in list order for each item
                         ' listed.
@@ -388,11 +388,11 @@ Partial Public Class Form1
                             If Trainer(Namec, Itemc) <> "#ERROR 448#" Then
                                 Dim LV = ListView2.Items.Add(Candidate(Namec) & "  " & Check(Itemc) & "  " & Datess(Namec, Itemc) & "  " & Expired(Namec, Itemc))
                                 LV.SubItems.Add(Trainer(Namec, Itemc) + "  " + SchDate(Namec, Itemc))
-                                Trainerccc = Trainerccc + 1
+                                Found = Found + 1
                             Else
                                 Dim LV As ListViewItem = ListView2.Items.Add(ComboBox1.Items(Namec))
                                 LV.SubItems.Add("")
-                                Trainerccc = Trainerccc + 1
+                                Found = Found + 1
                             End If
                             Datesss(Namec, Itemc) = Dates(Namec, Itemc)
                             Countname(Countya) = Namec
@@ -408,7 +408,7 @@ Partial Public Class Form1
         End While
         Namec = 0
         Namec = 0
-        If Trainerccc = 0 Then
+        If Found = 0 Then
             ListView2.Visible = False
             Button11.Visible = False
             MsgBox("There are no items due within this time period.", , "No Items Due")

@@ -25,18 +25,18 @@ Partial Public Class Form1
             ' against that string is how this form tests for an empty cell.
             If Dates(namenumber, citemnumber) <> "12:00:00 AM" Then
                 If Datedone(namenumber, citemnumber) < Dates(namenumber, citemnumber) Then
-                    ' Completing before the recorded due date offers a choice. Yes (6) keeps the
-                    ' old due date as the base, so early renewal loses no time. No (7) bases it on
+                    ' Completing before the recorded due date offers a choice. Yes keeps the
+                    ' old due date as the base, so early renewal loses no time. No bases it on
                     ' the completion date.
                     answer = CInt(MsgBox("Enter " & Validity(ComboBox2.SelectedIndex) & " " & Interval(ComboBox2.SelectedIndex) & "s from previously entered due date: " & Datess(namenumber, citemnumber) & " ?", MsgBoxStyle.YesNo, "Date Entry"))
                 Else
                     ' Completing on or after the due date renews from the completion date.
-                    answer = 7
+                    answer = MsgBoxResult.No
                 End If
 
             Else
                 ' With no previous due date the completion date is always the base.
-                answer = 7
+                answer = MsgBoxResult.No
             End If
             Trainer(namenumber, citemnumber) = " "
             Candidate(namenumber) = ComboBox1.SelectedItem
@@ -50,7 +50,7 @@ Partial Public Class Form1
             SchDate(namenumber, citemnumber) = InputBox("Who completed this item and any details", "Training Details")
             ' A No reply, a completion on or after the old due date, or an empty cell reach this
             ' branch; only a Yes keeps the old due date as the base.
-            If answer = 7 Then
+            If answer = MsgBoxResult.No Then
                 Dates(namenumber, citemnumber) = DateTimePicker1.Value
             Else
                 Dates(namenumber, citemnumber) = Dates(namenumber, citemnumber)

@@ -24,8 +24,7 @@ Partial Public Class Form1
 
         Dim Confirm As String
         Confirm = MsgBox("Current Validity period is " & Validity(ComboBox2.SelectedIndex) & " " & Unit, MsgBoxStyle.OkCancel, "Current Validity")
-        ' MsgBox returns 2 for Cancel. The string holding it is compared as a number.
-        If Confirm = 2 Then
+        If Confirm = MsgBoxResult.Cancel Then
             GoTo bail2
         End If
         ' Val gives 0 for blank, cancelled or non-numeric input, so those leave the validity
@@ -98,8 +97,6 @@ Partial Public Class Form1
                                 item.SubItems.Add(Datess(Namec, Itemc))
                                 item.UseItemStyleForSubItems = False
                                 ' Subitem 0 is the name, so item Itemc is subitem Itemc+1.
-                                ' Per-cell colours only show once UseItemStyleForSubItems is
-                                ' False.
                                 item.SubItems(Itemc + 1).ForeColor = Color.Red
 
                             Else
@@ -180,10 +177,9 @@ bail2:
         ' other value clears the whole record.
         If Done = 0 Then ' Deleting details 
 
-            ' Style 4 is Yes/No, and 6 means Yes.
-            Z = MsgBox("Confirm you want to delete details?", 4, "Delete Details")
+            Z = MsgBox("Confirm you want to delete details?", MsgBoxStyle.YesNo, "Delete Details")
 
-            If Z = 6 Then
+            If Z = MsgBoxResult.Yes Then
                 TextBox3.Text = ""
                 DateScehduledxx(i, j) = CDate("12:00:00 AM")
                 Sheddetailsx(i, j) = ""
@@ -206,9 +202,8 @@ bail2:
 
         Else
 
-            Y = MsgBox("Confirm you want to delete the record for " & ComboBox1.SelectedItem & "  " & ComboBox2.SelectedItem, 4, "Delete Record")
-            ' 7 means No.
-            If Y = 7 Then Exit Sub
+            Y = MsgBox("Confirm you want to delete the record for " & ComboBox1.SelectedItem & "  " & ComboBox2.SelectedItem, MsgBoxStyle.YesNo, "Delete Record")
+            If Y = MsgBoxResult.No Then Exit Sub
 
             ' The default Date marks the cell as empty, so the rebuild below shows it blank.
             Dates(i, j) = CDate("12:00:00 AM") ' The array is returned to its initial value
@@ -380,8 +375,8 @@ bail2:
         Itemc = 0
 
 
-        y = MsgBox("Do you want to print a copy?", 4, "Print")
-        If y = 6 Then
+        y = MsgBox("Do you want to print a copy?", MsgBoxStyle.YesNo, "Print")
+        If y = MsgBoxResult.Yes Then
             Linesprinted = 0
             ' Entry and Entry2 are filled from index 0 with the items that have a date, the rows of
             ' ListView3.
@@ -440,9 +435,9 @@ bail2:
 
         ' Each page holds 30 lines. For example, 65 items give Ceiling(65/30) = 3 pages.
         Pages = Math.Ceiling(ListView3.Items.Count / 30) '30 (page length) items to be shown at a time
-        ' CompletedTally counts the pages already printed. Remainder is the index where this page
+        ' ItemDueDatesPrintPageIndex counts the pages already printed. Remainder is the index where this page
         ' stops.
-        If Pages > CompletedTally Then
+        If Pages > ItemDueDatesPrintPageIndex Then
             Remainder = Math.Min(Linesprinted + 30, ListView3.Items.Count)
         Else
             Remainder = ListView3.Items.Count
@@ -462,12 +457,12 @@ bail2:
 
 
         ' After the last page both counters are reset so the next print starts again at page one.
-        CompletedTally = CompletedTally + 1
-        If CompletedTally < Pages Then
+        ItemDueDatesPrintPageIndex = ItemDueDatesPrintPageIndex + 1
+        If ItemDueDatesPrintPageIndex < Pages Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
-            CompletedTally = 0
+            ItemDueDatesPrintPageIndex = 0
             Linesprinted = 0
 
         End If

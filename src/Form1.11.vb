@@ -73,8 +73,6 @@ Partial Public Class Form1
             ansp1 = ansp
         End If
         Button25.Enabled = False
-        ' MsgBox returns a MsgBoxResult, and Yes is 6, which is what the test further down
-        ' compares ansp3x against.
         ansp3x = MsgBox("Do you want to search for records containing either criteria?", MsgBoxStyle.YesNo, "Search Option")
 
 
@@ -111,7 +109,7 @@ Partial Public Class Form1
         ' least that many entries.
         Do Until numitems = ListView2.Items.Count
 
-            If ansp3x = 6 Then
+            If ansp3x = MsgBoxResult.Yes Then
                 ' Yes matches a record when it contains any one of the terms, No when it contains
                 ' all of them. This branch also strips the "*" and "> " markers from Entry itself
                 ' before copying it, so the stored text changes for later searches.
@@ -236,7 +234,7 @@ Partial Public Class Form1
         ' 65 lines in ListBox1 give Math.Ceiling(65 / 30) = 3 pages.
         Pages = Math.Ceiling(ListBox1.Items.Count / 30)
 
-        If _spareCounter < Pages Then
+        If ReviewListPrintPageIndex < Pages Then
             ' Each page prints the next 30 entries of Listeditems, continuing from Linesprinted,
             ' and the last page stops at the end of the list.
             Remainder = Math.Min(Linesprinted + 30, ListBox1.Items.Count)
@@ -253,9 +251,9 @@ Partial Public Class Form1
 
 
 
-        ' _spareCounter counts the pages printed in this run.
-        _spareCounter = _spareCounter + 1
-        If _spareCounter < Pages Then
+        ' ReviewListPrintPageIndex counts the pages printed in this run.
+        ReviewListPrintPageIndex = ReviewListPrintPageIndex + 1
+        If ReviewListPrintPageIndex < Pages Then
 
             e.HasMorePages = True
         Else
@@ -263,7 +261,7 @@ Partial Public Class Form1
             e.HasMorePages = False
             ' The page counter and Linesprinted are reset after the last page, so the next print
             ' job starts again from the first line.
-            _spareCounter = 0
+            ReviewListPrintPageIndex = 0
             Linesprinted = 0
 
         End If

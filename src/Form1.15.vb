@@ -54,12 +54,12 @@ Partial Public Class Form1
                     If Me.Formatdate(QQ) = "Yes" Then
                     Else
                         If DatePart(DateInterval.Month, Dates(PP, QQ)) = 2 Then
-                            Dim reality As Integer = Fix(DatePart(DateInterval.Year, Dates(PP, QQ)) / 4)
+                            Dim Yearquotient As Integer = Fix(DatePart(DateInterval.Year, Dates(PP, QQ)) / 4)
                             ' A zero fraction means the year divides by 4, and February gets 29
                             ' days. For example, 2024/4 = 506.0 gives 29, while 2023/4 = 505.75
                             ' gives 28.
-                            Dim reality1 As Decimal = (DatePart(DateInterval.Year, Dates(PP, QQ)) / 4) - reality
-                            If reality1 = 0 Then
+                            Dim Yearfraction As Decimal = (DatePart(DateInterval.Year, Dates(PP, QQ)) / 4) - Yearquotient
+                            If Yearfraction = 0 Then
                                 Dim end1 As Integer = 29 - DatePart(DateInterval.Day, Dates(PP, QQ))
                                 Dates(PP, QQ) = Dates(PP, QQ).AddDays(end1)
                             Else
@@ -104,8 +104,6 @@ Partial Public Class Form1
                                     If Dates(Namec, Itemc) <= Today Then
                                         If Me.Formatdate(Itemc) = "Yes" Then
                                             Item.SubItems.Add(Datess(Namec, Itemc))
-                                            ' Without this, the row's style overrides each
-                                            ' subitem, and the per-cell colours would not show.
                                             Item.UseItemStyleForSubItems = False
                                             ' Subitem 0 is the name column, so the cell for item
                                             ' Itemc is at Itemc + 1. The subitem must be added

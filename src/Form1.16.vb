@@ -129,8 +129,6 @@ Partial Public Class Form1
                             Else
                                 C.SubItems.Add(Candidatesros(Namec, Itemc))
                                 CellColors(Namec, Itemc) = Color.FromName(Clrtext(Namec, Itemc))
-                                ' A per-cell ForeColor is ignored unless the item stops applying
-                                ' its own style to its sub-items.
                                 C.UseItemStyleForSubItems = False
                                 ' Column 0 is the name, so the sub-item for roster day Itemc sits
                                 ' at Itemc + 1 - Viewed. With Viewed 3, day 3 is sub-item 1.
@@ -240,8 +238,7 @@ Partial Public Class Form1
             ansp2 = ansp
             ansp1 = ansp
         End If
-        ' The answer is kept as its numeric code. 6 is Yes, which keeps lines matching any
-        ' criterion; No keeps only lines matching all of them.
+        ' Yes keeps lines matching any criterion; No keeps only lines matching all of them.
         ansp3x = MsgBox("Do you want to search for records containing either criteria?", MsgBoxStyle.YesNo, "Search Option")
         [ON] = 0
         If Can = 5 Then
@@ -289,7 +286,7 @@ Partial Public Class Form1
         ' Filtering starts at 2 to skip the heading and spacer.
         p = 2
         Do Until p = TX
-            If ansp3x = 6 Then
+            If ansp3x = MsgBoxResult.Yes Then
                 If Items(p).Contains(ansp) Or Items(p).Contains(ansp1) Or Items(p).Contains(ansp2) Or Items(p).Contains(ansp3) Or Items(p).Contains(ansp4) Then
                     ListBox1.Items.Add(Items(p))
                 End If
@@ -390,9 +387,9 @@ Partial Public Class Form1
         Ind = ComboBox1.SelectedIndex
         Itm = ComboBox2.SelectedIndex
         App = MsgBox("Is this name active?", MsgBoxStyle.YesNo, "Name Status")
-        ' 6 is Yes. An active name gets Namestatus 0 and loses the " - " prefix. An inactive name
+        ' An active name gets Namestatus 0 and loses the " - " prefix. An inactive name
         ' gets 1 and the prefix.
-        If App = 6 Then
+        If App = MsgBoxResult.Yes Then
             Namestatus(Ind) = 0
             ComboBox1.Items(Ind) = ComboBox1.Items(Ind).Replace(" - ", "")
         Else
@@ -509,7 +506,7 @@ Partial Public Class Form1
 
         Itm = ComboBox2.SelectedIndex
         App = MsgBox("Is this item active?", MsgBoxStyle.YesNo, "Item Status")
-        If App = 6 Then
+        If App = MsgBoxResult.Yes Then
             Itemstatus(Itm) = 0
             ComboBox2.Items(Itm) = ComboBox2.Items(Itm).Replace(" - ", "")
         Else

@@ -114,9 +114,7 @@ Partial Public Class Form1
         ListView6.Items.Clear()
         N = 0
         Do Until N = ListView2.Items.Count
-            ' MsgBox returns 6 (vbYes) when Yes is chosen. ansp3x holds that result as text, and
-            ' here it is compared back to the number.
-            If ansp3x = 6 Then
+            If ansp3x = MsgBoxResult.Yes Then
                 If Entryx(N).Contains(ansp) = True Or Entryx(N).Contains(ansp1) = True Or Entryx(N).Contains(ansp2) = True Or Entryx(N).Contains(ansp3) = True Or Entryx(N).Contains(ansp4) = True Then
                     ' rr counts matches only, so the copied arrays are packed from index 0. Row i
                     ' of the result list then lines up with index i of Trainerxx, Entryxx and
@@ -231,8 +229,6 @@ Partial Public Class Form1
 
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
             PrintDocument9.PrinterSettings = PrintDialog1.PrinterSettings
-            ' Landscape must be set before Print(), since the page settings are read when each
-            ' page is laid out.
             PrintDocument9.DefaultPageSettings.Landscape = True
             PrintDocument9.Print()
         End If
@@ -391,9 +387,8 @@ Partial Public Class Form1
         N = 0
         Dim rr As Integer
         Do Until N = ListView4.Items.Count
-            ' MsgBox returns 6 (vbYes) when Yes is chosen. Both branches test Entry, which holds
-            ' the rows of ListView4.
-            If ansp3x = 6 Then
+            ' Both branches test Entry, which holds the rows of ListView4.
+            If ansp3x = MsgBoxResult.Yes Then
                 If Entry(N).Contains(ansp) = True Or Entry(N).Contains(ansp1) = True Or Entry(N).Contains(ansp2) = True Or Entry(N).Contains(ansp3) = True Or Entry(N).Contains(ansp4) = True Then
                     ' rr counts matches only, so the copied arrays are packed from index 0. Row i
                     ' of ListView7 then lines up with index i of the x arrays, which
@@ -528,9 +523,8 @@ Partial Public Class Form1
         N = 0
         Dim rr As Integer
         Do Until N = ListView4.Items.Count
-            ' MsgBox returns 6 (vbYes) when Yes is chosen. Both branches test Entry, which holds
-            ' the rows of ListView4.
-            If ansp3x = 6 Then
+            ' Both branches test Entry, which holds the rows of ListView4.
+            If ansp3x = MsgBoxResult.Yes Then
                 If Entry(N).Contains(ansp) = True Or Entry(N).Contains(ansp1) = True Or Entry(N).Contains(ansp2) = True Or Entry(N).Contains(ansp3) = True Or Entry(N).Contains(ansp4) = True Then
                     ' rr counts matches only, so the copied arrays are packed from index 0. Row i
                     ' of ListView7 then lines up with index i of the x arrays, which
@@ -595,8 +589,6 @@ Partial Public Class Form1
 
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
             PrintDocument11.PrinterSettings = PrintDialog1.PrinterSettings
-            ' Landscape must be set before Print(), since the page settings are read when each
-            ' page is laid out.
             PrintDocument11.DefaultPageSettings.Landscape = True
             PrintDocument11.Print()
         End If
@@ -634,8 +626,6 @@ Partial Public Class Form1
 
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
             PrintDocument12.PrinterSettings = PrintDialog1.PrinterSettings
-            ' Landscape must be set before Print(), since the page settings are read when each
-            ' page is laid out.
             PrintDocument12.DefaultPageSettings.Landscape = True
             PrintDocument12.Print()
         End If
@@ -664,7 +654,7 @@ Partial Public Class Form1
         ' Thirty rows fit on a page. Math.Ceiling rounds a partial page up, so 65 rows give 3
         ' pages.
         Pages = Math.Ceiling(ListView4.Items.Count / 30)
-        If BatchSize < Pages Then
+        If TrainingCompletedPrintPageIndex < Pages Then
             Remainder = Math.Min(Linesprinted + 30, ListView4.Items.Count)
         Else
             Remainder = ListView4.Items.Count - Linesprinted
@@ -689,15 +679,15 @@ Partial Public Class Form1
 
         End While
 
-        ' After the last page, BatchSize and the row cursor are reset. Without this, the next
+        ' After the last page, TrainingCompletedPrintPageIndex and the row cursor are reset. Without this, the next
         ' print job would start part way through the list.
-        BatchSize = BatchSize + 1
+        TrainingCompletedPrintPageIndex = TrainingCompletedPrintPageIndex + 1
 
-        If BatchSize < Pages Then
+        If TrainingCompletedPrintPageIndex < Pages Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
-            BatchSize = 0
+            TrainingCompletedPrintPageIndex = 0
             Linesprinted = 0
         End If
     End Sub
@@ -774,8 +764,6 @@ Partial Public Class Form1
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
-            ' Disposing is true only for an explicit Dispose call. Only then are the designer
-            ' components released, and the base class is always called.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If

@@ -25,18 +25,18 @@ Partial Public Class Form1
             ' against that string is how this form tests for an empty cell.
             If Dates(namenumber, citemnumber) <> "12:00:00 AM" Then
                 If Datedone(namenumber, citemnumber) < Dates(namenumber, citemnumber) Then
-                    ' Completing before the recorded due date offers a choice. Yes (6) keeps the
-                    ' old due date as the base, so early renewal loses no time. No (7) bases it on
+                    ' Completing before the recorded due date offers a choice. Yes keeps the
+                    ' old due date as the base, so early renewal loses no time. No bases it on
                     ' the completion date.
                     answer = CInt(MsgBox("Enter " & Validity(ComboBox2.SelectedIndex) & " " & Interval(ComboBox2.SelectedIndex) & "s from previously entered due date: " & Datess(namenumber, citemnumber) & " ?", MsgBoxStyle.YesNo, "Date Entry"))
                 Else
                     ' Completing on or after the due date renews from the completion date.
-                    answer = 7
+                    answer = MsgBoxResult.No
                 End If
 
             Else
                 ' With no previous due date the completion date is always the base.
-                answer = 7
+                answer = MsgBoxResult.No
             End If
             Trainer(namenumber, citemnumber) = " "
             Candidate(namenumber) = ComboBox1.SelectedItem
@@ -50,7 +50,7 @@ Partial Public Class Form1
             SchDate(namenumber, citemnumber) = InputBox("Who completed this item and any details", "Training Details")
             ' A No reply, a completion on or after the old due date, or an empty cell reach this
             ' branch; only a Yes keeps the old due date as the base.
-            If answer = 7 Then
+            If answer = MsgBoxResult.No Then
                 Dates(namenumber, citemnumber) = DateTimePicker1.Value
             Else
                 Dates(namenumber, citemnumber) = Dates(namenumber, citemnumber)
@@ -132,8 +132,6 @@ Partial Public Class Form1
                                     vysel.SubItems.Add(Datess(Namec, Itemc))
                                     vysel.UseItemStyleForSubItems = False
                                     ' Subitem 0 is the name, so Itemc + 1 is the cell just added.
-                                    ' UseItemStyleForSubItems must be False or the colour is
-                                    ' ignored.
                                     vysel.SubItems(Itemc + 1).ForeColor = Color.Red
                                 Else
                                     vysel.SubItems.Add(Datess(Namec, Itemc))
@@ -230,13 +228,11 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        ' MsgBox codes: 2 is Cancel and aborts with nothing added, 6 is Yes for months, 7 is No
-        ' for days.
         Dim testr As String = MsgBox("Enter validity in months?", MsgBoxStyle.YesNoCancel, "Validity Interval Type")
-        If testr = 2 Then
+        If testr = MsgBoxResult.Cancel Then
             Exit Sub
         End If
-        If testr = 6 Then
+        If testr = MsgBoxResult.Yes Then
             Interval = "months"
         Else
             Interval = "days"
@@ -250,7 +246,7 @@ Partial Public Class Form1
         End If
 
         Dim dateformat As String = MsgBox("View full date?", MsgBoxStyle.YesNoCancel, "Date Format To Use")
-        If dateformat = 2 Then
+        If dateformat = MsgBoxResult.Cancel Then
             Exit Sub
         End If
         ' The item is added only after every prompt passed, so a cancel never leaves an item
@@ -260,7 +256,7 @@ Partial Public Class Form1
         ' Settings go in the slot matching the new combo index, so arrays indexed by item must
         ' already have room for it.
         Me.Validity(ComboBox2.Items.Count - 1) = validityText
-        If testr = 6 Then
+        If testr = MsgBoxResult.Yes Then
             Me.Interval(ComboBox2.Items.Count - 1) = "Month"
             Interval = "months"
         Else
@@ -269,7 +265,7 @@ Partial Public Class Form1
         End If
         ' "Yes" shows full dates. "No" shows month/year and turns on end-of-month snapping in
         ' Button1_Click.
-        If dateformat = 6 Then
+        If dateformat = MsgBoxResult.Yes Then
             Me.Formatdate(ComboBox2.Items.Count - 1) = "Yes"
         Else
             Me.Formatdate(ComboBox2.Items.Count - 1) = "No"

@@ -16,7 +16,7 @@ Partial Public Class Form1
         ' Caps the item list at 1000. The new item's settings go into Validity, Interval and
         ' Formatdate at the same index as the combo entry.
         If ComboBox2.Items.Count = 1000 Then
-            MsgBox("The maximum number of items has been added", 48, "Maximum Number Reached")
+            MsgBox("The maximum number of items has been added", MsgBoxStyle.Exclamation, "Maximum Number Reached")
             Exit Sub
         End If
 
@@ -28,14 +28,12 @@ Partial Public Class Form1
 
         Dim rd As String
         Dim fd As String
-        ' Style 3 is Yes/No/Cancel. The answer is 6 for Yes, which means months, 7 for No, which
-        ' means days, and 2 for Cancel.
-        rd = CStr(MsgBox("Enter validity in months?", 3, "Validity Interval Type"))
-        If rd = 2 Then
+        rd = CStr(MsgBox("Enter validity in months?", MsgBoxStyle.YesNoCancel, "Validity Interval Type"))
+        If rd = MsgBoxResult.Cancel Then
             Exit Sub
         End If
         Dim RD2 As String
-        If rd = 6 Then
+        If rd = MsgBoxResult.Yes Then
             RD2 = "months"
         Else
             RD2 = "days"
@@ -47,8 +45,8 @@ Partial Public Class Form1
         If Lab = 0 Then
             Exit Sub
         End If
-        fd = CStr(MsgBox("View full date?", 3, "Date Format To Use"))
-        If fd = 2 Then
+        fd = CStr(MsgBox("View full date?", MsgBoxStyle.YesNoCancel, "Date Format To Use"))
+        If fd = MsgBoxResult.Cancel Then
             Exit Sub
         End If
 
@@ -57,7 +55,7 @@ Partial Public Class Form1
         ' item's index only after the Add.
         ComboBox2.Items.Add(Inp)
         Validity(ComboBox2.Items.Count - 1) = CInt(Lab)
-        If rd = 6 Then
+        If rd = MsgBoxResult.Yes Then
             Interval(ComboBox2.Items.Count - 1) = "Month"
             RD2 = "months"
 
@@ -65,7 +63,7 @@ Partial Public Class Form1
             Interval(ComboBox2.Items.Count - 1) = "Day"
             RD2 = "days"
         End If
-        If fd = 6 Then
+        If fd = MsgBoxResult.Yes Then
             Formatdate(ComboBox2.Items.Count - 1) = "Yes"
         Else
             Formatdate(ComboBox2.Items.Count - 1) = "No"
@@ -99,17 +97,17 @@ Partial Public Class Form1
                     ' A Date of exactly midnight with no day part marks an empty cell, as in the
                     ' header note. An empty cell still adds a blank subitem, so the SubItems index
                     ' stays Itemc + 1.
-                    If Not CDate(Dates(Namec, Itemc)) = CDate("12:00:00 AM") Then
-                        If CDate(Dates(Namec, Itemc)) < Today() Then
+                    If Not Dates(Namec, Itemc) = CDate("12:00:00 AM") Then
+                        If Dates(Namec, Itemc) < Today() Then
                             If Formatdate(Itemc) = "Yes" Then
-                                items.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                items.SubItems.Add(Datess(Namec, Itemc))
                                 items.UseItemStyleForSubItems = False
                                 ' Subitem 0 is the Name column, so item Itemc is subitem Itemc +
                                 ' 1. This only holds while every item adds exactly one subitem in
                                 ' order.
                                 items.SubItems(Itemc + 1).ForeColor = Color.Red
                             Else
-                                items.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                items.SubItems.Add(Datess(Namec, Itemc))
                                 items.UseItemStyleForSubItems = False
                                 items.SubItems(Itemc + 1).ForeColor = Color.Red
                             End If
@@ -118,23 +116,23 @@ Partial Public Class Form1
                             ' Orange only when today is strictly after the expiry minus
                             ' WarningMonths and strictly before the expiry. For example, expiry 30
                             ' June with WarningMonths 2 gives orange from 1 May to 29 June.
-                            If Today() > CDate(Dates(Namec, Itemc)).AddMonths(-WarningMonths) And Today() < CDate(Dates(Namec, Itemc)) Then
+                            If Today() > Dates(Namec, Itemc).AddMonths(-WarningMonths) And Today() < Dates(Namec, Itemc) Then
                                 If Formatdate(Itemc) = "Yes" Then
-                                    items.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items.SubItems.Add(Datess(Namec, Itemc))
                                     items.UseItemStyleForSubItems = False
                                     items.SubItems(Itemc + 1).ForeColor = Color.Orange
                                 Else
-                                    items.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items.SubItems.Add(Datess(Namec, Itemc))
                                     items.UseItemStyleForSubItems = False
                                     items.SubItems(Itemc + 1).ForeColor = Color.Orange
                                 End If
                             Else
                                 If Formatdate(Itemc) = "Yes" Then
-                                    items.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items.SubItems.Add(Datess(Namec, Itemc))
                                     items.UseItemStyleForSubItems = False
                                     items.SubItems(Itemc + 1).ForeColor = Color.Green
                                 Else
-                                    items.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items.SubItems.Add(Datess(Namec, Itemc))
                                     items.UseItemStyleForSubItems = False
                                     items.SubItems(Itemc + 1).ForeColor = Color.Green
                                 End If
@@ -182,7 +180,7 @@ Partial Public Class Form1
     Private Sub AddNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Caps the name list at 1000.
         If ComboBox1.Items.Count = 1000 Then
-            MsgBox("The maximum number of names has been added", 48, "Maximum Number Reached")
+            MsgBox("The maximum number of names has been added", MsgBoxStyle.Exclamation, "Maximum Number Reached")
             Exit Sub
         End If
         Dim Inp As String
@@ -218,14 +216,14 @@ Partial Public Class Form1
                 Dim items1 As ListViewItem
                 items1 = ListView1.Items.Add(ComboBox1.Items(Namec))
                 Do Until Itemc = ComboBox2.Items.Count
-                    If Not CDate(Dates(Namec, Itemc)) = CDate("12:00:00 AM") Then
-                        If CDate(Dates(Namec, Itemc)) < Today() Then
+                    If Not Dates(Namec, Itemc) = CDate("12:00:00 AM") Then
+                        If Dates(Namec, Itemc) < Today() Then
                             If Formatdate(Itemc) = "Yes" Then
-                                items1.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                items1.SubItems.Add(Datess(Namec, Itemc))
                                 items1.UseItemStyleForSubItems = False
                                 items1.SubItems(Itemc + 1).ForeColor = Color.Red
                             Else
-                                items1.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                items1.SubItems.Add(Datess(Namec, Itemc))
                                 items1.UseItemStyleForSubItems = False
                                 items1.SubItems(Itemc + 1).ForeColor = Color.Red
                             End If
@@ -233,23 +231,23 @@ Partial Public Class Form1
                         Else
                             ' Same orange window as the item grid: strictly between expiry minus
                             ' WarningMonths and expiry.
-                            If Today() > CDate(Dates(Namec, Itemc).AddMonths(-WarningMonths)) And Today() < CDate(Dates(Namec, Itemc)) Then
+                            If Today() > Dates(Namec, Itemc).AddMonths(-WarningMonths) And Today() < Dates(Namec, Itemc) Then
                                 If Formatdate(Itemc) = "Yes" Then
-                                    items1.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items1.SubItems.Add(Datess(Namec, Itemc))
                                     items1.UseItemStyleForSubItems = False
                                     items1.SubItems(Itemc + 1).ForeColor = Color.Orange
                                 Else
-                                    items1.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items1.SubItems.Add(Datess(Namec, Itemc))
                                     items1.UseItemStyleForSubItems = False
                                     items1.SubItems(Itemc + 1).ForeColor = Color.Orange
                                 End If
                             Else
                                 If Formatdate(Itemc) = "Yes" Then
-                                    items1.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items1.SubItems.Add(Datess(Namec, Itemc))
                                     items1.UseItemStyleForSubItems = False
                                     items1.SubItems(Itemc + 1).ForeColor = Color.Green
                                 Else
-                                    items1.SubItems.Add(CStr(Datess(Namec, Itemc)))
+                                    items1.SubItems.Add(Datess(Namec, Itemc))
                                     items1.UseItemStyleForSubItems = False
                                     items1.SubItems(Itemc + 1).ForeColor = Color.Green
                                 End If
@@ -413,7 +411,7 @@ Partial Public Class Form1
         ' The range is checked before any control changes, so a reversed range leaves the screen
         ' as it was.
         If DateTimePicker1.Value > DateTimePicker2.Value Then
-            MsgBox("Search start date selected is later than the search end date.", 0, "Check Date Selection")
+            MsgBox("Search start date selected is later than the search end date.", MsgBoxStyle.OkOnly, "Check Date Selection")
         Else
             Button25.Enabled = True
             Button10.Visible = False
@@ -453,8 +451,8 @@ Partial Public Class Form1
             While Not Namec = ComboBox1.Items.Count
                 While Not Itemc = ComboBox2.Items.Count
                     ' A midnight-only Datedone means not done, and it is skipped.
-                    If Not CDate(Datedone(Namec, Itemc)) = CDate("12:00:00 AM") Then
-                        If CDate(Datedone(Namec, Itemc)) > Fromdate And CDate(Datedone(Namec, Itemc)) < Todate Then
+                    If Not Datedone(Namec, Itemc) = CDate("12:00:00 AM") Then
+                        If Datedone(Namec, Itemc) > Fromdate And Datedone(Namec, Itemc) < Todate Then
                             ' Entries whose SchDate holds this marker get no scheduled-date column
                             ' in the grid. The parallel arrays and Entry still store the value.
                             If Not SchDate(Namec, Itemc) = "#ERROR 448#" Then

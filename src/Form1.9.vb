@@ -200,14 +200,11 @@ Partial Public Class Form1
 
         ' Remainder is the index this page's loop stops before: 30 lines past where the previous
         ' page stopped, or the end of the list.
-        If PendingTally < Pages Then
+        If SearchListPrintPageIndex < Pages Then
             Remainder = Math.Min(Linesprinted + 30, ListBox2.Items.Count)
         Else
             Remainder = ListBox2.Items.Count
         End If
-        ' Linesprinted and PendingTally live on the form rather than in this method because
-        ' PrintPage is raised once per page, and each call must resume where the previous page
-        ' stopped.
         While Not Linesprinted = Remainder
             e.Graphics.DrawString(ListBox2.Items(Linesprinted).ToString, drFontText, Brushes.Black, xpos, ypos)
 
@@ -215,17 +212,16 @@ Partial Public Class Form1
             ypos = ypos + 15
             Linesprinted = Linesprinted + 1
         End While
-        PendingTally = PendingTally + 1
-        If PendingTally < Pages Then
+        SearchListPrintPageIndex = SearchListPrintPageIndex + 1
+        If SearchListPrintPageIndex < Pages Then
 
-            ' Setting HasMorePages makes the print job raise PrintPage again for the next page.
             e.HasMorePages = True
 
         Else
             e.HasMorePages = False
             ' The counters are cleared only after the last page, so the next print job starts
             ' again from the first line.
-            PendingTally = 0
+            SearchListPrintPageIndex = 0
             Linesprinted = 0
         End If
         drFont.Dispose() : drFontTitle.Dispose() : drFontHead.Dispose() : drFontText.Dispose() : myPen.Dispose()
@@ -496,13 +492,11 @@ Partial Public Class Form1
         'If the input is empty then exit sub 
         If k = "" Then Exit Sub
 
-        ' MsgBox returns 6 for Yes, 7 for No and 2 for Cancel. Yes means the validity is in months
-        ' and No means days.
         Months = MsgBox("Enter validity in months?", MsgBoxStyle.YesNoCancel, "Validity Interval Type")
 
-        If Months = 2 Then Exit Sub
+        If Months = MsgBoxResult.Cancel Then Exit Sub
 
-        If Months = 6 Then
+        If Months = MsgBoxResult.Yes Then
             Day = "months"
         Else
             Day = "days"
@@ -515,7 +509,7 @@ Partial Public Class Form1
 
         FullView = MsgBox("View full date?", MsgBoxStyle.YesNoCancel, "Date Format To Use")
 
-        If FullView = 2 Then Exit Sub
+        If FullView = MsgBoxResult.Cancel Then Exit Sub
 
 
         ' The item is added only after every prompt has succeeded, so cancelling any prompt leaves
@@ -526,7 +520,7 @@ Partial Public Class Form1
         Validity(ComboBox2.Items.Count - 1) = Days
 
         'Record which interval days or month 
-        If Months = 6 Then
+        If Months = MsgBoxResult.Yes Then
             Interval(ComboBox2.Items.Count - 1) = "Month"
             Day = "months"
 
@@ -537,7 +531,7 @@ Partial Public Class Form1
 
 
         'Record Date format for entering for item
-        If FullView = 6 Then
+        If FullView = MsgBoxResult.Yes Then
             Formatdate(ComboBox2.Items.Count - 1) = "Yes"
 
         Else

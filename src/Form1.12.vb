@@ -4,7 +4,6 @@ Imports System.Security
 Imports System.Security.AccessControl
 Imports System.Data.OleDb
 Imports System.Timers
-Imports System.Deployment.Application
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -2,7 +2,6 @@ Imports System.ComponentModel
 Imports System.Data.OleDb
 Imports System.Windows.Forms.ListView
 Imports Microsoft.VisualBasic.ControlChars
-Imports Excel = Microsoft.Office.Interop.Excel
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

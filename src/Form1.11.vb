@@ -170,7 +170,6 @@ Partial Public Class Form1
                     h = h + 1
                     If Col(numitems) = "Red" Then
 
-                        Dim item As ListViewItem
                         Dim item1 As ListViewItem = ListView6.Items.Add(Entry(numitems))
                         item1.ForeColor = Color.Red
 
@@ -180,7 +179,6 @@ Partial Public Class Form1
                     Else
                         If Col(numitems) = "Orange" Then
 
-                            Dim item As ListViewItem
                             Dim item1 As ListViewItem = ListView6.Items.Add(Entry(numitems))
                             item1.ForeColor = Color.Orange
 
@@ -190,7 +188,6 @@ Partial Public Class Form1
                         Else
                             If Col(numitems) = "Green" Then
 
-                                Dim item As ListViewItem
                                 Dim item1 As ListViewItem = ListView6.Items.Add(Entry(numitems))
                                 item1.ForeColor = Color.Green
 

@@ -7,7 +7,7 @@ Partial Public Class Form1
     ''' onward.
     ''' </summary>
     Private Sub Button40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button40.Click
-        Dim datef As String, Y As Integer, Z As Integer, w As Integer
+        Dim Y As Integer, Z As Integer, w As Integer
         Dim x As Integer, t As Integer, ans$
         If ComboBox1.Text = "Choose name" Or ComboBox1.SelectedIndex = -1 Then
             MsgBox("Select a name", MsgBoxStyle.OkCancel, "Name Selection")

@@ -167,7 +167,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub StartNewRosterToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        Dim L3 As String
         Dim p As Integer
         FilterToolStripMenuItem.Enabled = False
         ResetRosterToolStripMenuItem.Enabled = False

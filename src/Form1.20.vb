@@ -10,7 +10,6 @@ Partial Public Class Form1
     Private Sub CriteriaToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles CriteriaToolStripMenuItem.Click
 
         Dim Searching(5) As String
-        Dim Extra As String
         Dim N As Integer
         Dim ee As Integer
         Dim rr As Integer
@@ -302,7 +301,6 @@ Partial Public Class Form1
     Private Sub CriteriaToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles CriteriaToolStripMenuItem3.Click
         Dim ee As Integer
         Dim Searching(5) As String
-        Dim Extra As String
         Dim N As Integer
         Dim z() As String
         z = New String(1000) {}
@@ -438,7 +436,6 @@ Partial Public Class Form1
 
         Dim ee As Integer
         Dim Searching(5) As String
-        Dim Extra As String
         Dim N As Integer
         Dim z() As String
         z = New String(1000) {}

@@ -125,9 +125,7 @@ Partial Public Class Form1
 
         Dim xpos As Integer = 30
         Dim ypos As Integer = 30
-        Dim Temp As String
         Dim rowspace As Integer
-        Dim Printitems As Integer
 
 
         ' Built as day/month/year with no leading zeros: the first picker, then " To ", then the
@@ -189,7 +187,6 @@ Partial Public Class Form1
         Dim myPen As New Pen(Drawing.Color.Aqua, 20)
         Dim xpos As Integer
         Dim ypos As Integer
-        Dim CountItm As Integer
         Dim Rowsprinted As Integer
 
         xpos = 30
@@ -474,7 +471,6 @@ Partial Public Class Form1
 
         'Makes the maximum number of items limited to 1000
         Dim CountItm As Integer
-        Dim ItmAr As String
 
         If ComboBox2.Items.Count = 1000 Then
             MsgBox("The maximum number of items has been added", MsgBoxStyle.Exclamation, "Maximum Number Reached")

@@ -1,12 +1,6 @@
 Module Module1
     Public Startdate As Date
-    ''' <summary>
-    ''' VB array bounds are upper indices, so this holds 51 dates, 0 to 50.
-    ''' </summary>
     Public Rosterdates(50) As Date
-    ''' <summary>
-    ''' One slot larger than Rosterdates, so it holds 52 strings, indices 0 to 51.
-    ''' </summary>
     Public Rosterdatest(51) As String
     Public Candidatesros(1000, 1000) As String
     Public Comp(10) As String
@@ -14,9 +8,6 @@ Module Module1
     Public Compx(1000) As Integer
     Public Mark(1000) As Integer
     Public Countcomp(1000) As Integer
-    ''' <summary>
-    ''' Color is a structure, so cells never set read as Color.Empty, not Nothing.
-    ''' </summary>
     Public CellColors(1000, 1000) As Color
     Public Clrtext(1000, 1000) As String
     Public Possscore(1000) As Integer

@@ -220,7 +220,7 @@ Public Class Form8
         ' Viewed is; e.g. 4th entry (index 3) gives 3. Week settings have no effect on the "d"
         ' interval.
         ItemTotal = (DateDiff("d", Startdate, Rosterdates(ComboBox2.SelectedIndex), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
-        TotalSlots = (DateDiff("d", Startdate, Today(), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
+        DaysSinceStart = (DateDiff("d", Startdate, Today(), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
 
         Dim namecx3 As Integer = ComboBox1.SelectedIndex
         Dim itemv As Integer = ItemTotal

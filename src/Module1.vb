@@ -29,7 +29,7 @@ Module Module1
     Public Roster As Integer
     Public ItemTotal As Integer
     Public SecondItemTotal As Integer
-    Public TotalSlots As Integer
+    Public DaysSinceStart As Integer
     Public Namecountx As Integer
     Public Currentdate As Integer
     Public Naming As Integer

@@ -3,13 +3,7 @@ Public Class Form7
         Me.Close()
     End Sub
 
-    ''' <summary>
-    ''' Indexes follow the order of ComboBox1's Items in the designer, so reordering or inserting
-    ''' topics there shifts which page each one shows.
-    ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        ' This runs before any match, so an index outside 0 to 9 shows whichever image was last
-        ' set.
         PictureBox1.Visible = True
         If ComboBox1.SelectedIndex = 0 Then PictureBox1.Image = My.Resources.SettingUp
         If ComboBox1.SelectedIndex = 1 Then PictureBox1.Image = My.Resources.Changename
@@ -21,9 +15,5 @@ Public Class Form7
         If ComboBox1.SelectedIndex = 7 Then PictureBox1.Image = My.Resources.Quizfunctionsx
         If ComboBox1.SelectedIndex = 8 Then PictureBox1.Image = My.Resources.Rostering6
         If ComboBox1.SelectedIndex = 9 Then PictureBox1.Image = My.Resources.Additional
-    End Sub
-
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
-
     End Sub
 End Class

@@ -61,9 +61,9 @@ Public Class Form8Tests
     End Function
 
     ''' <summary>Training item 0 recorded in Form1 as due on the given date for name 0.</summary>
-    Private Sub Due(on_ As Date)
+    Private Sub Due(dueDate As Date)
         Ui.AddItem(main, "First Aid", 12)
-        Dates(0, 0) = on_
+        Dates(0, 0) = dueDate
     End Sub
 
     <Fact>
@@ -91,7 +91,7 @@ Public Class Form8Tests
         Assert.False(f.ListBox1.Visible)
     End Sub
 
-    ' Issue 12: the same date chosen again after the placeholder came back.
+    ' The same date chosen again after the placeholder came back.
     <Fact>
     Public Sub EnterTwiceOnTheSameDate()
         Dim f = Roster("Ann")

@@ -1,4 +1,4 @@
-' Names, items and date entry in the main window (issue 7), driven as a user drives Form1.
+' Names, items and date entry in the main window, driven as a user drives Form1.
 Public Class RecordTests
     Private Const Licence As String = "C:\Users\Public\Rep.plg"
 

@@ -1,4 +1,4 @@
-' Reviews, criteria searches and printouts of the main window (issue 8).
+' Reviews, criteria searches and printouts of the main window.
 Public Class ReviewTests
     ''' <summary>Actions > Initial Date Entry: a due date in months from today.</summary>
     Private Sub Due(main As Form1, name As Integer, item As Integer, months As Integer)
@@ -286,7 +286,7 @@ Public Class ReviewTests
         main.Close()
     End Sub
 
-    ' Issue 13: a one-page list printed no lines past its own after a longer Look Forward list.
+    ' A one-page list prints no lines past its own after a longer Look Forward list.
     <Fact>
     Public Sub DueDatePrintoutsStopAtTheEndOfTheirList()
         Dim main = Ui.Window("Ann,Bob,Cy,Di", "Fire,Gas")
@@ -307,7 +307,7 @@ Public Class ReviewTests
         main.Close()
     End Sub
 
-    ' Issue 17: a criteria printout held rows of a longer list printed or searched before it.
+    ' A criteria printout holds no rows of a longer list printed or searched before it.
     <Fact>
     Public Sub CriteriaPrintoutsStopAtTheEndOfTheirList()
         Dim main = Ui.Window("Ann,Bob", "Fire,Oil")
@@ -333,7 +333,7 @@ Public Class ReviewTests
         main.Close()
     End Sub
 
-    ' Issue 13: Criteria answered "No" after a "Yes" printed the rows in the colours of the "Yes" rows.
+    ' Criteria answered "No" after a "Yes" prints its rows in their own colours, not those of the "Yes" rows.
     <Fact>
     Public Sub LookForwardCriteriaNoPrintsItsRowsInTheirOwnColours()
         Dim main = Ui.Window("Ann,Bob", "Fire,Gas")

@@ -1,4 +1,4 @@
-' Issue 6: SEARCH, the ENTER button (schedule, reminder, comment), DELETE, Done, Clear All and the status menus.
+' SEARCH, the ENTER button (schedule, reminder, comment), DELETE, Done, Clear All and the status menus.
 Public Class ScheduleTests
     ' Alice and First Aid, completed today unless undated.
     Private Function Window(Optional dated As Boolean = True) As Form1
@@ -148,7 +148,7 @@ Public Class ScheduleTests
         main.Close()
     End Sub
 
-    ' Issue 12: the same name chosen again after the placeholder came back.
+    ' The same name chosen again after the placeholder came back.
     <Fact>
     Public Sub StatusTwiceOnTheSameName()
         Dim main = Window()

@@ -60,8 +60,8 @@ Public Module Ui
     End Sub
 
     ''' <summary>A new main window, opened as the program opens it (no licence file: the welcome message).</summary>
-    ''' Dates is shared by every window of a run (it is Module1's), so it starts empty.
     Public Function MainWindow() As Form1
+        ' Dates is shared by every window of a run (it is Module1's), so it starts empty.
         Array.Clear(Dates, 0, Dates.Length)
         ' Mono's libgdiplus can crash when the finalizer thread deletes a font while the test draws text, and
         ' the crash report then hangs the run: the windows and fonts of earlier tests are finalized here.

@@ -1,4 +1,4 @@
-' Form1's "Details" menu shows this window; nothing in the program says more of it.
+' Form1's "Details" menu shows this window.
 Public Class Form2
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,4 @@
-' Form1's "Quiz" menu shows this window and captions it; nothing in the program says more of it.
+' Form1's "Quiz" menu shows this window and captions it.
 Public Class Form5
     Inherits System.Windows.Forms.Form
 End Class

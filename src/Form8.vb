@@ -219,7 +219,7 @@ Public Class Form8
         ' Every roster date is Startdate plus whole days, so this is the ComboBox2 index, whatever
         ' Viewed is; e.g. 4th entry (index 3) gives 3.
         ItemTotal = (DateDiff("d", Startdate, Rosterdates(ComboBox2.SelectedIndex), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
-        TotalSlots = (DateDiff("d", Startdate, Today(), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
+        DaysSinceStart = (DateDiff("d", Startdate, Today(), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
 
         Dim namecx3 As Integer = ComboBox1.SelectedIndex
         Dim itemv As Integer = ItemTotal

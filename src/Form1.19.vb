@@ -228,9 +228,10 @@ Partial Public Class Form1
         ' Pages is the item count over 30, rounded up, so 65 items give 3 pages. Each PrintPage
         ' call draws one page and moves Linesprinted on by up to 30.
         Pages = Math.Ceiling(ListView4.Items.Count / 30)
-        ' CompletedItemsPrintPageIndex counts the pages already drawn in this run. While it is below Pages, the page
-        ' ends 30 lines on from where the last one stopped, or at the last item. With no items,
-        ' Pages is 0, nothing is drawn below the title, and the run ends after one page.
+        ' CompletedItemsPrintPageIndex counts the pages already drawn in this run. While it is
+        ' below Pages, the page ends 30 lines on from where the last one stopped, or at the last
+        ' item. With no items, Pages is 0, nothing is drawn below the title, and the run ends
+        ' after one page.
         If CompletedItemsPrintPageIndex < Pages Then
             Remainder = Math.Min(Linesprinted + 30, ListView4.Items.Count)
         Else
@@ -294,8 +295,9 @@ Partial Public Class Form1
         e.Graphics.DrawString("Training Requirements  " & DatePart(DateInterval.Day, DateTimePicker1.Value) & "/" & DatePart(DateInterval.Month, DateTimePicker1.Value) & "/" & DatePart(DateInterval.Year, DateTimePicker1.Value) & " To " & DatePart(DateInterval.Day, DateTimePicker2.Value) & "/" & DatePart(DateInterval.Month, DateTimePicker2.Value) & "/" & DatePart(DateInterval.Year, DateTimePicker2.Value).ToString, newFont4, Brushes.Black, Xr, Yr)
         Yr = Yr + 30
         Pages = Math.Ceiling(ListView2.Items.Count / 30)
-        ' RequirementsPrintPageIndex is this document's own page counter. It is kept apart from CompletedItemsPrintPageIndex and
-        ' RequirementsCriteriaPrintPageIndex, which count pages for the other two documents.
+        ' RequirementsPrintPageIndex is this document's own page counter. It is kept apart from
+        ' CompletedItemsPrintPageIndex and RequirementsCriteriaPrintPageIndex, which count pages
+        ' for the other two documents.
         If RequirementsPrintPageIndex < Pages Then
             Remainder = Math.Min(Linesprinted + 30, ListView2.Items.Count)
         Else
@@ -450,8 +452,9 @@ Partial Public Class Form1
         e.Graphics.DrawString("Training Requirements  " & DatePart(DateInterval.Day, DateTimePicker1.Value) & "/" & DatePart(DateInterval.Month, DateTimePicker1.Value) & "/" & DatePart(DateInterval.Year, DateTimePicker1.Value) & " To " & DatePart(DateInterval.Day, DateTimePicker2.Value) & "/" & DatePart(DateInterval.Month, DateTimePicker2.Value) & "/" & DatePart(DateInterval.Year, DateTimePicker2.Value).ToString, newFont4, Brushes.Black, Xr, Yr)
         Yr = Yr + 30
         Pages = Math.Ceiling(ListView6.Items.Count / 30)
-        ' RequirementsCriteriaPrintPageIndex counts the pages of this document. Rows come from Entryxx, Trainerxx and
-        ' Colxx, which are packed from index 0, so line N matches the Nth scheduled entry.
+        ' RequirementsCriteriaPrintPageIndex counts the pages of this document. Rows come from
+        ' Entryxx, Trainerxx and Colxx, which are packed from index 0, so line N matches the Nth
+        ' scheduled entry.
         If RequirementsCriteriaPrintPageIndex < Pages Then
             Remainder = Math.Min(Linesprinted + 30, ListView6.Items.Count)
         Else

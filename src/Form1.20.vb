@@ -675,8 +675,8 @@ Partial Public Class Form1
 
         End While
 
-        ' After the last page, TrainingCompletedPrintPageIndex and the row cursor are reset. Without this, the next
-        ' print job would start part way through the list.
+        ' After the last page, TrainingCompletedPrintPageIndex and the row cursor are reset.
+        ' Without this, the next print job would start part way through the list.
         TrainingCompletedPrintPageIndex = TrainingCompletedPrintPageIndex + 1
 
         If TrainingCompletedPrintPageIndex < Pages Then

@@ -140,7 +140,7 @@ Public Class Form8
             Input(1, Startdate)
             Input(1, Rostertitle)
             Input(1, Viewed)
-            Input(1, FilterIndex)
+            Input(1, FilterActive)
             Namecx = 0
             Do Until Namecx = FirstComboSelection Or EOF(1)
                 Input(1, Filtered(Namecx))
@@ -168,7 +168,7 @@ Public Class Form8
             DateTimePicker3.Value = Startdate
             Button28_Click(Nothing, Nothing)
             ' The filter buttons are left as ">>" or Unfilter leaves them.
-            If FilterIndex = 1 Then
+            If FilterActive = 1 Then
                 Button48.Left = 416
                 Button48.Visible = True
                 Button49.Visible = True
@@ -310,7 +310,7 @@ Public Class Form8
 
         Namecx = 0
         ' With the filter on, only names whose Filtered entry is 1 get a row.
-        If FilterIndex = 1 Then
+        If FilterActive = 1 Then
             Do Until Namecx = ComboBox1.Items.Count
                 If Filtered(Namecx) = 1 Then
 
@@ -461,7 +461,7 @@ skipov:
         i = 0
         ItemCount = 0
         Button48.Visible = True
-        FilterIndex = 1
+        FilterActive = 1
         Button48.Visible = True
 
 
@@ -484,7 +484,7 @@ skipov:
         Button49.Visible = True
 
 
-        FilterIndex = 1
+        FilterActive = 1
         ' Filtered is indexed by ComboBox1 position, the same row index as the cell arrays.
         Filtered(ComboBox1.SelectedIndex) = 1
         Listx = Viewed
@@ -581,7 +581,7 @@ skipov:
         Button49.Visible = True
 
 
-        FilterIndex = 1
+        FilterActive = 1
         Filtered(ComboBox1.SelectedIndex) = 0
         Listx = Viewed
         Dim j As Integer = 1
@@ -689,7 +689,7 @@ skipov:
 
         ItemCount = 0
         Namecx = 0
-        If FilterIndex = 1 Then
+        If FilterActive = 1 Then
             Do Until Namecx = ComboBox1.Items.Count
                 If Filtered(Namecx) = 1 Then
                     Dim item1 As ListViewItem = ListView1.Items.Add(ComboBox1.Items(Namecx))
@@ -807,7 +807,7 @@ skipov:
         x = 30
         Dim t1 As String
         'Names and rosters
-        If FilterIndex = 1 Then
+        If FilterActive = 1 Then
             'Filter Option
             Do Until Nj = ComboBox1.Items.Count
                 If Filtered(Nj) = 1 Then
@@ -903,10 +903,10 @@ skipov:
             Rostertitle = TextBox3.Text
             Write(1, Rostertitle)
             Write(1, Viewed)
-            Write(1, FilterIndex)
+            Write(1, FilterActive)
             Namecx = 0
 
-            ' Field order is Startdate, Rostertitle, Viewed, FilterIndex, one Filtered value per
+            ' Field order is Startdate, Rostertitle, Viewed, FilterActive, one Filtered value per
             ' name, then each name's days. The Filtered count equals the number of names at save
             ' time, so a reader must know that count before the cells.
             Do Until Namecx = ComboBox1.Items.Count
@@ -954,7 +954,7 @@ skipov:
     ''' Viewed onward.
     ''' </summary>
     Private Sub UnFilterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UnFilterToolStripMenuItem.Click
-        FilterIndex = 0
+        FilterActive = 0
         Button48.Visible = False
         Button49.Visible = False
         Button48.Left = 355
@@ -1087,7 +1087,7 @@ skipov:
         TextBox3.Text = ""
         Viewed = 0
 
-        FilterIndex = 0
+        FilterActive = 0
         Namecx = 0
         ComboBox2.Items.Clear()
         Namecx = 0
@@ -1186,7 +1186,7 @@ skipov:
     ''' </summary>
     Private Sub RefreshToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RefreshToolStripMenuItem.Click
 
-        FilterIndex = 0
+        FilterActive = 0
         Button48.Visible = False
         Button49.Visible = False
         Button48.Left = 355

@@ -25,7 +25,7 @@ Module Module1
     Public Namecx As Integer
     Public Rostertitle As String
     Public Viewed As Integer
-    Public FilterIndex As Integer
+    Public FilterActive As Integer
     Public Roster As Integer
     Public ItemTotal As Integer
     Public SecondItemTotal As Integer

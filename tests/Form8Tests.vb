@@ -11,7 +11,7 @@ Public Class Form8Tests
         Array.Clear(Clrtext, 0, Clrtext.Length)
         Array.Clear(Dates, 0, Dates.Length)
         Array.Clear(Filtered, 0, Filtered.Length)
-        FilterIndex = 0
+        FilterActive = 0
         Viewed = 0
     End Sub
 

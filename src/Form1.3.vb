@@ -83,10 +83,10 @@ Partial Public Class Form1
             If Formatdate(citemnumber) <> "Yes" Then
                 If DatePart(DateInterval.Month, Dates(namenumber, citemnumber)) = 2 Then
                     ' Leap test is year divisible by 4: 2028 snaps to 29 Feb, 2027 to 28 Feb.
-                    Dim year As Integer = (Math.Truncate(DatePart(DateInterval.Year, Dates(namenumber, citemnumber)) / 4))
-                    Dim roundbit As Decimal = (DatePart(DateInterval.Year, Dates(namenumber, citemnumber)) / 4) - year
+                    Dim Yearquotient As Integer = (Math.Truncate(DatePart(DateInterval.Year, Dates(namenumber, citemnumber)) / 4))
+                    Dim Yearfraction As Decimal = (DatePart(DateInterval.Year, Dates(namenumber, citemnumber)) / 4) - Yearquotient
                     Dim lastday As Integer
-                    If roundbit = 0 Then
+                    If Yearfraction = 0 Then
                         lastday = 29 - DatePart(DateInterval.Day, Dates(namenumber, citemnumber))
                         Dates(namenumber, citemnumber) = Dates(namenumber, citemnumber).AddDays(lastday)
                     Else

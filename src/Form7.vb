@@ -16,4 +16,8 @@ Public Class Form7
         If ComboBox1.SelectedIndex = 8 Then PictureBox1.Image = My.Resources.Rostering6
         If ComboBox1.SelectedIndex = 9 Then PictureBox1.Image = My.Resources.Additional
     End Sub
+
+    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+
+    End Sub
 End Class

@@ -255,6 +255,7 @@ Partial Public Class Form1
             Button6.Visible = False
             Button14.Visible = False
             Button1.Visible = False
+            Button16.Visible = False
             Button19.Visible = False
             Label3.Visible = False
             DateTimePicker1.Visible = False

@@ -447,6 +447,7 @@ Partial Public Class Form1
             ComboBox2.Text = "Choose item"
 
             Button1.Visible = False
+            Button16.Visible = False
             Label3.Visible = False
             DateTimePicker1.Visible = False
             SecondComboSelection = ComboBox2.Items.Count

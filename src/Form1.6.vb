@@ -188,6 +188,7 @@ Partial Public Class Form1
         Button14.Visible = False
         Button19.Visible = False
         Button1.Visible = False ' hides schedule items pending instructions
+        Button16.Visible = False
 
         Label3.Visible = False
         DateTimePicker1.Visible = False
@@ -384,6 +385,7 @@ Partial Public Class Form1
         Button15.Visible = False
         Button20.Visible = False
         Button1.Visible = False
+        Button16.Visible = False
         ' hides schedule items pending instructions
 
         Label3.Visible = False

@@ -286,10 +286,10 @@ Partial Public Class Form1
         If response = vbYes Then ' enter the code to execute 
 
             Linesprinted = 0
-            ' Entry and Entry2 are filled index for index with candidate name and formatted date,
-            ' one pair per name, before any printing starts.
+            ' Entry and Entry2 are filled index for index with name and formatted date, one pair
+            ' per name, before any printing starts.
             While Linesprinted <> ComboBox1.Items.Count
-                Entry(Linesprinted) = Candidate(Linesprinted)
+                Entry(Linesprinted) = ComboBox1.Items(Linesprinted)
                 Entry2(Linesprinted) = xxxDate(Linesprinted, Itemc)
                 Linesprinted = Linesprinted + 1
             End While

@@ -126,6 +126,22 @@ Public Class RecordTests
         main.Close()
     End Sub
 
+    ' SEARCH needs a chosen name and item; after a rename or a remove the boxes ask for a new choice.
+    <Fact>
+    Public Sub RenameAndRemoveHideSearch()
+        Dim main = Ui.Window("Alice,Bob", "First Aid,CPR")
+        Ui.Pick(main, 0, 0)
+        Assert.True(main.Button16.Visible)
+        Ui.Click(main.EditNameToolStripMenuItem1)
+        Ui.Click(main.Button14, "Robert")
+        Assert.False(main.Button16.Visible)
+        Ui.Pick(main, 0, 0)
+        Ui.Click(main.EditItemToolStripMenuItem1)
+        Ui.Click(main.Button4, "Yes")
+        Assert.False(main.Button16.Visible)
+        main.Close()
+    End Sub
+
     ' ---- Date entry ----
 
     <Fact>
@@ -341,7 +357,7 @@ Public Class RecordTests
 
     <Fact>
     Public Sub InsertedNameAndItemPrintUnderTheirOwnNames()
-        Dim main = Ui.Window("Alice,Bob", "First Aid,CPR")
+        Dim main = Ui.Window("Alice,Bob,Dave", "First Aid,CPR")
         Enter(main, 0, 0, #3/10/2025#)
         Enter(main, 1, 1, #3/10/2025#)
         Ui.Choose(main.ComboBox1, 0)
@@ -349,7 +365,7 @@ Public Class RecordTests
         Ui.Click(main.Button6, "Carol")
         Ui.Pick(main, 1, 0)
         Ui.Printed(main.PrintDocument13, main.ReviewNameDueDatesByItemToolStripMenuItem, "Yes")
-        Assert.Equal({"Carol", "Alice", "Bob"}, main.Entry.Take(3))
+        Assert.Equal({"Carol", "Alice", "Bob", "Dave"}, main.Entry.Take(4))
         Ui.Click(main.Button35)
         Ui.Choose(main.ComboBox2, 0)
         Ui.Click(main.EditItemToolStripMenuItem1)

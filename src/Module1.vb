@@ -42,6 +42,6 @@ Module Module1
     ''' a printer's page is drawn in points (1/72 inch), so it is scaled back; a preview needs no scaling.
     ''' </summary>
     Public Sub PageUnits(sender As Object, e As Printing.PrintPageEventArgs)
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not sender.PrintController.IsPreview Then e.Graphics.ScaleTransform(0.72F, 0.72F)
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not sender.PrintController.IsPreview Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
     End Sub
 End Module
